@@ -1,0 +1,122 @@
+Imports System.Drawing
+Imports System.Data
+Imports System.Data.Odbc
+
+Module Modulos_sql_Colaboradores
+	'***********************************************************************************
+	'carga el datagrid de colaboradores
+	'***********************************************************************************
+	Public Sub Cargar_Colaboradores_Datagrid(ByVal dgv As DataGridView, ByVal sWhere As String)
+
+		Dim ds As New DataSet
+        Dim sql As String = ""
+
+        'OJO, ACTUALIZAR EL FORM_LOOKUP_COLABORADORES
+
+        sql = "SELECT  CONCAT(Apellido1 ,' ', Apellido2 ,', ', Nombre) as nbColaborador"
+        sql += ", idColaborador"
+        sql += ", Nombre"
+        sql += ", Apellido1"
+        sql += ", Apellido2"
+        sql += ", NIF"
+        sql += ", Cuenta"
+        sql += ", IBAN"
+        sql += ", BIC_SWIFT"
+        sql += ", Direccion"
+        sql += ", Localidad"
+        sql += ", CP       "
+        sql += ", Provincia"
+        sql += ", Telefono1 "
+        sql += ", Telefono2 "
+        sql += ", Telefono3 "
+        sql += ", Movil     "
+        sql += ", Observaciones"
+        sql += ", Coordinador  "
+        sql += ", Tipo         "
+        sql += ", idPago      "
+        sql += ", Historico    "
+        sql += ", usrAlta      "
+        sql += ", usrModif     "
+        sql += ", NoPagar      "
+        sql += ", Fijo         "
+        sql += ", PorIRPF      "
+        sql += ", idProvincia  "
+        sql += ", Zona         "
+        sql += ", Firma        "
+        sql += ", email        "
+
+        sql += " FROM Agencia_Colaboradores"
+        sql += " WHERE idColaborador > 0"
+
+        If sWhere <> "" Then
+            sql += " " & sWhere
+        End If
+        sql += " ORDER BY nbColaborador"
+
+        odbcAdapter = New Odbc.OdbcDataAdapter(sql, odbcMysql)
+
+        Try
+            odbcAdapter.Fill(ds)
+            dgv.DataSource = ds.Tables(0).DefaultView
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+		End Try
+
+		dgv.RowHeadersVisible = False
+		dgv.AllowUserToAddRows = False
+		dgv.AllowUserToDeleteRows = False
+		dgv.AllowUserToOrderColumns = False
+		dgv.ReadOnly = True
+
+		dgv.Columns("idColaborador").Width = 50
+		dgv.Columns("nbColaborador").Width = 240
+
+		dgv.Columns("idColaborador").DefaultCellStyle.BackColor = Color.SkyBlue
+		dgv.Columns("idColaborador").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+
+		dgv.ClearSelection()
+	End Sub
+	'***********************************************************************************
+	'Cargar un combo con los colaboradores de la bbdd
+	'***********************************************************************************
+	Public Sub Cargar_Colaboradores_Combo(ByVal cb As ComboBox, ByVal sWhere As String)
+
+        Dim dtTmp As DataTable
+        Dim sqlTmp As String = ""
+        Dim i As Integer
+        Dim odbcAdapterTemp As OdbcDataAdapter
+
+        'OJO, ACTUALIZAR EL FORM_LOOKUP_COLABORADORES
+
+		sqlTmp = "SELECT  CONCAT(Apellido1 ,' ', Apellido2 ,', ', Nombre) as nbColaborador"
+        sqlTmp += ", idColaborador"
+
+        sqlTmp += " FROM Agencia_Colaboradores"
+		sqlTmp += " WHERE idColaborador > 0"
+
+		If sWhere <> "" Then
+			sqlTmp += " " & sWhere
+		End If
+        sqlTmp += " ORDER BY nbColaborador"
+
+        cb.Items.Clear()
+
+        dtTmp = New DataTable
+
+        Try
+			odbcAdapterTemp = New OdbcDataAdapter(sqlTmp, odbcMysql)
+			odbcAdapterTemp.Fill(dtTmp)
+			odbcAdapterTemp.Dispose()
+		Catch ex As Exception
+			MsgBox(", sqltmp = " & sqlTmp & ". Err: " & ex.ToString)
+			Exit Sub
+		End Try
+		odbcAdapterTemp = Nothing
+
+        For i = 0 To dtTmp.Rows.Count - 1
+            cb.Items.Add(New addLista(dtTmp.Rows(i).Item("nbColaborador"), dtTmp.Rows(i).Item("idColaborador"), 0))
+		Next
+		dtTmp = Nothing
+    End Sub
+End Module

@@ -1,0 +1,4 @@
+Partial Class frmCompeticiones_MNTO
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmJugadores_MNTO
+    Inherits System.Windows.Forms.Form
+
+End Class
