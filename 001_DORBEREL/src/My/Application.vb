@@ -1,0 +1,8 @@
+Namespace My
+    ' Startup form of the program (what Application.myapp names in a Visual Studio project).
+    Partial Friend Class MyApplication
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.DORBEREL.frmMenu
+        End Sub
+    End Class
+End Namespace
