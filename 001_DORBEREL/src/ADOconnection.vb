@@ -18,7 +18,7 @@ Public Class ADOconnection
 
         'Open The Connection
         bdTmp = New ADODB.Connection
-        ConnectionString = Sacar_String_Conexion(sUnidadDisco, sDirectorioBD, sNombreBD, iTipoConexion, sTipoAcceso)
+        ConnectionString = Sacar_String_ConexionOdbc(sUnidadDisco, sDirectorioBD, sNombreBD, iTipoConexion, sTipoAcceso, bX64)
         bdTmp.Open(ConnectionString)
 
         OpenDatabase = bdTmp

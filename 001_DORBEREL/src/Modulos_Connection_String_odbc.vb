@@ -13,6 +13,9 @@ Module Modulos_Connection_String_odbc
     ''' Shared MySQL connection. Abrir_BBDD_MySQL_ODBC closes and replaces it on every call.
     ''' </summary>
     Public odbcMysql As Odbc.OdbcConnection
+    Public bdMySQL As ADODB.Connection
+    Public bdMySQLWriter As ADODB.Connection
+    Public bdADO As ADOconnection
 
 
     Public Const BBDD_ACCESS_2003 As Integer = 1
@@ -261,6 +264,10 @@ salir:
                 Abrir_BBDD_MySQL_ODBC = False
                 Exit Function
             End If
+            bdADO = New ADOconnection
+            bdMySQL = bdADO.OpenDatabase("", "", "rallalin_allsports", BBDD_MYSQL, TipoAcceso)
+            bdMySQLWriter = bdADO.OpenDatabase("", "", "rallalin_allsports", BBDD_MYSQL, TipoAcceso)
+            bdADO = Nothing
             Abrir_BBDD_MySQL_ODBC = True
         Catch ex As Exception
             Abrir_BBDD_MySQL_ODBC = False

@@ -119,4 +119,55 @@ Module Modulos_sql_Colaboradores
 		Next
 		dtTmp = Nothing
     End Sub
+	'***********************************************************************************
+	'carga en datos_Colaborador los datos de un colaborador de la bbdd
+	'con bLimpiar a True se vacia antes, asi un id que no existe deja la estructura vacia
+	'***********************************************************************************
+	Public Sub Sacar_Colaborador(ByVal idColaborador As Integer, ByVal bLimpiar As Boolean)
+
+        Dim dtTmp As DataTable
+        Dim sqlTmp As String = ""
+        Dim odbcAdapterTemp As OdbcDataAdapter
+
+        If bLimpiar Then datos_Colaborador = New str_Colaborador
+
+        sqlTmp = "SELECT  CONCAT(Apellido1 ,' ', Apellido2 ,', ', Nombre) as nbColaborador, Agencia_Colaboradores.*"
+        sqlTmp += " FROM Agencia_Colaboradores"
+        sqlTmp += " WHERE idColaborador = ?"
+
+        dtTmp = New DataTable
+        Try
+            odbcAdapterTemp = New OdbcDataAdapter(sqlTmp, odbcMysql)
+            odbcAdapterTemp.SelectCommand.Parameters.AddWithValue("@idColaborador", idColaborador)
+            odbcAdapterTemp.Fill(dtTmp)
+            odbcAdapterTemp.Dispose()
+        Catch ex As Exception
+            MsgBox(", sqltmp = " & sqlTmp & ". Err: " & ex.ToString)
+            Exit Sub
+        End Try
+        odbcAdapterTemp = Nothing
+        If dtTmp.Rows.Count = 0 Then Exit Sub
+
+        ' Los NULL de la bbdd quedan como cadena vacia o 0.
+        With dtTmp.Rows(0)
+            datos_Colaborador.idColab = .Item("idColaborador")
+            datos_Colaborador.nbColab = Trim(.Item("nbColaborador") & "")
+            datos_Colaborador.Nombre = Trim(.Item("Nombre") & "")
+            datos_Colaborador.Apellido1 = Trim(.Item("Apellido1") & "")
+            datos_Colaborador.Apellido2 = Trim(.Item("Apellido2") & "")
+            datos_Colaborador.idPago = Val(.Item("idPago") & "")
+            datos_Colaborador.Cuenta = Trim(.Item("Cuenta") & "")
+            datos_Colaborador.IBAN = Trim(.Item("IBAN") & "")
+            datos_Colaborador.BIC_SWIFT = Trim(.Item("BIC_SWIFT") & "")
+            datos_Colaborador.Movil = Trim(.Item("Movil") & "")
+            datos_Colaborador.Direccion = Trim(.Item("Direccion") & "")
+            datos_Colaborador.Localidad = Trim(.Item("Localidad") & "")
+            datos_Colaborador.Provincia = Trim(.Item("Provincia") & "")
+            datos_Colaborador.CP = Trim(.Item("CP") & "")
+            datos_Colaborador.Fijo = Val(.Item("Fijo") & "")
+            datos_Colaborador.NIF = Trim(.Item("NIF") & "")
+            datos_Colaborador.NoPagar = (Val(.Item("NoPagar") & "") <> 0)
+        End With
+        dtTmp = Nothing
+    End Sub
 End Module

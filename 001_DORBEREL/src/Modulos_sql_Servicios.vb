@@ -503,4 +503,66 @@ Module Modulos_sql_Servicios
         dataGrid.Columns(3).ReadOnly = True
     End Sub
 
+    ''' <summary>
+    ''' Confirma (idEstado 7) el servicio planificado de la fila iRowPla de dgv, en la tabla y en el
+    ''' grid. Si se ha enviado (bEnviado) se graba ademas usrEnvio con el sello de usuario y, como la
+    ''' copia ya esta en Enviadas, se borra el fichero enviado sFichero.
+    ''' </summary>
+    Public Sub Confirmar_Servicio_Planificado(ByVal dgv As DataGridView, ByVal bEnviado As Boolean, ByVal sFichero As String)
+        Dim sql As String
+        Dim cmd As Odbc.OdbcCommand
+        Dim sUsuario As String = ""
+
+        sql = "UPDATE Agencia_Planificacion"
+        sql = sql + " SET idEstado = 7"
+        If bEnviado Then
+            sUsuario = Mid(sFechaHoy & "-" & Format(My.Computer.Clock.LocalTime.Hour, "00") & Format(My.Computer.Clock.LocalTime.Minute, "00") & "-" & Trim(Nid_Usuario) & "-" & Trim(Maquina), 1, 50)
+            sql = sql + ", usrEnvio = ?"
+        End If
+        sql = sql + " WHERE idPlanificacion = ?"
+
+        Try
+            cmd = New Odbc.OdbcCommand(sql, odbcMysql)
+            If bEnviado Then cmd.Parameters.AddWithValue("@usrEnvio", sUsuario)
+            cmd.Parameters.AddWithValue("@idPlanificacion", CInt(dgv("idPlanificacion", iRowPla).Value))
+            cmd.ExecuteNonQuery()
+            cmd = Nothing
+        Catch ex As Exception
+            MsgBox("sql = " + Trim(sql) + ", Err: " + ex.ToString)
+            Exit Sub
+        End Try
+
+        dgv("idEstado", iRowPla).Value = 7
+        If bEnviado Then
+            dgv("usrEnvio", iRowPla).Value = sUsuario
+            dgv("Enviado", iRowPla).Value = "@"
+            If Trim(sFichero) <> "" AndAlso My.Computer.FileSystem.FileExists(sFichero) Then My.Computer.FileSystem.DeleteFile(sFichero)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Pasa a Agencia_Planificacion_Historico la planificacion de la temporada que empieza en
+    ''' sTemporada (yyyy0701) y de las anteriores, y la borra de Agencia_Planificacion. Ejemplo:
+    ''' "20220701" mueve todo lo anterior al 20230701.
+    ''' </summary>
+    Public Sub MoverPlanificacionAntigua(ByVal sTemporada As String)
+        Dim sql As String = ""
+        Dim cmd As Odbc.OdbcCommand
+        Dim sFechaFin As String = Trim(CStr(CInt(Mid(sTemporada, 1, 4)) + 1)) & "0701"
+
+        Try
+            sql = "INSERT INTO Agencia_Planificacion_Historico SELECT * FROM Agencia_Planificacion WHERE Fecha < ?"
+            cmd = New Odbc.OdbcCommand(sql, odbcMysql)
+            cmd.Parameters.AddWithValue("@Fecha", sFechaFin)
+            cmd.ExecuteNonQuery()
+
+            sql = "DELETE FROM Agencia_Planificacion WHERE Fecha < ?"
+            cmd = New Odbc.OdbcCommand(sql, odbcMysql)
+            cmd.Parameters.AddWithValue("@Fecha", sFechaFin)
+            cmd.ExecuteNonQuery()
+            cmd = Nothing
+        Catch ex As Exception
+            MsgBox("sql = " + Trim(sql) + ", Err: " + ex.ToString)
+        End Try
+    End Sub
 End Module

@@ -49,4 +49,41 @@ Module Modulos_sql_Calendario
         dgv.Columns("Fecha").Width = 200
         dgv.Columns("Hora").Width = 200
     End Sub
+    '***********************************************************************************
+    ' Cambia la fecha (dd-mm-yyyy) y, si se da, la hora del partido idCompe/idCal en el
+    ' calendario y en su planificacion, y en las filas del cuadro de planificacion abierto.
+    '***********************************************************************************
+    Public Sub Planificacion_Modificar_Fecha_Hora(ByVal sFecha As String, ByVal sHora As String, _
+                                                  ByVal idCompe As Integer, ByVal idCal As Integer, _
+                                                  ByVal idCompeUnico As Integer)
+        Dim cmd As Odbc.OdbcCommand
+        Dim sSql As String = ""
+        Dim sFechaAMD As String = Formatear_Fechas(sFecha, "D-M-A", "AMD")
+
+        Try
+            For Each sTabla As String In {"Calendario", "Agencia_Planificacion"}
+                sSql = "UPDATE " & sTabla & " SET Fecha = ?"
+                If Trim(sHora) <> "" Then sSql += ", Hora = ?"
+                sSql += " WHERE idCompe = ? AND idCal = ?"
+                cmd = New Odbc.OdbcCommand(sSql, odbcMysql)
+                cmd.Parameters.AddWithValue("@Fecha", sFechaAMD)
+                If Trim(sHora) <> "" Then cmd.Parameters.AddWithValue("@Hora", Trim(sHora))
+                cmd.Parameters.AddWithValue("@idCompe", idCompe)
+                cmd.Parameters.AddWithValue("@idCal", idCal)
+                cmd.ExecuteNonQuery()
+            Next
+        Catch ex As Exception
+            MsgBox(", sqltmp = " & sSql & ". Err: " & ex.ToString)
+            Exit Sub
+        End Try
+
+        If frmPlan_MDI Is Nothing Then Exit Sub
+        For Each fila As DataGridViewRow In frmPlan_MDI.dgvPla.Rows
+            If Val(fila.Cells("idCompe").Value & "") = idCompe And Val(fila.Cells("idCal").Value & "") = idCal Then
+                fila.Cells("Dia").Value = sFecha
+                fila.Cells("Fecha").Value = sFechaAMD
+                If Trim(sHora) <> "" Then fila.Cells("Hora").Value = Trim(sHora)
+            End If
+        Next
+    End Sub
 End Module

@@ -334,4 +334,21 @@ Module Modulos_sql_Compe
 
         dgv.ClearSelection()
     End Sub
+    '***********************************************************************************
+    'nombre corto de la competicion para cabeceras y celdas: sin la parte entre parentesis
+    'ej.: "Liga Juvenil (2023-2024)" da "Liga Juvenil"
+    '***********************************************************************************
+    Public Function Reducir_Decripcion_Competicion(ByVal nbCompe As String) As String
+        Dim sNombre As String = Trim(nbCompe & "")
+        If InStr(sNombre, "(") > 1 Then sNombre = Trim(Mid(sNombre, 1, InStr(sNombre, "(") - 1))
+        Return sNombre
+    End Function
+    '***********************************************************************************
+    'nombre corto del deporte (Array_Deportes, cargado por Cargar_Deportes), reducido igual
+    'que las competiciones; sin descripcion, sus siglas
+    '***********************************************************************************
+    Public Function Reducir_Decripcion_Deporte(ByVal idDeporte As Integer) As String
+        If Trim(Array_Deportes(idDeporte).sDes & "") = "" Then Return Trim(Array_Deportes(idDeporte).sSig & "")
+        Return Reducir_Decripcion_Competicion(Array_Deportes(idDeporte).sDes)
+    End Function
 End Module

@@ -145,6 +145,17 @@ Module Variables_publices
     ''' codes cannot be swapped for each other.
     ''' </summary>
     Public Const TIPO_PRO_CRO_FOT = 99
+    '   Tipos de producto (Conceptos idTipo 30) que cuenta la facturacion de colaboradores
+    Public Enum eTipoProducto
+        cronicas = TIPO_PRO_CRO
+        fotos = TIPO_PRO_FOT
+        eventos_fotos_estudio = 7
+        otras_fotos = 8
+    End Enum
+    Public Const cteCronica As Integer = eTipoProducto.cronicas
+    Public Const cteGaleriaFOTOS As Integer = eTipoProducto.fotos
+    Public Const cteEltdiarioFOTOS As Integer = eTipoProducto.eventos_fotos_estudio
+    Public Const cteAgenc_Int_Fotos As Integer = eTipoProducto.otras_fotos
     '   Definicion columnas de servicios de cliente
     Public Const COL_SER_CLI_PRO As Short = 0
     Public Const COL_SER_CLI_PRE As Short = 1

@@ -74,7 +74,7 @@ Public Class frmColaboradores
         txt_Nombre.Text = dgvCOL.Item("Nombre", iLin).Value
         txt_Apellido1.Text = dgvCOL.Item("Apellido1", iLin).Value
         txt_Apellido2.Text = dgvCOL.Item("Apellido2", iLin).Value
-        txt_Nif.Text = dgvCOL.Item("Nif", iLin).Value
+        txt_Nif.Text = dgvCOL.Item("NIF", iLin).Value
         chk_Coordinador.Checked = Convert.ToBoolean(dgvCOL.Rows(iLin).Cells("Coordinador").Value)
         chk_Firma.Checked = Convert.ToBoolean(dgvCOL.Rows(iLin).Cells("Firma").Value)
         For i As Int16 = 0 To Me.cb_Tipo.Items.Count - 1
@@ -389,7 +389,8 @@ Public Class frmColaboradores
         End Try
 
         ' The row is hidden instead of reloading the grid, so the list keeps its scroll position.
-        dgvCOL.Rows(iRowItem).Visible = False
+        ' (Mono no deja ocultar la fila de la posicion del CurrencyManager: se quita de la vista, sin grabar.)
+        CType(dgvCOL.Rows(iRowItem).DataBoundItem, DataRowView).Delete()
 
         Limpiar_Campos()
 

@@ -1,5 +1,4 @@
 Imports System.Data.Odbc
-Imports DORBEREL.Modulos
 
 Partial Public Class frmFacturacion
     Inherits System.Windows.Forms.Form

@@ -215,4 +215,21 @@ Partial Public Class frmFacturacion
 
     End Sub
 
+    ''' <summary>
+    ''' Quita los acentos y la dieresis para el registro del Modelo 190 (la Ñ y la Ç se quedan).
+    ''' Ejemplo: "Pérez Gómez Raúl" da "Perez Gomez Raul".
+    ''' </summary>
+    Public Function Facturacion_Colaboradores_IRPF_Modelo190_Sin_Acentos(ByVal sTexto As String) As String
+        Dim sConAcento As String = "áéíóúàèìòùäëïöüâêîôûÁÉÍÓÚÀÈÌÒÙÄËÏÖÜÂÊÎÔÛ"
+        Dim sSinAcento As String = "aeiouaeiouaeiouaeiouAEIOUAEIOUAEIOUAEIOU"
+        Dim sResultado As String = ""
+        Dim iPos As Integer
+
+        For Each c As Char In sTexto & ""
+            iPos = sConAcento.IndexOf(c)
+            sResultado = sResultado & If(iPos >= 0, sSinAcento(iPos), c)
+        Next
+        Return sResultado
+    End Function
+
 End Class

@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
-Imports DORBEREL.ModuloTools_EXCEL
-Imports DORBEREL.Modulos_Funciones_GECASPORT
+Imports DORBEREL.Modulos_Excel
+Imports DORBEREL.Modulos_Funciones_MIRARIX
 Imports DORBEREL.Variables_Comunes
 
 

@@ -18,7 +18,7 @@ Public Class frmMenu
         '----------------------------------------------------------------------------------------------------------------
         '   MODO EXPLOTACION
 
-        iModoTrabajo = eMODO_TRABAJO.MODO_EXPLOTACION
+        iModoTrabajo = MODO_TRABAJO_EN_SERVIDOR
         '----------------------------------------------------------------------------------------------------------------
 
         bMySqlConnection = False
@@ -61,7 +61,7 @@ Public Class frmMenu
 
         Cargar_Deportes()
 
-        idServidorCorreo = eSERVIDORES_CORREO.MySql
+        idServidorCorreo = 1 ' Servidor de correo por defecto (ParametrosMail)
         Correo_Leer_TextosCorreo()
 
     End Sub
@@ -173,7 +173,10 @@ Public Class frmMenu
     End Sub
 
     Private Sub btn_Arreglos_Click(sender As Object, e As EventArgs) Handles btn_Arreglos.Click
+        Dim frm As New frmArreglos
 
+        frm.ShowDialog()
+        frm = Nothing
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click

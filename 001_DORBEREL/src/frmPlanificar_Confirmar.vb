@@ -688,6 +688,8 @@ Public Class frmPlanificar_Confirmar
         Next
 
         ' This re-sorts the grid on screen, and the order stays after the export.
+        ' Mono's grid keeps the current row's ordenExcel uncommitted, so the sort would leave it in place.
+        dgvPla.BindingContext(dgvPla.DataSource).EndCurrentEdit()
         dgvPla.Sort(dgvPla.Columns("ordenExcel"), System.ComponentModel.ListSortDirection.Ascending)
 
         sFichero = "c:\Drasara\Doc\AGE_Confirmados"

@@ -448,6 +448,8 @@ Public Class frmPlanificar_Redactores
             dgvPla("ordenExcel", iRow).Value = Trim(dgvPla("nbRedactor", iRow).Value) + "_" + dgvPla("Fecha", iRow).Value + "_" + dgvPla("Hora", iRow).Value
         Next
 
+        ' Mono's grid keeps the current row's ordenExcel uncommitted, so the sort would leave it in place.
+        dgvPla.BindingContext(dgvPla.DataSource).EndCurrentEdit()
         dgvPla.Sort(dgvPla.Columns("ordenExcel"), System.ComponentModel.ListSortDirection.Ascending)
 
         sNombreFichero = "c:\Drasara\Doc\" + "AGE_Redactores"

@@ -19,8 +19,8 @@ Public Class ADOconnection
 
         ' Sacamos la cadena de conexion a la base de datos 
 
-        StringConexion = Modulos_Connection_String.Sacar_String_Conexion _
-                          (sUnidadDisco, sDirectorioBD, sNombreBD, iTipoConexion)
+        StringConexion = Modulos_Connection_String_odbc.Sacar_String_ConexionOdbc _
+                          (sUnidadDisco, sDirectorioBD, sNombreBD, iTipoConexion, "W", bX64)
 
         ' Abrimos la base de datos 
         bdTmp.Open(StringConexion)

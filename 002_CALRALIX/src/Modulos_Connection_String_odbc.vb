@@ -28,7 +28,10 @@ Module Modulos_Connection_String_odbc
     ''' <summary>
     ''' Replaced by every call to Abrir_BBDD_MySQL_ODBC, which first closes the previous one.
     ''' </summary>
-    Public odbcMysql As OdbcConnection
+    Public odbcMysql As Odbc.OdbcConnection
+    Public bdMySQL As ADODB.Connection
+    Public bdMySQLWriter As ADODB.Connection
+    Public bdADO As ADOconnection
 
   
     ' ************************************************************************************************
@@ -316,6 +319,10 @@ Module Modulos_Connection_String_odbc
             If IsNothing(odbcMysql) Then
                 Abrir_BBDD_MySQL_ODBC = False
             Else
+                bdADO = New ADOconnection
+                bdMySQL = bdADO.OpenDatabase("", "", "rallalin_allsports", BBDD_MYSQL)
+                bdMySQLWriter = bdADO.OpenDatabase("", "", "rallalin_allsports", BBDD_MYSQL)
+                bdADO = Nothing
                 Abrir_BBDD_MySQL_ODBC = True
             End If
         Catch ex As Exception

@@ -702,7 +702,7 @@ Module Modulos_sql_Servicios
 
         Dim sqlTmp As String
 
-        sqlTmp = "SELECT * FROM Servicios WHERE idCompe = " & Trim(idCompe)
+        sqlTmp = "DELETE FROM Servicios WHERE idCompe = " & Trim(idCompe)
 
         Try
             Dim wcd As Odbc.OdbcCommand

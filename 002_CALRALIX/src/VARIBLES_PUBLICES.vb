@@ -773,6 +773,16 @@ Module varibles_Publices
     Public Maquina_Destino_Pgm As String
     Public Path_Arranque_Pgm As String
 
+    ':::EXCEL (xlsExcel, xlsLibro, xlsHoja: Variables_Excel de 001_DORBEREL)
+    Public xlsLin As Integer
+
+    ':::TABLAS DE frmConceptos (valor = cbTabla.SelectedIndex)
+    Public Enum eTabla
+        Conceptos = 0
+        ConceptosDeportes = 1
+        Titulos = 2
+    End Enum
+
     ':::ORDEN JUGADORES
     Public iColOrden_dgvJUG As Short
     Public iModOrden_dgvJUG As Short

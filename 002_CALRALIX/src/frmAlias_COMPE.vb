@@ -180,7 +180,8 @@ Public Class frmAlias_COMPE
         ' Rows are counted from 0, so the first increment writes to Excel row 1.
         xlsLin = 0
         For i As Int16 = 0 To dgvCom.RowCount - 1
-            If dgvCom.Item("chkcom", i).Value = True Then
+            ' Mono looks columns up by exact name: the column is created as "chkCom".
+            If dgvCom.Item("chkCom", i).Value = True Then
                 Select Case dgvCom.Item("idDeporte", i).Value
                     ' Sports 11, 10 and 111 export venues from Calendario; every other sport
                     ' exports teams.

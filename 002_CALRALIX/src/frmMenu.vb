@@ -76,6 +76,7 @@ Public Class frmMenu
     End Sub
 
     Private Sub frmMenu_Load(sender As Object, e As EventArgs) Handles Me.Load
+        bX64 = Environment.Is64BitProcess
         Me.Top = 0
         Me.Left = (Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2
 
@@ -195,6 +196,11 @@ Public Class frmMenu
         frmTEM = New frmTemporadas
         frmTEM.ShowDialog()
         frmTEM = Nothing
+    End Sub
+
+    Private Sub btnArreglos_Click(sender As Object, e As EventArgs) Handles btnArreglos.Click
+        Dim frmNew102 As New frmMenuArreglos
+        frmNew102.ShowDialog()
     End Sub
 
 End Class

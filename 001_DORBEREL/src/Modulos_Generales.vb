@@ -1,0 +1,148 @@
+Module Modulos_Generales
+
+    ''' <summary>
+    ''' Index 1 is the final and higher indexes are earlier rounds, up to 10 (1ª Ronda). Index 0
+    ''' holds an empty title.
+    ''' </summary>
+    Sub Cargar_Titulos_Fases()
+        Array_Titulos_Fases(10) = TEXT_PRELIMINAR
+        Array_Titulos_Fases(9) = TEXT_256AVOS
+        Array_Titulos_Fases(8) = TEXT_128AVOS
+        Array_Titulos_Fases(7) = TEXT_SESENTAICUATROAVOS
+        Array_Titulos_Fases(6) = TEXT_TREINTAIDOSAVOS
+        Array_Titulos_Fases(5) = TEXT_DIECISEISAVOS
+        Array_Titulos_Fases(4) = TEXT_OCTAVOS
+        Array_Titulos_Fases(3) = TEXT_CUARTOS
+        Array_Titulos_Fases(2) = TEXT_SEMIFINALES
+        Array_Titulos_Fases(1) = TEXT_FINAL
+        Array_Titulos_Fases(0) = ""
+    End Sub
+
+
+    Function Sacar_Maximo_id_Tabla(ByVal sTabla As String, ByVal sCampoID As String, ByVal sWhere As String) As Integer
+
+        Dim iTabla As Integer = 1
+        Dim sqltmp As String
+        Dim rs As DataTable
+        Dim da As System.Data.Odbc.OdbcDataAdapter
+
+        sqltmp = "SELECT MAX(" & sCampoID & ")" & " FROM " & sTabla
+        If sWhere <> "" Then
+            sqltmp = sqltmp & " WHERE " & sWhere
+        End If
+        ' Set before the query so that an error exit returns 1.
+        Sacar_Maximo_id_Tabla = iTabla
+
+        rs = New DataTable
+        Try
+            da = New System.Data.Odbc.OdbcDataAdapter(sqltmp, odbcMysql)
+            da.Fill(rs)
+            da.Dispose()
+        Catch myerror As Exception
+            MsgBox(", sqltmp = " & sqltmp & ". Err: " & myerror.ToString)
+            Exit Function
+        End Try
+
+        If rs.Rows.Count > 0 Then
+            ' MAX is NULL on an empty table or when no row matches, so the result stays 1.
+            ' Example: max 41 gives 42.
+            If Not (IsDBNull(rs.Rows(0).Item(0))) Then iTabla = rs.Rows(0).Item(0) + 1
+        End If
+
+        rs = Nothing
+
+        Sacar_Maximo_id_Tabla = iTabla
+
+    End Function
+
+    ''' <summary>
+    ''' Clears only top-level controls and the direct children of GroupBoxes. Controls inside
+    ''' panels, tab pages or nested groups keep their values. Properties are set late-bound through
+    ''' Object.
+    ''' </summary>
+    Sub Limpiar_Campos_Formulario(ByVal controlForm As Form)
+
+        Dim control As Object
+        Dim controlChild As Object
+        For Each control In controlForm.Controls
+            If TypeOf (control) Is TextBox Then control.Text = ""
+            If TypeOf (control) Is ComboBox Then control.selectedindex = -1
+            If TypeOf (control) Is CheckBox Then control.checked = False
+            If TypeOf (control) Is GroupBox Then
+                If control.HasChildren = True Then
+                    For Each controlChild In control.Controls
+                        If TypeOf (controlChild) Is TextBox Then
+                            controlChild.Text = ""
+                        End If
+                        If TypeOf (controlChild) Is ComboBox Then
+                            controlChild.selectedindex = -1
+                            ' Inside groups the typed text is also cleared, because an editable
+                            ' combo keeps its text after selectedindex -1. Top-level combos only
+                            ' lose the selection.
+                            controlChild.text = ""
+                        End If
+                        If TypeOf (controlChild) Is CheckBox Then
+                            controlChild.checked = False
+                        End If
+                    Next controlChild
+                End If
+            End If
+
+        Next control
+
+    End Sub
+
+    ''' <summary>
+    ''' Works as a toggle. A group narrower than the maximized width less 100 px is widened only
+    ''' when bMax is True. Otherwise it shrinks to end 10 px before the right-hand group.
+    ''' </summary>
+    Sub Maximizar_Minimizar_GroupBox(ByVal bMax As Boolean, ByVal ControlForm As Form, ByVal ControlGroupMax As GroupBox, ByVal ControlGroupDcha As GroupBox, ByVal ControlDataGrid As DataGridView)
+
+        ControlGroupMax.BringToFront()
+
+        ' The group keeps the same margin on both sides. This width is stored as Short.
+        Dim wControlForm As Short = ControlForm.Width - (ControlGroupMax.Left * 2)
+
+        If ControlGroupMax.Width < (wControlForm - 100) Then
+            If bMax = True Then
+                ControlGroupMax.Width = ControlForm.Width - (ControlGroupMax.Left * 2)
+            End If
+        Else
+            ControlGroupMax.Width = ControlGroupDcha.Left - ControlGroupMax.Left - 10
+        End If
+        ' The grid keeps its left offset as the right margin inside the group.
+        ControlDataGrid.Width = ControlGroupMax.Width - (ControlDataGrid.Left * 2)
+
+    End Sub
+
+    ''' <summary>
+    ''' Crea la carpeta sUnidad &amp; sRuta (y las que le falten por encima) si no existe.
+    ''' </summary>
+    Sub Crear_Directorios(ByVal sUnidad As String, ByVal sRuta As String)
+
+        Dim sCarpeta As String = sUnidad & sRuta
+
+        Try
+            If Not System.IO.Directory.Exists(sCarpeta) Then System.IO.Directory.CreateDirectory(sCarpeta)
+        Catch ex As Exception
+            MsgBox("NO SE PUDO CREAR LA CARPETA " & sCarpeta & ". Err: " & ex.Message, MsgBoxStyle.Critical, "")
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Fechas por defecto de la planificacion: la semana en curso, de lunes a domingo, en
+    ''' dd-mm-yyyy. Ejemplo: el miercoles 13-03-2024 da 11-03-2024 y 17-03-2024.
+    ''' </summary>
+    Sub Obtener_Fechas_Desde_Hasta()
+
+        Dim dHoy As Date = My.Computer.Clock.LocalTime.Date
+        ' DayOfWeek cuenta el domingo como 0, que aqui es el ultimo dia de la semana.
+        Dim dLunes As Date = dHoy.AddDays(-((dHoy.DayOfWeek + 6) Mod 7))
+
+        sFechaDesde = Format(dLunes, "dd-MM-yyyy")
+        sFechaHasta = Format(dLunes.AddDays(6), "dd-MM-yyyy")
+
+    End Sub
+
+End Module

@@ -1,0 +1,98 @@
+''' <summary>
+''' frmColaboradores (J1, J3-J5): the list shows the active collaborators; ACEPTAR registers one
+''' (quotes and backslashes escaped for the literal SQL), MODIFICAR rewrites the clicked one and
+''' keeps its previous row in Historico_Cambios, ELIMINAR (answered Yes) retires it (Historico = 1)
+''' and takes it off the list. Own rows: collaborators named 'TestDor…' (99051, 99052 inserted).
+''' </summary>
+Public Class ColaboradoresTests
+    Implements IDisposable
+
+    Private frm As frmColaboradores
+
+    Public Sub New()
+        Abrir_Base()
+        Nivel_Usuario = 99
+        Borrar_Filas()
+        Ejecutar("INSERT INTO Agencia_Colaboradores (idColaborador, Nombre, Apellido1, Apellido2, Tipo, Movil, Localidad) VALUES (99051, 'TestDorUno', 'Prueba', 'Test', 1, '600000001', 'Teruel'), (99052, 'TestDorDos', 'Prueba', 'Test', 2, '600000002', 'Huesca')")
+    End Sub
+
+    <Fact>
+    Public Sub Aceptar_da_de_alta_el_colaborador()
+        Abrir_Formulario()
+        frm.txt_Nombre.Text = "TestDorAlta"
+        frm.txt_Apellido1.Text = "O'Núñez"
+        frm.cb_Tipo.SelectedIndex = 0
+        frm.txt_Movil.Text = "600000003"
+        frm.txt_Localidad.Text = "Alcañiz"
+        frm.txt_Observaciones.Text = "c:\cronicas"
+        Using c As New Contestador
+            frm.btnAceptar.PerformClick()
+            Assert.Equal({"COLABORADOR DADO DE ALTA"}, c.Textos)
+        End Using
+
+        Dim fila As DataRow = Leer("SELECT * FROM Agencia_Colaboradores WHERE Nombre = 'TestDorAlta'").Rows(0)
+        Assert.Equal("O'Núñez", fila("Apellido1"))
+        Assert.Equal("Alcañiz", fila("Localidad"))
+        Assert.Equal("c:\cronicas", fila("Observaciones"))
+        Assert.Equal(1, CInt(fila("Tipo")))
+        Assert.Equal(0, CInt(fila("Historico")))
+        Assert.StartsWith("20300101-", CStr(fila("usrAlta")))
+        Assert.True(Fila_Lista(CInt(fila("idColaborador"))) >= 0)
+    End Sub
+
+    <Fact>
+    Public Sub Modificar_graba_el_cambio_y_guarda_la_fila_anterior()
+        Abrir_Formulario()
+        Clic_Celda(frm.dgvCOL, Fila_Lista(99051))
+        Assert.Equal("Teruel", frm.txt_Localidad.Text)
+        frm.txt_Localidad.Text = "Calamocha"
+        Using c As New Contestador
+            frm.btnModificar.PerformClick()
+            Assert.Equal({"COLABORADOR MODIFICADO"}, c.Textos)
+        End Using
+
+        Assert.Equal("Calamocha", Leer("SELECT Localidad FROM Agencia_Colaboradores WHERE idColaborador = 99051").Rows(0)(0))
+        Dim historia As DataTable = Leer("SELECT Datos FROM Historico_Cambios WHERE Tabla = 'Agencia_Colaboradores' AND Clave = 'idColaborador=99051'")
+        Assert.Equal(1, historia.Rows.Count)
+        Assert.Contains("|Localidad=Teruel|", CStr(historia.Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub Eliminar_retira_el_colaborador()
+        Abrir_Formulario()
+        Clic_Celda(frm.dgvCOL, Fila_Lista(99052))
+        Using c As New Contestador With {.Respuesta = DialogResult.Yes}
+            frm.btnEliminar.PerformClick()
+            Assert.Single(c.Textos)
+        End Using
+
+        Assert.Equal(1, CInt(Leer("SELECT Historico FROM Agencia_Colaboradores WHERE idColaborador = 99052").Rows(0)(0)))
+        Assert.Equal(-1, Fila_Lista(99052))
+        Assert.True(Fila_Lista(99051) >= 0)
+    End Sub
+
+    Private Sub Abrir_Formulario()
+        frm = New frmColaboradores()
+        frm.Show()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Row of the collaborator in the list, -1 when it is not listed.</summary>
+    Private Function Fila_Lista(idColaborador As Integer) As Integer
+        For i As Integer = 0 To frm.dgvCOL.RowCount - 1
+            If frm.dgvCOL.Rows(i).Visible AndAlso CInt(frm.dgvCOL("idColaborador", i).Value) = idColaborador Then Return i
+        Next
+        Return -1
+    End Function
+
+    Private Shared Sub Borrar_Filas()
+        Ejecutar("DELETE FROM Historico_Cambios WHERE Clave IN('idColaborador=99051', 'idColaborador=99052')")
+        Ejecutar("DELETE FROM Agencia_Colaboradores WHERE idColaborador IN(99051, 99052) OR Nombre = 'TestDorAlta'")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If frm IsNot Nothing Then frm.Dispose()
+        Borrar_Filas()
+    End Sub
+
+End Class

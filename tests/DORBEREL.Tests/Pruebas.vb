@@ -1,0 +1,80 @@
+Imports System.Reflection
+
+''' <summary>
+''' What the DORBEREL tests share: the open database with a fixed user stamp, SQL on it, and
+''' Contestador, which answers the program's message boxes from a timer as a user would and keeps
+''' their texts.
+''' </summary>
+Module Pruebas
+
+    Public Sub Abrir_Base()
+        Variables_Comunes.iModoTrabajo = 2
+        Assert.True(Abrir_BBDD_MySQL_ODBC("W", Environment.Is64BitProcess))
+        sFechaHoy = "20300101" : Nid_Usuario = "0001" : Maquina = "TEST"
+    End Sub
+
+    Public Sub Ejecutar(sql As String, ParamArray valores() As Object)
+        Dim cmd As New Odbc.OdbcCommand(sql, odbcMysql)
+        For Each v As Object In valores
+            cmd.Parameters.AddWithValue("?", v)
+        Next
+        cmd.ExecuteNonQuery()
+    End Sub
+
+    Public Function Leer(sql As String, ParamArray valores() As Object) As DataTable
+        Dim dt As New DataTable
+        Dim da As New Odbc.OdbcDataAdapter(sql, odbcMysql)
+        For Each v As Object In valores
+            da.SelectCommand.Parameters.AddWithValue("?", v)
+        Next
+        da.Fill(dt)
+        Return dt
+    End Function
+
+    ''' <summary>A click on a grid cell, as the mouse gives it (raises CellClick).</summary>
+    Public Sub Clic_Celda(dgv As DataGridView, iRow As Integer)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dgv, {New DataGridViewCellEventArgs(0, iRow)})
+    End Sub
+
+    ''' <summary>
+    ''' While alive, closes every message box with the given answer and records its text; on each
+    ''' tick with no message box open it calls Paso (if given) with the open forms, so a test can
+    ''' fill in a modal form.
+    ''' </summary>
+    Public Class Contestador
+        Implements IDisposable
+
+        Public ReadOnly Textos As New List(Of String)
+        Public Respuesta As DialogResult = DialogResult.OK
+        Public Paso As Action(Of Form)
+        Private ReadOnly reloj As New Timer With {.Interval = 100}
+        Private bOcupado As Boolean
+
+        Public Sub New()
+            AddHandler reloj.Tick, AddressOf Tic
+            reloj.Start()
+        End Sub
+
+        Private Sub Tic(sender As Object, e As EventArgs)
+            For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                If frm.Visible AndAlso frm.GetType().Name = "MessageBoxForm" Then
+                    Textos.Add(CStr(frm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)))
+                    frm.DialogResult = Respuesta
+                    Exit Sub
+                End If
+            Next
+            If Paso Is Nothing OrElse bOcupado Then Exit Sub
+            bOcupado = True
+            For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                If frm.Visible Then Paso(frm)
+            Next
+            bOcupado = False
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            reloj.Stop()
+            reloj.Dispose()
+        End Sub
+    End Class
+
+End Module
