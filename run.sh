@@ -52,6 +52,7 @@ run_folder() {
     local dir="$RUN/$1"
     mkdir -p "$dir"
     cp "$ROOT/config/CFG_MYSQL_CONNECTION.Xml" "$dir/C:\\Drasara\\Config\\CFG_MYSQL_CONNECTION.Xml"
+    cp "$ROOT/mail/prueba.docx" "$dir/c:\\kk\\prueba.docx"   # attachment of DORBEREL's test mail
     if [ -d "$ROOT/templates" ]; then   # template files: templates/<file> goes to c:\Drasara\BasesDatos\<file>
         for f in "$ROOT"/templates/*; do
             [ -f "$f" ] && cp "$f" "$dir/c:\\Drasara\\BasesDatos\\$(basename "$f")"
@@ -63,6 +64,7 @@ run_folder() {
 prepare() {
     start_db
     load_schema
+    "$ROOT/mail/setup.sh"   # local SMTP server for DORBEREL's mail jobs
     if [ $# -gt 0 ]; then run_folder "$1"; else run_folder dorberel; run_folder calralix; fi
 }
 

@@ -16,7 +16,8 @@ if [ ! -f /etc/exim4/dorberel-smtp.crt ]; then
   update-ca-certificates >/dev/null 2>&1
   cert-sync --quiet /etc/ssl/certs/ca-certificates.crt >/dev/null 2>&1 || true
 fi
-cp "$here/exim4.conf" /etc/exim4/exim4.conf
 touch /var/mail/dorberel; chown mail:mail /var/mail/dorberel; chmod 660 /var/mail/dorberel
+if pgrep -x exim4 >/dev/null && cmp -s "$here/exim4.conf" /etc/exim4/exim4.conf; then exit 0; fi
+cp "$here/exim4.conf" /etc/exim4/exim4.conf
 pkill -x exim4 2>/dev/null || true; sleep 0.5
 exim4 -bd -q1m

@@ -70,7 +70,8 @@ Public Class LoginTests
         frm = New frmMenu()
         frm.Show()
         Dim limite As DateTime = DateTime.Now.AddSeconds(30)
-        Do While frm.StatusStripCAL.Items(3).Text = "" AndAlso DateTime.Now < limite
+        ' The first paint ends by writing the server ("Local") in the status bar.
+        Do While Not frm.StatusStripCAL.Items(3).Text.StartsWith("Local") AndAlso DateTime.Now < limite
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         Loop

@@ -31,9 +31,10 @@ Module Pruebas
         Return dt
     End Function
 
-    ''' <summary>A click on a grid cell, as the mouse gives it (raises CellClick).</summary>
-    Public Sub Clic_Celda(dgv As DataGridView, iRow As Integer)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dgv, {New DataGridViewCellEventArgs(0, iRow)})
+    ''' <summary>A click on a grid cell (column 0 or the named one), as the mouse gives it (raises CellClick).</summary>
+    Public Sub Clic_Celda(dgv As DataGridView, iRow As Integer, Optional sColumna As String = Nothing)
+        Dim iCol As Integer = If(sColumna Is Nothing, 0, dgv.Columns(sColumna).Index)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dgv, {New DataGridViewCellEventArgs(iCol, iRow)})
     End Sub
 
     ''' <summary>
