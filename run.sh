@@ -27,7 +27,7 @@ start_db() {
     if [ ! -d "$DATA/mysql" ]; then
         mariadb-install-db --datadir="$DATA" --user="$(id -un)" >"$RUN/db-install.log" 2>&1
     fi
-    (setsid mariadbd --datadir="$DATA" --socket="$SOCK" --port=3306 --bind-address=127.0.0.1 \
+    (setsid mariadbd --datadir="$DATA" --socket="$SOCK" --port=3306 --bind-address=127.0.0.1 --sql-mode=NO_ENGINE_SUBSTITUTION \
         --user="$(id -un)" >>"$RUN/db.log" 2>&1 </dev/null &)
     for _ in $(seq 1 60); do db_up && break; sleep 0.5; done
     db_up || { echo "MariaDB did not start; see $RUN/db.log" >&2; exit 1; }
@@ -35,6 +35,8 @@ start_db() {
 
 load_schema() {
     local mark="$RUN/schema.loaded"
+    # The programs were written for a MySQL without strict mode ('' into a number column is 0).
+    root_sql -e "SET GLOBAL sql_mode = 'NO_ENGINE_SUBSTITUTION'"
     root_sql -e "CREATE DATABASE IF NOT EXISTS rallalin_allsports; CREATE DATABASE IF NOT EXISTS optaesp_allsports;
       CREATE USER IF NOT EXISTS '$DBUSER'@'localhost' IDENTIFIED BY '$DBPASS';
       CREATE USER IF NOT EXISTS '$DBUSER'@'%' IDENTIFIED BY '$DBPASS';
