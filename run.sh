@@ -59,6 +59,8 @@ run_folder() {
         for f in "$ROOT"/templates/*; do
             [ -f "$f" ] && cp "$f" "$dir/c:\\Drasara\\BasesDatos\\$(basename "$f")"
         done
+        # the help document frmCompeticiones_AYUDA loads (<Unidad_Servidor>\drasara\Config\...)
+        cp "$ROOT/templates/TiposClasificaciones.rtf" "$dir/c:\\drasara\\Config\\TiposClasificaciones.rtf"
     fi
     return 0
 }

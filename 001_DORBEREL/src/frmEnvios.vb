@@ -271,7 +271,7 @@ Public Class frmEnvios
         For ii As Int16 = 0 To dgv.RowCount - 1
             ' Rows with an empty client name are skipped.
             If Trim(dgv.Item("nbCliente", ii).Value) <> "" Then
-                If sNom <> Trim(dgv.Item("nbCliente", ii).Value) Then cbCli.Items.Add(New addLista(Trim(dgv.Item("nbCliente", ii).Value), CInt(dgv.Item("IDCliente", ii).Value), 0))
+                If sNom <> Trim(dgv.Item("nbCliente", ii).Value) Then cbCli.Items.Add(New addLista(Trim(dgv.Item("nbCliente", ii).Value), CInt(dgv.Item("idCliente", ii).Value), 0))
                 sNom = Trim(dgv.Item("nbCliente", ii).Value)
             End If
         Next
@@ -356,7 +356,7 @@ Public Class frmEnvios
     End Sub
 
     Public Sub Sacar_Datos_Cliente_Confirmar(ByVal dgv As DataGridView)
-        txt_Asunto.Text = Trim(dgv.Item("nbLoc", iRowPla).Value) & " - " & Trim(dgv.Item("nbvis", iRowPla).Value)
+        txt_Asunto.Text = Trim(dgv.Item("nbLoc", iRowPla).Value) & " - " & Trim(dgv.Item("nbVis", iRowPla).Value)
 
         Select Case Trim(dgv.Item("TP", iRowPla).Value)
             Case "F" '--- Fotos, adjuntar las fotografías

@@ -88,7 +88,7 @@ Public Class frmEspeciales
         txt_idVis.Text = dgvCal.Item("idVis", e.RowIndex).Value
         txt_idCal.Text = dgvCal.Item("idCal", e.RowIndex).Value
         txt_Jornada.Text = dgvCal.Item("Jornada", e.RowIndex).Value
-        txt_codFase.Text = dgvCal.Item("CodFase", e.RowIndex).Value
+        txt_codFase.Text = dgvCal.Item("codFase", e.RowIndex).Value
         txt_Loc.Text = dgvCal.Item("Localidad", e.RowIndex).Value
 
         Dim I As Short

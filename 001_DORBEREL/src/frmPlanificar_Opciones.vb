@@ -221,7 +221,7 @@ Public Class frmPlanificar_Opciones
         ' Matches on idCompe, idCliente, idCal and idTipoProducto only, so every exclusion row
         ' sharing those four values is deleted, whatever its idLoc or idVis.
         sql += " WHERE idCompe = ?"
-        valores.Add(Trim(frmPlan_MDI.dgvPla.Item("idcompe", iRowPla).Value))
+        valores.Add(Trim(frmPlan_MDI.dgvPla.Item("idCompe", iRowPla).Value))
         sql += "   AND idCliente = ?"
         valores.Add(Trim(frmPlan_MDI.dgvPla.Item("idCliente", iRowPla).Value))
         sql += "   AND idCal = ?"

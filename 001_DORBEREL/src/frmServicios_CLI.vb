@@ -457,7 +457,7 @@ Public Class frmServicios_CLI
         'sacamos el nuevo ID DE Cliente
         Select Case sMovimiento
             Case "A"
-                iCLiente = Sacar_Maximo_id_Tabla("Clientes", "idCliente", "")
+                iCLiente = Sacar_Maximo_id_Tabla("Agencia_Clientes", "idCliente", "")
                 txt_idCliente.Text = Trim(iCLiente)
             Case "M"
                 ' The box text is converted implicitly to Integer here.

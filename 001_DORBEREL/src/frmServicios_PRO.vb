@@ -57,7 +57,7 @@ Public Class frmServicios_PRO
         iRow = e.RowIndex
         iRowItem = iRow
         If iRow = -1 Then Exit Sub
-        txt_siglasProducto.Text = Trim(CStr(dgvMnto.Item("SiglasProducto", iRowItem).Value))
+        txt_siglasProducto.Text = Trim(CStr(dgvMnto.Item("siglasProducto", iRowItem).Value))
         txt_idProducto.Text = Trim(CStr(dgvMnto.Item("idProducto", iRowItem).Value))
         txt_nbProducto.Text = Trim(CStr(dgvMnto.Item("nbProducto", iRowItem).Value))
         txt_ncProducto.Text = Trim(CStr(dgvMnto.Item("ncProducto", iRowItem).Value))

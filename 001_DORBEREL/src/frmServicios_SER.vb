@@ -604,9 +604,7 @@ Public Class frmServicios_SER
     Private Sub btnComTodos_Click(sender As Object, e As EventArgs) Handles btnComTodos.Click
         Dim K As Short
         For K = 0 To dgvCom.RowCount - 1
-            ' DataGridView column lookup by name is case-insensitive, so "chkcom" finds the chkCom
-            ' column.
-            dgvCom.Item("chkcom", K).Value = True
+            dgvCom.Item("chkCom", K).Value = True
         Next
         iNroCheckCom = dgvCom.RowCount      ' TODOS MARCADOS
         txtChkCom.Text = Trim(iNroCheckCom)
@@ -625,8 +623,7 @@ Public Class frmServicios_SER
     Sub Desmarcar_Competiciones()
         Dim K As Short
         For K = 0 To dgvCom.RowCount - 1    ' DESMARCAR TODAS
-            ' Column 0 is taken to be the check column, as in the other reset loops on this form.
-            dgvCom.Item(0, K).Value = False
+            dgvCom.Item("chkCom", K).Value = False
         Next
         iNroCheckCom = 0    ' NO hay ninguna competición marcada
         txtChkCom.Text = Trim(iNroCheckCom)
@@ -646,7 +643,7 @@ Public Class frmServicios_SER
         ' DESMARCAR TODAS la lista de CLIENTES
         dgvCLI.ClearSelection()
         For K = 0 To dgvCLI.RowCount - 1
-            dgvCLI.Item(0, K).Value = False
+            dgvCLI.Item("chkCli", K).Value = False
         Next
         iNroCheckCli = 0    ' NO hay ningún cliente marcado
         txtChkCli.Text = Trim(iNroCheckCli)
@@ -654,7 +651,7 @@ Public Class frmServicios_SER
         ' DESMARCAR TODAS los PRODUCTOS
         dgvPro.ClearSelection()
         For K = 0 To dgvPro.RowCount - 1
-            dgvPro.Item(0, K).Value = False
+            dgvPro.Item("chkPro", K).Value = False
         Next
         iNroCheckPro = 0    ' NO hay ningún producto marcado
         txtChkPro.Text = Trim(iNroCheckPro)

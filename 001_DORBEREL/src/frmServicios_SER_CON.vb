@@ -33,27 +33,27 @@ Public Class frmServicios_SER_CON
         sin_Producto = ""
         Cursor = Cursors.WaitCursor
 
-        ' Only rows ticked in the first column count. An empty selection adds no IN clause, so
+        ' Only rows ticked in the check column count. An empty selection adds no IN clause, so
         ' that filter is skipped rather than matching nothing.
         For reg = 0 To frmServi_SERVI.dgvCom.RowCount - 1
-            If frmServi_SERVI.dgvCom(0, reg).Value = True Then
+            If frmServi_SERVI.dgvCom("chkCom", reg).Value = True Then
                 If sin_Comple <> "" Then sin_Comple += ","
                 sin_Comple += Trim(frmServi_SERVI.dgvCom("idCompe", reg).Value)
             End If
         Next reg
         For reg = 0 To frmServi_SERVI.dgvCLI.RowCount - 1
-            If frmServi_SERVI.dgvCLI(0, reg).Value = True Then
+            If frmServi_SERVI.dgvCLI("chkCli", reg).Value = True Then
                 If sin_Clientes <> "" Then sin_Clientes += ","
-                sin_Clientes += Trim(frmServi_SERVI.dgvCLI(2, reg).Value)
+                sin_Clientes += Trim(frmServi_SERVI.dgvCLI("idCliente", reg).Value)
             End If
         Next reg
         For reg = 0 To frmServi_SERVI.dgvPro.RowCount - 1
-            If frmServi_SERVI.dgvPro(0, reg).Value = True Then
+            If frmServi_SERVI.dgvPro("chkPro", reg).Value = True Then
                 If sin_Producto <> "" Then sin_Producto += ","
                 ' Product codes are text, so each is quoted with inner quotes doubled. For
                 ' example, AB and C'D become 'AB','C''D'. Competition and client ids go in
                 ' unquoted.
-                sin_Producto += "'" & Replace(Trim(frmServi_SERVI.dgvPro(1, reg).Value), "'", "''") & "'"
+                sin_Producto += "'" & Replace(Trim(frmServi_SERVI.dgvPro("siglasProducto", reg).Value), "'", "''") & "'"
             End If
         Next reg
 

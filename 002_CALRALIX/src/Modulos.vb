@@ -1308,6 +1308,7 @@ Module Modulos
             ' Hasta for COMPETICIONES is fixed at 59999.
             sqltmp = sqltmp & ",Hasta= " & 59999
             sqltmp = sqltmp & " WHERE Tabla = 'COMPETICIONES'"
+            sqltmp = sqltmp & "   AND idDeporte = " & Trim(odbcData.Rows(i).Item("idDeporte"))
             Try
                 Dim odbcCommand As New Odbc.OdbcCommand(sqltmp, odbcMysql)
                 odbcCommand.ExecuteNonQuery()

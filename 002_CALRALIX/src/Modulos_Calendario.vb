@@ -245,7 +245,7 @@ Module Modulos_Calendario
                 bSigo = True
                 iSecuencia = 0
                 Do While bSigo
-                    sSql = "INSERT INTO Calendario ("
+                    sSql = "INSERT INTO " & tabla_calendario & " ("
                     sSql = sSql & "idCompe"
                     sSql = sSql & ",idCal"
                     sSql = sSql & ",CodFase"
@@ -280,8 +280,9 @@ Module Modulos_Calendario
                         sSql = sSql & "," & Trim(CStr(((0 - (iSecuencia * 10000)) - (wRow("CodFase") * 1000)) - ((k * 2) - 1)))
                         sSql = sSql & "," & Trim(CStr(((0 - (iSecuencia * 10000)) - (wRow("CodFase") * 1000)) - (k * 2)))
                     End If
-                    ' sGrupoNom is replaced here after the team names are built. The Grupo column
-                    ' and the next group's team names therefore use GrupoInicio + iSecuencia + 1.
+                    sSql = sSql & ",'" & sGrupoNom & "'"
+                    ' sGrupoNom is replaced here after the team names and the Grupo column are
+                    ' built, so the next group's team names use GrupoInicio + iSecuencia + 1.
                     If wRow("NGrupos") <> 0 Then
                         Select Case wRow("TGrupos")
                             Case 1 : sGrupoNom = varibles_Publices.T_LETRAS(wRow("GrupoInicio") + iSecuencia + 1)
@@ -289,7 +290,6 @@ Module Modulos_Calendario
                             Case Else : sGrupoNom = varibles_Publices.T_LETRAS(wRow("GrupoInicio") + iSecuencia + 1)
                         End Select
                     End If
-                    sSql = sSql & ",'" & sGrupoNom & "'"
                     sSql = sSql & ",0"          '-- PuestoFinal
                     If wRow("TFases") = 3 Then      ' 3 Fase regular
                         sSql = sSql & ",Orden"

@@ -105,7 +105,7 @@ Public Class frmCompeticiones_UTIL
                 Case 10
                     ' A row is skipped when both the underlying FechaInicio and FechaFin values
                     ' are blank. Otherwise every edited date cell must be filled and valid.
-                    If Trim(dgvCompe.Item("fechaInicio", iRow).Value) = "" And Trim(dgvCompe.Item("fechaFin", iRow).Value) = "" Then
+                    If Trim(dgvCompe.Item("FechaInicio", iRow).Value) = "" And Trim(dgvCompe.Item("FechaFin", iRow).Value) = "" Then
                         Continue For
                     End If
                     For iCol As Int16 = 3 To UBound(varibles_Publices.T_COLUMNAS)

@@ -13,6 +13,7 @@ Public Class frmTelevisiones_SERV
         If dgvTV.RowCount > 0 Then dgvTV.Item(0, 0).Selected = False
 
         Call Sacar_Servicios_Combo(cbSer)
+        Call Sacar_Servicios_DataGrid_Cabeceras(dgvSer)
 
         ' Users not at level 99 lose the horizontal scroll bar; the DataGridView default shows
         ' both.
@@ -293,7 +294,7 @@ Public Class frmTelevisiones_SERV
                     ' Only rows whose idsTelevisiones contains idTV get the service.
                     If encontrado = True Then
 
-                        If IsDBNull(dtsTmp.Rows(i).Item("Servicios")) = True Then
+                        If IsDBNull(dtsTmp.Rows(i).Item("Servicios")) = True OrElse Trim(dtsTmp.Rows(i).Item("Servicios")) = "" Then
                             sql = "UPDATE Televisiones SET Servicios=?"
                             sql = sql & " WHERE idTV = " & Trim(dtsTmp.Rows(i).Item("idTV"))
                             Try

@@ -38,9 +38,10 @@ Module Pruebas
     End Sub
 
     ''' <summary>
-    ''' While alive, closes every message box with the given answer and records its text; on each
-    ''' tick with no message box open it calls Paso (if given) with the open forms, so a test can
-    ''' fill in a modal form.
+    ''' While alive, closes every message box with the given answer and records its text; a second
+    ''' timer calls Paso (if given) with each open form, so a test can fill in a modal form. (Two
+    ''' timers: Mono does not fire a timer while its own Tick is still running, and a click made in
+    ''' Paso may open a message box.)
     ''' </summary>
     Public Class Contestador
         Implements IDisposable
@@ -49,32 +50,34 @@ Module Pruebas
         Public Respuesta As DialogResult = DialogResult.OK
         Public Paso As Action(Of Form)
         Private ReadOnly reloj As New Timer With {.Interval = 100}
-        Private bOcupado As Boolean
+        Private ReadOnly relojPaso As New Timer With {.Interval = 150}
 
         Public Sub New()
-            AddHandler reloj.Tick, AddressOf Tic
+            AddHandler reloj.Tick, AddressOf Cerrar_Mensajes
+            AddHandler relojPaso.Tick, AddressOf Dar_Paso
             reloj.Start()
+            relojPaso.Start()
         End Sub
 
-        Private Sub Tic(sender As Object, e As EventArgs)
+        Private Sub Cerrar_Mensajes(sender As Object, e As EventArgs)
             For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
                 If frm.Visible AndAlso frm.GetType().Name = "MessageBoxForm" Then
                     Textos.Add(CStr(frm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)))
                     frm.DialogResult = Respuesta
-                    Exit Sub
                 End If
             Next
-            If Paso Is Nothing OrElse bOcupado Then Exit Sub
-            bOcupado = True
+        End Sub
+
+        Private Sub Dar_Paso(sender As Object, e As EventArgs)
+            If Paso Is Nothing Then Exit Sub
             For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                If frm.Visible Then Paso(frm)
+                If frm.Visible AndAlso frm.GetType().Name <> "MessageBoxForm" Then Paso(frm)
             Next
-            bOcupado = False
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            reloj.Stop()
-            reloj.Dispose()
+            reloj.Stop() : relojPaso.Stop()
+            reloj.Dispose() : relojPaso.Dispose()
         End Sub
     End Class
 

@@ -83,6 +83,7 @@ Public Class ServiciosTests
             c.Paso = Sub(frm)
                          Dim con = TryCast(frm, frmServicios_SER_CON)
                          If con Is Nothing Then Exit Sub
+                         If bActivate Then con.Activate() : Exit Sub   ' what a window manager does for a new window
                          For i As Integer = 0 To con.dgvSer.RowCount - 1
                              listados.Add(CInt(con.dgvSer("idServicio", i).Value))
                          Next
@@ -107,7 +108,7 @@ Public Class ServiciosTests
             f.txt_HoraCierre.Text = "23:00"
             f.btnAceptar.PerformClick()
             Clic_Celda(f.dgvCLI, Fila(f.dgvCLI, "idCliente", 99061))
-            Assert.Equal("TZ", f.dgvSER("siglasProducto", 0).Value)
+            Assert.Equal("TZ", f.dgvSER(3, 0).Value)
             f.txt_Localidad.Text = "Soria"
             f.dgvSER.Item(1, 0).Value = "12.5"
             f.btnModificar.PerformClick()
@@ -172,6 +173,7 @@ Public Class ServiciosTests
         Abrir("menuFrmPRODUCT")
         Dim f As frmServicios_PRO = frmServi_PRO
         Clic_Celda(f.dgvMnto, Fila(f.dgvMnto, "idProducto", 99061))
+        Unidad_Servidor = "c:"
         Dim sFichero As String = "c:\drasara\doc\TZ_ " & Format(Now, "yyyyMMdd") & ".txt"
         Using c As New Contestador
             f.TxtFec1.Text = "20300201" : f.TxtFec2.Text = "20300101"
