@@ -391,6 +391,8 @@ ALTER TABLE Televisiones ADD COLUMN IF NOT EXISTS usrAlta VARCHAR(50) NOT NULL D
 -- Servicios has no idDeporte (only the uncalled Comprobar_Existe_Servicio writes it): with it, the
 -- unqualified idDeporte of Cargar_Servicios_Competiciones_Combo (Competiciones COM, Servicios SER) is ambiguous.
 ALTER TABLE Servicios DROP COLUMN IF EXISTS idDeporte;
+-- frmEstadios_COMPE's search filters the stadium pool on its remarks.
+ALTER TABLE Estadios ADD COLUMN IF NOT EXISTS Observaciones TEXT NOT NULL DEFAULT '';
 
 -- ---------------------------------------------------------------- seed rows (the plainest the start and jobs need)
 -- Sports (idTipo 4); idConcepto is the sport id used everywhere (Array_Deportes index, 0..999).

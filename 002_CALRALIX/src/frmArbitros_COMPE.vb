@@ -68,9 +68,9 @@ Public Class frmArbitros_COMPE
 
         If Trim(txt_Observaciones.Text) <> "" Then
             If InStr(txt_Observaciones.Text, "%") > 0 Then
-                SWHERE = SWHERE & " AND Observacones LIKE """ & Escapar_Valor_SQL(txt_Observaciones.Text) & """"
+                SWHERE = SWHERE & " AND Observaciones LIKE """ & Escapar_Valor_SQL(txt_Observaciones.Text) & """"
             Else
-                SWHERE = SWHERE & " AND Observacones = """ & Escapar_Valor_SQL(txt_Observaciones.Text) & """"
+                SWHERE = SWHERE & " AND Observaciones = """ & Escapar_Valor_SQL(txt_Observaciones.Text) & """"
             End If
         End If
 

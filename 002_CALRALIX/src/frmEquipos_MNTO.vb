@@ -1072,14 +1072,13 @@ Public Class frmEquipos_MNTO
     End Sub
 
     ''' <summary>
-    ''' iRowItem is shared with dgvEqu. After a click here it holds a dgvEnt row index, which
-    ''' btnModificar_Click (through Mover_Datos_Equipos_al_Grid) and btnEliminar_Click would then
-    ''' apply to dgvEqu. Clicks are ignored until the team has an id, so the trainer dialog always
+    ''' The clicked row goes to iRowENT, the row frmEquipos_ENTRE opens on (iRowItem stays the
+    ''' dgvEqu row). Clicks are ignored until the team has an id, so the trainer dialog always
     ''' has a saved team to work on.
     ''' </summary>
     Private Sub dgvEnt_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvEnt.CellClick
-        iRowItem = e.RowIndex
-        If iRowItem = -1 Then
+        iRowENT = e.RowIndex
+        If iRowENT = -1 Then
             Exit Sub
         End If
         '"-------------------

@@ -40,9 +40,9 @@ Public Class frmEstadios_COMPE
         If Trim(txt_Observaciones.Text) <> "" Then
             ' A "%" anywhere switches the filter from equality to LIKE.
             If InStr(txt_Observaciones.Text, "%") > 0 Then
-                Ssql = Ssql & " AND Observacones LIKE " & Chr(34) & Texto_SQL(txt_Observaciones.Text, Chr(34)) & Chr(34)
+                Ssql = Ssql & " AND Observaciones LIKE " & Chr(34) & Texto_SQL(txt_Observaciones.Text, Chr(34)) & Chr(34)
             Else
-                Ssql = Ssql & " AND Observacones = " & Chr(34) & Texto_SQL(txt_Observaciones.Text, Chr(34)) & Chr(34)
+                Ssql = Ssql & " AND Observaciones = " & Chr(34) & Texto_SQL(txt_Observaciones.Text, Chr(34)) & Chr(34)
             End If
         End If
 

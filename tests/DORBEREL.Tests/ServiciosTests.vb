@@ -83,7 +83,8 @@ Public Class ServiciosTests
             c.Paso = Sub(frm)
                          Dim con = TryCast(frm, frmServicios_SER_CON)
                          If con Is Nothing Then Exit Sub
-                         If bActivate Then con.Activate() : Exit Sub   ' what a window manager does for a new window
+                         ' The window manager activates a new window; Xvfb has none, so the event is raised here.
+                         If bActivate Then GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(con, {EventArgs.Empty})
                          For i As Integer = 0 To con.dgvSer.RowCount - 1
                              listados.Add(CInt(con.dgvSer("idServicio", i).Value))
                          Next
