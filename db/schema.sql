@@ -124,7 +124,7 @@ CREATE TABLE IF NOT EXISTS Calendario (
   FechaUTC VARCHAR(20) NOT NULL DEFAULT '', idEstadio INT NOT NULL DEFAULT 0, PuestoFinal INT NOT NULL DEFAULT 0,
   idCalOpta INT NOT NULL DEFAULT -1, idCalDavis INT NOT NULL DEFAULT 0, idTV INT NOT NULL DEFAULT 0,
   GSDirecto INT NOT NULL DEFAULT 0, Enviado INT NOT NULL DEFAULT 0, NombrePartido VARCHAR(200) NOT NULL DEFAULT '',
-  FechaNBA CHAR(8) NOT NULL DEFAULT '', idDeporte INT NOT NULL DEFAULT 0, PRIMARY KEY (idCompe, idCal));
+  FechaNBA CHAR(8) NOT NULL DEFAULT '', PRIMARY KEY (idCompe, idCal));
 
 CREATE TABLE IF NOT EXISTS CalendarioDavis LIKE Calendario;
 
@@ -391,6 +391,8 @@ ALTER TABLE Televisiones ADD COLUMN IF NOT EXISTS usrAlta VARCHAR(50) NOT NULL D
 -- Servicios has no idDeporte (only the uncalled Comprobar_Existe_Servicio writes it): with it, the
 -- unqualified idDeporte of Cargar_Servicios_Competiciones_Combo (Competiciones COM, Servicios SER) is ambiguous.
 ALTER TABLE Servicios DROP COLUMN IF EXISTS idDeporte;
+-- Calendario has no idDeporte either: frmExcluir's Sacar_Excluidos (Calendario CAL, Competiciones COM) reads it unqualified.
+ALTER TABLE Calendario DROP COLUMN IF EXISTS idDeporte;
 -- frmEstadios_COMPE's search filters the stadium pool on its remarks.
 ALTER TABLE Estadios ADD COLUMN IF NOT EXISTS Observaciones TEXT NOT NULL DEFAULT '';
 

@@ -229,16 +229,16 @@ Module Modulos_Funciones_MIRARIX
 
     ''' <summary>
     ''' Checks a date typed as "DMA" (dd-mm-yyyy, length 10) or "MA" (mm-yyyy, length 7) with the
-    ''' given separator. An empty date passes unless bObligatoria. With bMensaje a wrong date is
-    ''' reported naming the field.
+    ''' given separator. With bAño a year alone (yyyy) is taken too, as the birth dates are saved.
+    ''' An empty date is wrong. With bMensaje a wrong date is reported naming the field.
     ''' </summary>
-    Public Function Fecha_Correcta(ByVal bObligatoria As Boolean, ByVal sCampo As String, ByVal sFecha As String, ByVal sFormato As String, ByVal iLongitud As Integer, ByVal sSeparador As String, ByVal bMensaje As Boolean) As Boolean
+    Public Function Fecha_Correcta(ByVal bAño As Boolean, ByVal sCampo As String, ByVal sFecha As String, ByVal sFormato As String, ByVal iLongitud As Integer, ByVal sSeparador As String, ByVal bMensaje As Boolean) As Boolean
         Dim aPartes() As String
         Dim bCorrecta As Boolean
 
         sFecha = Trim(sFecha & "")
-        If sFecha = "" Then
-            bCorrecta = Not bObligatoria
+        If bAño And Len(sFecha) = 4 And IsNumeric(sFecha) Then
+            bCorrecta = CInt(sFecha) >= 1
         ElseIf Len(sFecha) <> iLongitud Then
             bCorrecta = False
         Else

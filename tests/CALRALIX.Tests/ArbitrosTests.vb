@@ -5,8 +5,9 @@
 Public Class ArbitrosTests
 
     Private Shared Function Abrir_Arbitros(ParamArray filas() As String) As frmArbitros
-        EquiposTests.Crear_Filas(False)
+        JugadoresTests.Conectar()
         Borrar_Arbitros()
+        EquiposTests.Crear_Filas(False)
         For Each s As String In filas
             JugadoresTests.Ejecutar(s)
         Next

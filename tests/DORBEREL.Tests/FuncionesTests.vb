@@ -34,10 +34,11 @@ Public Class FuncionesTests
     <InlineData("29-02-2024", "DMA", 10, True, True)>
     <InlineData("29-02-2023", "DMA", 10, True, False)>
     <InlineData("13-2024", "MA", 7, True, False)>
-    <InlineData("", "DMA", 10, False, True)>
-    <InlineData("", "DMA", 10, True, False)>
-    Public Sub Fecha_Correcta_comprueba_la_fecha(sFecha As String, sFormato As String, iLongitud As Integer, bObligatoria As Boolean, bEsperado As Boolean)
-        Assert.Equal(bEsperado, Fecha_Correcta(bObligatoria, "FECHA", sFecha, sFormato, iLongitud, "-", False))
+    <InlineData("", "DMA", 10, False, False)>
+    <InlineData("1960", "DMA", 10, True, True)>
+    <InlineData("1960", "DMA", 10, False, False)>
+    Public Sub Fecha_Correcta_comprueba_la_fecha(sFecha As String, sFormato As String, iLongitud As Integer, bAño As Boolean, bEsperado As Boolean)
+        Assert.Equal(bEsperado, Fecha_Correcta(bAño, "FECHA", sFecha, sFormato, iLongitud, "-", False))
     End Sub
 
     <Fact>
