@@ -10,6 +10,7 @@ Public Class FrmUsuarios
         idUserSel = -1
 
         CargarTiposDoc(cbTipo)
+        ListarDocumentadores(LstUser)
     End Sub
 
     Private Sub BtnCancelar_Click(sender As Object, e As EventArgs) Handles BtnCancelar.Click
@@ -34,6 +35,7 @@ Public Class FrmUsuarios
     Private Sub LstUser_SelectedIndexChanged(sender As Object, e As EventArgs) Handles LstUser.SelectedIndexChanged
         If LstUser.SelectedIndex > -1 Then
             idUserSel = LstUser.SelectedItem.indice
+            ListarDatosDocu(idUserSel)
             BtnAnadir.Text = "Modificar"
         End If
     End Sub

@@ -592,7 +592,7 @@ Public Class frmPlanificar_Confirmar
 
     End Sub
 
-    Private Sub cbMaquinas_Click(sender As Object, e As EventArgs) Handles cbMaquinas.Click
+    Private Sub cbMaquinas_Click(sender As Object, e As EventArgs) Handles cbMaquinas.Click, cbMaquinas.SelectedIndexChanged
         If cbMaquinas.SelectedIndex < 0 Then Exit Sub
         ' Changing the unit changes the folder read by the next scan.
         Unidad_Cronicas = CStr(cbMaquinas.SelectedItem.indice2)

@@ -169,8 +169,8 @@ Public Class ServiciosTests
 
     <Fact>
     Public Sub Listar_exporta_los_servicios_del_producto_y_valida_fechas()
-        Ejecutar("INSERT INTO Agencia_Colaboradores (idColaborador, Nombre, Apellido1, Apellido2) VALUES (99061, 'TestDorNombre', 'Ape1', 'Ape2')")
-        Ejecutar("INSERT INTO Agencia_Planificacion (idCompe, idColaborador, SiglasProducto, Fecha) VALUES (99061, 99061, 'TZ', '20300105'), (99061, 99061, 'TZ', '20300301')")
+        Ejecutar("INSERT INTO Agencia_Colaboradores (idColaborador, Nombre, Apellido1, Apellido2) VALUES (99064, 'TestDorNombre', 'Ape1', 'Ape2')")
+        Ejecutar("INSERT INTO Agencia_Planificacion (idCompe, idColaborador, SiglasProducto, Fecha) VALUES (99061, 99064, 'TZ', '20300105'), (99061, 99064, 'TZ', '20300301')")
         Abrir("menuFrmPRODUCT")
         Dim f As frmServicios_PRO = frmServi_PRO
         Clic_Celda(f.dgvMnto, Fila(f.dgvMnto, "idProducto", 99061))
@@ -207,7 +207,7 @@ Public Class ServiciosTests
     Private Shared Sub Borrar_Filas()
         Ejecutar("DELETE FROM Agencia_Servicios WHERE idServicio BETWEEN 99061 AND 99063 OR idCompe IN(99061, 99062)")
         Ejecutar("DELETE FROM Agencia_Planificacion WHERE idCompe = 99061")
-        Ejecutar("DELETE FROM Agencia_Colaboradores WHERE idColaborador = 99061")
+        Ejecutar("DELETE FROM Agencia_Colaboradores WHERE idColaborador = 99064")
         Ejecutar("DELETE FROM Agencia_Clientes WHERE idCliente IN(99061, 99062) OR nbCliente LIKE 'TestDor%'")
         Ejecutar("DELETE FROM Agencia_Productos WHERE idProducto = 99061 OR siglasProducto = 'TY'")
         Ejecutar("DELETE FROM EquiposTemporadas WHERE idCompe = 99061")
