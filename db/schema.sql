@@ -395,6 +395,8 @@ ALTER TABLE Servicios DROP COLUMN IF EXISTS idDeporte;
 ALTER TABLE Calendario DROP COLUMN IF EXISTS idDeporte;
 -- frmEstadios_COMPE's search filters the stadium pool on its remarks.
 ALTER TABLE Estadios ADD COLUMN IF NOT EXISTS Observaciones TEXT NOT NULL DEFAULT '';
+-- frmServicios_CLI reads and writes the clients' error-mail and BCC flags as numbers (0/1).
+ALTER TABLE Clientes MODIFY COLUMN emailError INT NOT NULL DEFAULT 0, MODIFY COLUMN Envio_mail_BCC INT NOT NULL DEFAULT 0;
 
 -- ---------------------------------------------------------------- seed rows (the plainest the start and jobs need)
 -- Sports (idTipo 4); idConcepto is the sport id used everywhere (Array_Deportes index, 0..999).

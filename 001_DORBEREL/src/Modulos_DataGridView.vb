@@ -162,4 +162,19 @@ Module Modulos_DataGridView
         e.Handled = True
     End Sub
 
+    ''' <summary>
+    ''' Muestra u oculta la fila iRow. Mono no deja ocultar la fila de la posicion del CurrencyManager
+    ''' (aunque CurrentCell sea Nothing): la posicion pasa antes a otra fila visible.
+    ''' </summary>
+    Public Sub Mostrar_Fila(ByVal dgv As DataGridView, ByVal iRow As Integer, ByVal bVisible As Boolean)
+        Dim cm As CurrencyManager = dgv.BindingContext(dgv.DataSource)
+        If Not bVisible AndAlso cm.Position = iRow Then
+            For j As Integer = 0 To dgv.RowCount - 1
+                If j <> iRow AndAlso dgv.Rows(j).Visible Then cm.Position = j : Exit For
+            Next
+            If cm.Position = iRow Then Exit Sub
+        End If
+        dgv.Rows(iRow).Visible = bVisible
+    End Sub
+
 End Module

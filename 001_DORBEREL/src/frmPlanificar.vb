@@ -666,7 +666,7 @@ Public Class frmPlanificar
                     End If
                 Case 100 ' SIN EXCLUIDOS
             End Select
-            dgvPla.Rows(i).Visible = bDibujar
+            Mostrar_Fila(dgvPla, i, bDibujar)
         Next
 
     End Sub

@@ -108,7 +108,7 @@ Public Class frmPlanificar_Confirmar
                         bVisible = False
                     End If
             End Select
-            dgvPla.Rows(x).Visible = bVisible
+            Mostrar_Fila(dgvPla, x, bVisible)
         Next
     End Sub
 

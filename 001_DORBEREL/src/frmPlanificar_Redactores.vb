@@ -123,7 +123,7 @@ Public Class frmPlanificar_Redactores
                         bVisible = False
                     End If
             End Select
-            dgvPla.Rows(iRow).Visible = bVisible
+            Mostrar_Fila(dgvPla, iRow, bVisible)
         Next
     End Sub
 

@@ -89,9 +89,7 @@ Public Class frmAlias_COMPE
 
     Public Sub Seleccionar_Competiciones(bCheck As Boolean)
         For i As Int16 = 0 To dgvCom.RowCount - 1
-            ' Column lookup by name ignores case, so "chkcom" finds the column created as
-            ' "chkCom".
-            dgvCom.Item("chkcom", i).Value = bCheck
+            dgvCom.Item("chkCom", i).Value = bCheck
         Next
     End Sub
 

@@ -227,6 +227,7 @@ Public Class frmServicios
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         frmServi_UTIL_SER = New frmServicios_UTIL_SER
+        iProcedenciaSER = 0 ' its own mode, not the delete mode (8) a previous opening may have left
         frmServi_UTIL_SER.ShowDialog()
         frmServi_UTIL_SER = Nothing
 

@@ -995,36 +995,36 @@ Public Class frmServicios_CLI
             sSql = sSql & " AND Observaciones = " & "'" & FormatMysqlText(txt_Observaciones.Text) & "'"
         End If
         If Trim(txt_Envio_ftp_Cuenta.Text) <> "" Then
-            sSql = sSql & " AND Envio = " & "'" & FormatMysqlText(txt_Envio_ftp_Cuenta.Text) & "'"
+            sSql = sSql & " AND Envio_ftp_Cuenta = " & "'" & FormatMysqlText(txt_Envio_ftp_Cuenta.Text) & "'"
         End If
         If Trim(txt_Envio_ftp_Puerto.Text) <> "" Then
-            sSql = sSql & " AND Envio = " & "'" & FormatMysqlText(txt_Envio_ftp_Puerto.Text) & "'"
+            sSql = sSql & " AND Envio_ftp_Puerto = " & "'" & FormatMysqlText(txt_Envio_ftp_Puerto.Text) & "'"
         End If
         If Trim(txt_Envio_ftp_Directorio.Text) <> "" Then
-            sSql = sSql & " AND Envio = " & "'" & FormatMysqlText(txt_Envio_ftp_Directorio.Text) & "'"
+            sSql = sSql & " AND Envio_ftp_Directorio = " & "'" & FormatMysqlText(txt_Envio_ftp_Directorio.Text) & "'"
         End If
         If Trim(txt_Envio_ftp_Password.Text) <> "" Then
-            sSql = sSql & " AND Envio = " & "'" & FormatMysqlText(txt_Envio_ftp_Password.Text) & "'"
+            sSql = sSql & " AND Envio_ftp_Password = " & "'" & FormatMysqlText(txt_Envio_ftp_Password.Text) & "'"
         End If
         If Trim(txt_Envio_ftp_Usuario.Text) <> "" Then
-            sSql = sSql & " AND Envio = " & "'" & FormatMysqlText(txt_Envio_ftp_Usuario.Text) & "'"
+            sSql = sSql & " AND Envio_ftp_Usuario = " & "'" & FormatMysqlText(txt_Envio_ftp_Usuario.Text) & "'"
         End If
         If Trim(txt_Envio_ftp_Host.Text) <> "" Then
-            sSql = sSql & " AND Envio = " & "'" & FormatMysqlText(txt_Envio_ftp_Host.Text) & "'"
+            sSql = sSql & " AND Envio_ftp_Host = " & "'" & FormatMysqlText(txt_Envio_ftp_Host.Text) & "'"
         End If
 
         If Trim(txt_Envio_http_Password.Text) <> "" Then
-            sSql = sSql & " AND Envio = " & "'" & FormatMysqlText(txt_Envio_http_Password.Text) & "'"
+            sSql = sSql & " AND Envio_http_Password = " & "'" & FormatMysqlText(txt_Envio_http_Password.Text) & "'"
         End If
         If Trim(txt_Envio_http_Usuario.Text) <> "" Then
-            sSql = sSql & " AND Envio = " & "'" & FormatMysqlText(txt_Envio_http_Usuario.Text) & "'"
+            sSql = sSql & " AND Envio_http_Usuario = " & "'" & FormatMysqlText(txt_Envio_http_Usuario.Text) & "'"
         End If
         If Trim(txt_Envio_http_url.Text) <> "" Then
-            sSql = sSql & " AND Envio = " & "'" & FormatMysqlText(txt_Envio_http_url.Text) & "'"
+            sSql = sSql & " AND Envio_http_url = " & "'" & FormatMysqlText(txt_Envio_http_url.Text) & "'"
         End If
 
         If Trim(txt_Envio_mail_Direccion.Text) <> "" Then
-            sSql = sSql & " AND Envio = " & "'" & FormatMysqlText(txt_Envio_mail_Direccion.Text) & "'"
+            sSql = sSql & " AND Envio_mail_Direccion = " & "'" & FormatMysqlText(txt_Envio_mail_Direccion.Text) & "'"
         End If
 
         If Trim(txt_emailErrorAdd.Text) <> "" Then
@@ -1032,33 +1032,33 @@ Public Class frmServicios_CLI
         End If
 
         If Trim(txt_Contacto3_Telefono.Text) <> "" Then
-            sSql = sSql & " AND Contacto3 = " & "'" & FormatMysqlText(txt_Contacto3_Telefono.Text) & "'"
+            sSql = sSql & " AND Contacto3_Telefono = " & "'" & FormatMysqlText(txt_Contacto3_Telefono.Text) & "'"
         End If
         If Trim(txt_Contacto3_email.Text) <> "" Then
-            sSql = sSql & " AND Contacto3 = " & "'" & FormatMysqlText(txt_Contacto3_email.Text) & "'"
+            sSql = sSql & " AND Contacto3_email = " & "'" & FormatMysqlText(txt_Contacto3_email.Text) & "'"
         End If
         If Trim(txt_Contacto3_Nombre.Text) <> "" Then
-            sSql = sSql & " AND Contacto3 = " & "'" & FormatMysqlText(txt_Contacto3_Nombre.Text) & "'"
+            sSql = sSql & " AND Contacto3_Nombre = " & "'" & FormatMysqlText(txt_Contacto3_Nombre.Text) & "'"
         End If
 
         If Trim(txt_Contacto2_Telefono.Text) <> "" Then
-            sSql = sSql & " AND Contacto2 = " & "'" & FormatMysqlText(txt_Contacto2_Telefono.Text) & "'"
+            sSql = sSql & " AND Contacto2_Telefono = " & "'" & FormatMysqlText(txt_Contacto2_Telefono.Text) & "'"
         End If
         If Trim(txt_Contacto2_email.Text) <> "" Then
-            sSql = sSql & " AND Contacto2 = " & "'" & FormatMysqlText(txt_Contacto2_email.Text) & "'"
+            sSql = sSql & " AND Contacto2_email = " & "'" & FormatMysqlText(txt_Contacto2_email.Text) & "'"
         End If
         If Trim(txt_Contacto2_Nombre.Text) <> "" Then
-            sSql = sSql & " AND Contacto2 = " & "'" & FormatMysqlText(txt_Contacto2_Nombre.Text) & "'"
+            sSql = sSql & " AND Contacto2_Nombre = " & "'" & FormatMysqlText(txt_Contacto2_Nombre.Text) & "'"
         End If
 
         If Trim(txt_Contacto1_Telefono.Text) <> "" Then
-            sSql = sSql & " AND Contacto1 = " & "'" & FormatMysqlText(txt_Contacto1_Telefono.Text) & "'"
+            sSql = sSql & " AND Contacto1_Telefono = " & "'" & FormatMysqlText(txt_Contacto1_Telefono.Text) & "'"
         End If
         If Trim(txt_Contacto1_email.Text) <> "" Then
-            sSql = sSql & " AND Contacto1 = " & "'" & FormatMysqlText(txt_Contacto1_email.Text) & "'"
+            sSql = sSql & " AND Contacto1_email = " & "'" & FormatMysqlText(txt_Contacto1_email.Text) & "'"
         End If
         If Trim(txt_Contacto1_Nombre.Text) <> "" Then
-            sSql = sSql & " AND Contacto1 = " & "'" & FormatMysqlText(txt_Contacto1_Nombre.Text) & "'"
+            sSql = sSql & " AND Contacto1_Nombre = " & "'" & FormatMysqlText(txt_Contacto1_Nombre.Text) & "'"
         End If
 
         If Trim(txt_idClienteMaster.Text) <> "" Then
@@ -1077,8 +1077,8 @@ Public Class frmServicios_CLI
         End If
 
         Select Case iProcedencia
-            Case 21
-                Call Cargar_Clientes_Datagrid(dgvCLI, -1, sSql, TIPO_CLIENTE_MASTER)
+            Case 21 ' ClientesMaster names its columns nbClienteMaster / idClienteMaster
+                Call Cargar_Clientes_Datagrid(dgvCLI, -1, Replace(Replace(sSql, " nbCliente ", " nbClienteMaster "), " idCliente ", " idClienteMaster "), TIPO_CLIENTE_MASTER)
             Case 22
                 If cbCli.SelectedIndex < 0 Then
                     Call Cargar_Clientes_Datagrid(dgvCLI, -1, sSql, TIPO_CLIENTE_ENVIOS)

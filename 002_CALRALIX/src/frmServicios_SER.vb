@@ -534,7 +534,7 @@ Public Class frmServicios_SER
                 sql = sql & ",idCliente=?"
                 lPar.Add(Trim(dgvCLI.Item("idCliente", iRowCli).Value))
                 sql = sql & ",SiglasProducto=?"
-                lPar.Add(Trim(dgvPro.Item("siglasProducto", iRowPro).Value))
+                lPar.Add(Trim(dgvPro.Item("SiglasProducto", iRowPro).Value))
 
 
                 Select Case cbTipoXml.SelectedItem.indice
@@ -654,7 +654,7 @@ Public Class frmServicios_SER
                 sql = sql & ",?"
                 lPar.Add(Trim(dgvCLI.Item("idCliente", iRowCli).Value))
                 sql = sql & ",?"
-                lPar.Add(Trim(dgvPro.Item("siglasProducto", iRowPro).Value))
+                lPar.Add(Trim(dgvPro.Item("SiglasProducto", iRowPro).Value))
 
                 Select Case cbTipoXml.SelectedItem.indice
                     Case 0, 99
@@ -864,7 +864,7 @@ Public Class frmServicios_SER
         iRet = False
         sMsg = "YA EXISTE UN SERVICIO PARA LA TABLA DE CLASIFICACIÓN XML: " & Trim(txtRkg.Text) & vbCr & vbCr
         sMsg = sMsg & "COMPETICION:   " & Trim(dgvCom.Item("nbCompe", iRowCom).Value) & vbCr & vbCr
-        sMsg = sMsg & "PRODUCTO:      " & Trim(dgvPro.Item("siglasProducto", iRowPro).Value) & vbCr & vbCr
+        sMsg = sMsg & "PRODUCTO:      " & Trim(dgvPro.Item("SiglasProducto", iRowPro).Value) & vbCr & vbCr
 
 
         ' The join keeps only services whose client exists in Clientes. Any client matches, so the
@@ -875,7 +875,7 @@ Public Class frmServicios_SER
         sql = sql & "   AND idTabla        =  ?"
         lPar.Add(Trim(txtRkg.Text))
         sql = sql & "   AND siglasProducto = ?"
-        lPar.Add(Trim(dgvPro.Item("siglasProducto", iRowPro).Value))
+        lPar.Add(Trim(dgvPro.Item("SiglasProducto", iRowPro).Value))
         sql = sql & "   AND idEquipo > 0"
         sql = sql & "   AND SER.idCliente = CLI.idCliente"
 
@@ -939,7 +939,7 @@ Public Class frmServicios_SER
 
     Private Sub btnComTodos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnComTodos.Click
         For i As Short = 0 To dgvCom.RowCount - 1
-            dgvCom.Item("chkcom", i).Value = True
+            dgvCom.Item("chkCom", i).Value = True
         Next
         iNroCheckCom = dgvCom.RowCount
         txtChkCom.Text = Trim(CStr(iNroCheckCom))
@@ -956,7 +956,7 @@ Public Class frmServicios_SER
     End Sub
     Public Sub Desmarcar_Competiciones()
         For i As Short = 0 To dgvCom.RowCount - 1
-            dgvCom.Item(0, i).Value = False
+            dgvCom.Item("chkCom", i).Value = False
         Next
         iNroCheckCom = 0
         txtChkCom.Text = Trim(CStr(iNroCheckCom))
@@ -972,14 +972,14 @@ Public Class frmServicios_SER
 
         dgvCLI.ClearSelection()
         For i As Short = 0 To dgvCLI.RowCount - 1
-            dgvCLI.Item(0, i).Value = False
+            dgvCLI.Item("chkCli", i).Value = False
         Next
         iNroCheckCli = 0
         txtChkCli.Text = Trim(CStr(iNroCheckCli))
 
         dgvPro.ClearSelection()
         For i As Short = 0 To dgvPro.RowCount - 1
-            dgvPro.Item(0, i).Value = False
+            dgvPro.Item("chkPro", i).Value = False
         Next
         iNroCheckPro = 0
         txtChkPro.Text = Trim(CStr(iNroCheckPro))
@@ -1033,7 +1033,7 @@ Public Class frmServicios_SER
     Private Sub btnProNinguno_Click(sender As Object, e As EventArgs) Handles btnProNinguno.Click
 
         For i As Short = 0 To dgvPro.RowCount - 1
-            dgvPro.Item(0, i).Value = False
+            dgvPro.Item("chkPro", i).Value = False
         Next
         iNroCheckPro = 0
         txtChkPro.Text = Trim(CStr(iNroCheckPro))

@@ -45,9 +45,9 @@ Public Class frmServicios_SER_CON
         ' creamos la lista de competiciones
         ' ************************************
         For i = 0 To frmServi_SERVI.dgvCom.RowCount - 1 Step 1
-            ' Column 0 of each selection grid is its check box, and only checked rows join the
-            ' list.
-            If frmServi_SERVI.dgvCom.Item(0, i).Value = True Then
+            ' Each selection grid's check column (chkCom, chkCli, chkPro) marks the rows that join
+            ' the list.
+            If frmServi_SERVI.dgvCom.Item("chkCom", i).Value = True Then
                 If sCom <> "" Then
                     sCom = sCom & ","
                 End If
@@ -59,24 +59,24 @@ Public Class frmServicios_SER_CON
         ' creamos la lista de clientes
         ' ************************************
         For i = 0 To frmServi_SERVI.dgvCLI.RowCount - 1 Step 1
-            If frmServi_SERVI.dgvCLI.Item(0, i).Value = True Then
+            If frmServi_SERVI.dgvCLI.Item("chkCli", i).Value = True Then
                 If sCli <> "" Then
                     sCli = sCli & ","
                 End If
-                sCli = sCli & Trim(frmServi_SERVI.dgvCLI.Item(3, i).Value)
+                sCli = sCli & Trim(frmServi_SERVI.dgvCLI.Item("idCliente", i).Value)
             End If
         Next
         ' ************************************
         ' creamos la lista de productos
         ' ************************************
         For i = 0 To frmServi_SERVI.dgvPro.RowCount - 1 Step 1
-            If frmServi_SERVI.dgvPro.Item(0, i).Value = True Then
+            If frmServi_SERVI.dgvPro.Item("chkPro", i).Value = True Then
                 If sPro <> "" Then
                     sPro = sPro & ","
                 End If
                 ' Product codes are text, so each is quoted and inner quotes are doubled. O'B
                 ' becomes 'O''B', and two codes A and O'B give 'A','O''B'.
-                sPro = sPro & "'" & Trim(frmServi_SERVI.dgvPro.Item(1, i).Value).Replace("'", "''") & "'"
+                sPro = sPro & "'" & Trim(frmServi_SERVI.dgvPro.Item("SiglasProducto", i).Value).Replace("'", "''") & "'"
             End If
         Next
         sFil = ""

@@ -48,10 +48,11 @@ Public Class ServiciosTests
     ''' <summary>Runs abrir, which opens a modal dialog, then accion on that dialog, and closes it.</summary>
     Friend Shared Sub En_Dialogo(ByVal abrir As Action, ByVal accion As Action(Of Form))
         Dim fallo As Exception = Nothing
+        Dim f As Form = Nothing
         Dim reloj As New Timer With {.Interval = 200}
         AddHandler reloj.Tick,
             Sub()
-                Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal AndAlso x.GetType().Name <> "MessageBoxForm")
+                f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal AndAlso x.GetType().Name <> "MessageBoxForm")
                 If f Is Nothing Then Exit Sub
                 reloj.Stop()
                 Try
@@ -65,6 +66,7 @@ Public Class ServiciosTests
         reloj.Start()
         abrir()
         reloj.Stop()
+        If f IsNot Nothing Then f.Dispose() ' a closed dialog left to the finalizer upsets Mono's GDI+
         If fallo IsNot Nothing Then Throw New Exception(fallo.Message, fallo)
     End Sub
 
