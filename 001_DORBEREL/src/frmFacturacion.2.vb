@@ -206,7 +206,7 @@ Partial Public Class frmFacturacion
 
         Dim iNumColabMaximo As Integer
         Dim iNumColabPagoMaximo As Integer
-        Dim iRow As Short
+        Dim iRow As Integer  ' runs up to the highest collaborator id (Integer)
         Dim iTipoFacturacion As Integer
         Dim idTmp As Integer
         Dim i As Short
@@ -439,6 +439,7 @@ Partial Public Class frmFacturacion
         ' Row 0 is added before any detail rows and later becomes the totals row.
         dgvFac.Rows.Clear()
         dgvFac.Rows.Add()
+        dgvFac(0, 0).Value = " "   ' sorts first under Mono too (an empty cell sorts last there)
 
         For iRow = 1 To UBound(datos_Facturacion_FAC, 1)
             If datos_Facturacion_GRAL(iRow).idColab <> 0 Then

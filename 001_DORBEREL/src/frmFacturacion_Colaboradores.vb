@@ -11,6 +11,9 @@ Partial Public Class frmFacturacion
     Public Sub Facturacion_Clientes_Resumen()
         ' LOS PRECIOS FIJOS DEL CLIENTE ("Agencia_Clientes")
         dgvAUX.Rows.Add()
+        ' A space, not an empty cell, keeps this row first in the sort below: Mono's grid sorts an
+        ' empty cell after the names, where .NET put it first.
+        dgvAUX.Item(50, 0).Value = " "
 
         Dim dTabla As DataTable
         Dim sSql2 As String

@@ -35,7 +35,7 @@ Module Modulos_Programas_Externos
         sArgumentos = "SERVIDOR=" & Trim(Unidad_Servidor) & "&MODOTRABAJO=" & Trim(iModoTrabajo) & "&USER=" & Trim(Nom_Usuario) & _
                       "&IDUSER=" & Trim(Nid_Usuario) & "&NIVELUSER=" & Trim(Nivel_Usuario) & "&OPCION=" & Trim(iOpcion)
         Try
-            Process.Start(sFichero, sArgumentos)
+            Process.Start(New ProcessStartInfo(sFichero, sArgumentos) With {.UseShellExecute = False})
         Catch ex As Exception
             Return False
         End Try

@@ -15,6 +15,9 @@ Public Class frmJugadores_DORSAL
 
         Cargar_Conceptos_Combo(True, cbTipoEquipo, 24, "idConcepto", "", "-1")
 
+        ' Opened as a dialog (MOTOR's btnCambioDorsales), no sport change reaches it: set it up here.
+        Cambiar_de_Deporte()
+
     End Sub
 
     Private Sub cbTipoEquipo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbTipoEquipo.SelectedIndexChanged

@@ -57,7 +57,7 @@ Public Class CompeticionesTests
         Assert.Fail(dgv.Name & " has no row " & valor)
     End Sub
 
-    Private Shared Sub Crear_Competicion(ByVal id As Integer, ByVal iTipoCompe As Integer)
+    Friend Shared Sub Crear_Competicion(ByVal id As Integer, ByVal iTipoCompe As Integer)
         Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idCompeUnico, idEstado, idTipoCompe, Temporada, idTemporada, idCategoria, idTipoEquipo) VALUES (?, ?, 'TESTCJA COPA', ?, 0, ?, 2099, ?, 1, 1)", id, DEP, id, iTipoCompe, DEP)
     End Sub
 
@@ -108,7 +108,7 @@ Public Class CompeticionesTests
     End Sub
 
     ''' <summary>Opens the phases dialog as btnFases does, for the competition clicked in the grid.</summary>
-    Private Shared Function Abrir_Fases(ByVal id As Integer) As frmCompeticiones_FASES
+    Friend Shared Function Abrir_Fases(ByVal id As Integer) As frmCompeticiones_FASES
         Elegir_Fila(frmCom_MNTO, frmCom_MNTO.dgvCompe, "idCompe", id)
         frmCom_FAS = New frmCompeticiones_FASES
         frmCom_FAS.Show()

@@ -168,6 +168,40 @@ Public Class PlanificarTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' J18 calendar: in "Agencias Especiales" (idCompeUnico 1278) a match is added on the first free
+    ''' slot of the calendar; "Modificar" changes a match's hour in the calendar and its planning.
+    ''' </summary>
+    <Fact>
+    Public Sub Especial_da_de_alta_un_partido_y_cambia_la_hora()
+        Ejecutar("UPDATE Competiciones SET idCompeUnico = 1278 WHERE idCompe = 9941")
+        Ejecutar("INSERT INTO Calendario (idCompe, idCal, Jornada, idLoc, idVis) VALUES (9941, 3, 9, 3, 2)")
+        Dim esp As New frmEspeciales
+        iOpcion_Especiales = 1
+        esp.Show()
+        Rellenar_Especial(esp)
+        Using c As New Contestador
+            esp.btnAlta.PerformClick()
+            Assert.Equal({"-3", "9"}, {esp.txt_idCal.Text, esp.txt_Jornada.Text})
+            esp.txt_nbLoc.Text = "Nuevo Local" : esp.txt_nbVis.Text = "Nuevo Visitante" : esp.txt_Precio.Text = "30"
+            esp.btnAceptar.PerformClick()
+            Dim dr As DataRow = Leer("SELECT nbLoc, nbVis, Fecha, Hora, idEstado FROM Calendario WHERE idCompe = 9941 AND idCal = 3").Rows(0)
+            Assert.Equal({"Nuevo Local", "Nuevo Visitante", "20300219", "2000", "7"}, {dr(0), dr(1), dr(2), dr(3), CStr(dr(4))})
+            Assert.Equal("Nuevo Local - Nuevo Visitante", Leer("SELECT Partido FROM Agencia_Planificacion WHERE idCompe = 9941 AND idEspecial = 1 AND idCal = 3").Rows(0)(0))
+
+            esp = New frmEspeciales
+            esp.Show()
+            Rellenar_Especial(esp)
+            esp.txt_Hora.Text = "2130"
+            esp.btnModificarCAL.PerformClick()
+            Assert.Equal({"SERVICIO ESPECIAL GRABADO", "FECHA / HORA MODIFICADAS"}, c.Textos)
+        End Using
+        esp.Dispose()
+        Assert.Equal("2130", Leer("SELECT Hora FROM Calendario WHERE idCompe = 9941 AND idCal = 1").Rows(0)(0))
+        Assert.Equal("2130", Leer("SELECT Hora FROM Agencia_Planificacion WHERE idCompe = 9941 AND idCal = 1").Rows(0)(0))
+        Assert.Equal("2130", frmPlan_MDI.dgvPla("Hora", Fila(frmPlan_MDI.dgvPla, 9941, "C")).Value)
+    End Sub
+
     ''' <summary>Hour not HHMM, two prices, or no price answered No: nothing is saved.</summary>
     <Fact>
     Public Sub Especial_rechaza_hora_y_precios_incorrectos()
