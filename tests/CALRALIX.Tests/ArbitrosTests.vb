@@ -5,11 +5,11 @@
 Public Class ArbitrosTests
 
     Private Shared Function Abrir_Arbitros(ParamArray filas() As String) As frmArbitros
-        JugadoresTests.Conectar()
+        Conectar()
         Borrar_Arbitros()
         EquiposTests.Crear_Filas(False)
         For Each s As String In filas
-            JugadoresTests.Ejecutar(s)
+            Ejecutar(s)
         Next
         frmArb_MDI = New frmArbitros
         frmArb_MDI.Show()
@@ -17,9 +17,9 @@ Public Class ArbitrosTests
     End Function
 
     Private Shared Sub Borrar_Arbitros()
-        JugadoresTests.Ejecutar("DELETE FROM Arbitros WHERE idDeporte = 997")
-        JugadoresTests.Ejecutar("DELETE FROM ArbitrosTemporadas WHERE idCompe = 997001")
-        JugadoresTests.Ejecutar("DELETE FROM CalendarioArbitros WHERE idCompe = 997001")
+        Ejecutar("DELETE FROM Arbitros WHERE idDeporte = 997")
+        Ejecutar("DELETE FROM ArbitrosTemporadas WHERE idCompe = 997001")
+        Ejecutar("DELETE FROM CalendarioArbitros WHERE idCompe = 997001")
         EquiposTests.Borrar_Filas()
     End Sub
 
@@ -30,13 +30,13 @@ Public Class ArbitrosTests
                 Dim frm As frmArbitros_MNTO = frmArb_MNTO
                 frm.txt_nbArbitro.Text = "TESTCJB ARBITRO"
                 frm.txt_ncArbitro.Text = "TESTCJB ARBITRO COMPLETO"
-                TelevisionesTests.Elegir(frm.cb_Pais, "ESP")
-                TelevisionesTests.Elegir(frm.cb_Division, 1)
+                Elegir(frm.cb_Pais, "ESP")
+                Elegir(frm.cb_Division, 1)
                 frm.txt_FechaNac.Text = "10-10-1985"
                 frm.txt_idArbitroOpta.Text = "0"
                 frm.txt_Observaciones.Text = "FIFA"
                 frm.btnAceptar.PerformClick()
-                Dim id As Object = JugadoresTests.Valor("SELECT idArbitro FROM Arbitros WHERE idDeporte = 997 AND nbArbitro = 'TESTCJB ARBITRO' AND FechaNac = '19851010' AND Division = 1 AND Observaciones = 'FIFA'")
+                Dim id As Object = Valor("SELECT idArbitro FROM Arbitros WHERE idDeporte = 997 AND nbArbitro = 'TESTCJB ARBITRO' AND FechaNac = '19851010' AND Division = 1 AND Observaciones = 'FIFA'")
                 Assert.NotNull(id)
                 frm.txt_nbArbitro.Text = "TESTCJB*"
                 frm.btnBuscar.PerformClick()
@@ -44,10 +44,10 @@ Public Class ArbitrosTests
                 EquiposTests.Clic(frm.dgvMnto, 0)
                 frm.txt_Colegio.Text = "GALLEGO"
                 frm.btnModificar.PerformClick()
-                Assert.Equal("GALLEGO", JugadoresTests.Valor("SELECT Colegio FROM Arbitros WHERE idArbitro = ?", id))
+                Assert.Equal("GALLEGO", Valor("SELECT Colegio FROM Arbitros WHERE idArbitro = ?", id))
                 EquiposTests.Clic(frm.dgvMnto, EquiposTests.Fila(frm.dgvMnto, "idArbitro", id))
                 frm.btnEliminar.PerformClick()
-                Assert.Equal(0, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM Arbitros WHERE idArbitro = ?", id)))
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Arbitros WHERE idArbitro = ?", id)))
                 Assert.Equal({"ÁRBITRO DADO DE ALTA", "ÁRBITRO MODIFICADO"}, m.Textos.Take(2))
             Finally
                 Borrar_Arbitros()
@@ -67,12 +67,12 @@ Public Class ArbitrosTests
                 frm.txt_Observaciones.Text = "FI*"
                 frm.btnBuscar.PerformClick()
                 Assert.Equal("997001", CStr(frm.dgvMnto(0, 0).Value) & If(frm.dgvMnto.RowCount = 1, "", "+"))
-                TelevisionesTests.Elegir(frm.cbCom, 997001)
+                Elegir(frm.cbCom, 997001)
                 frm.btnCal.PerformClick()
                 EquiposTests.Clic(frm.dgvMnto, 0, 2, "OnCellContentClick")
                 Assert.Equal("2", frm.txtTotalCOM.Text)
                 frm.btnActualizar.PerformClick()
-                Assert.Equal("997001,997002", JugadoresTests.Valor("SELECT GROUP_CONCAT(idArbitro ORDER BY idArbitro) FROM ArbitrosTemporadas WHERE idCompe = 997001"))
+                Assert.Equal("997001,997002", Valor("SELECT GROUP_CONCAT(idArbitro ORDER BY idArbitro) FROM ArbitrosTemporadas WHERE idCompe = 997001"))
                 Assert.Equal({"ÁRBITROS ACTUALIZADOS"}, m.Textos)
             Finally
                 Borrar_Arbitros()

@@ -82,10 +82,6 @@ Public Class ArreglosTests
         Return Comando(sql, valores).ExecuteScalar().ToString()
     End Function
 
-    Private Shared Sub Ejecutar(sql As String, ParamArray valores() As Object)
-        Comando(sql, valores).ExecuteNonQuery()
-    End Sub
-
     Private Shared Function Comando(sql As String, valores() As Object) As Odbc.OdbcCommand
         Dim cmd As New Odbc.OdbcCommand(sql, odbcMysql)
         For Each v In valores

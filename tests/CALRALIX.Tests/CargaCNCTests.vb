@@ -9,9 +9,9 @@ Public Class CargaCNCTests
 
     Private Shared Sub Borrar_Filas()
         CompeticionesTests.Borrar_Filas()
-        CompeticionesTests.Ejecutar("DELETE FROM Equipos WHERE idEquipo BETWEEN 992311 AND 992313")
-        CompeticionesTests.Ejecutar("DELETE FROM Estadios WHERE idEstadio = 992321")
-        CompeticionesTests.Ejecutar("DELETE FROM EstadiosTemporadas WHERE idCompe = 992301")
+        Ejecutar("DELETE FROM Equipos WHERE idEquipo BETWEEN 992311 AND 992313")
+        Ejecutar("DELETE FROM Estadios WHERE idEstadio = 992321")
+        Ejecutar("DELETE FROM EstadiosTemporadas WHERE idCompe = 992301")
     End Sub
 
     Private Shared Function Fichero(ByVal sNombre As String, ByVal sPartidos As String) As String
@@ -28,20 +28,20 @@ Public Class CargaCNCTests
 
     <Fact>
     Public Sub Carga_un_calendario_y_al_recargarlo_lo_reemplaza()
-        JugadoresTests.Conectar()
+        Conectar()
         Borrar_Filas()
         Try
             CargarCalendarioGarbeto(Fichero("CNC_992301.xml", Partido(1, 992311, 992312)))
-            Assert.Equal("TESTCJA CNC:992:1", JugadoresTests.Valor("SELECT CONCAT(nbCompe, ':', idDeporte, ':', idTipoCompe) FROM Competiciones WHERE idCompe = 992301"))
-            Assert.Equal("992301:2", JugadoresTests.Valor("SELECT CONCAT(idCompeUnico, ':', opcAgencia) FROM CompeticionesUID_Detalle WHERE idCompe = 992301"))
-            Assert.Equal("A:TESTCJA E992311:20990315:992321", JugadoresTests.Valor("SELECT CONCAT(Grupo, ':', nbLoc, ':', Fecha, ':', idEstadio) FROM Calendario WHERE idCompe = 992301 AND idCal = 1"))
-            Assert.Equal(2, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM EquiposTemporadas WHERE idCompe = 992301")))
-            Assert.Equal("TESTCJA ESTADIO", JugadoresTests.Valor("SELECT nbEstadio FROM Estadios WHERE idEstadio = 992321"))
+            Assert.Equal("TESTCJA CNC:992:1", Valor("SELECT CONCAT(nbCompe, ':', idDeporte, ':', idTipoCompe) FROM Competiciones WHERE idCompe = 992301"))
+            Assert.Equal("992301:2", Valor("SELECT CONCAT(idCompeUnico, ':', opcAgencia) FROM CompeticionesUID_Detalle WHERE idCompe = 992301"))
+            Assert.Equal("A:TESTCJA E992311:20990315:992321", Valor("SELECT CONCAT(Grupo, ':', nbLoc, ':', Fecha, ':', idEstadio) FROM Calendario WHERE idCompe = 992301 AND idCal = 1"))
+            Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM EquiposTemporadas WHERE idCompe = 992301")))
+            Assert.Equal("TESTCJA ESTADIO", Valor("SELECT nbEstadio FROM Estadios WHERE idEstadio = 992321"))
 
             ' The same competition loaded again: its calendar is the new file's only.
             CargarCalendarioGarbeto(Fichero("CNC_992301b.xml", Partido(2, 992313, 992311)))
-            Assert.Equal("2:992313", JugadoresTests.Valor("SELECT GROUP_CONCAT(idCal, ':', idLoc) FROM Calendario WHERE idCompe = 992301"))
-            Assert.Equal(3, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM Equipos WHERE idEquipo BETWEEN 992311 AND 992313 AND idDeporte = 992")))
+            Assert.Equal("2:992313", Valor("SELECT GROUP_CONCAT(idCal, ':', idLoc) FROM Calendario WHERE idCompe = 992301"))
+            Assert.Equal(3, CInt(Valor("SELECT COUNT(*) FROM Equipos WHERE idEquipo BETWEEN 992311 AND 992313 AND idDeporte = 992")))
         Finally
             Borrar_Filas()
         End Try
@@ -49,19 +49,19 @@ Public Class CargaCNCTests
 
     <Fact>
     Public Sub Fichero_no_xml_no_carga_nada_y_partido_incompleto_para_la_carga()
-        JugadoresTests.Conectar()
+        Conectar()
         Borrar_Filas()
         Try
             Using reloj = JugadoresTests.Responder_Mensajes()
                 IO.File.WriteAllText("CNC_992301c.xml", "<Calendario><DG ID=""992301""")
                 CargarCalendarioGarbeto(IO.Path.GetFullPath("CNC_992301c.xml"))
             End Using
-            Assert.Equal(0, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM Competiciones WHERE idCompe = 992301")))
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Competiciones WHERE idCompe = 992301")))
 
             ' A match without its state (CES): the matches before it stay, the import stops there.
             Dim sPath As String = Fichero("CNC_992301d.xml", Partido(1, 992311, 992312) & Replace(Partido(2, 992313, 992311), " CES=""0""", ""))
             Assert.Throws(Of NullReferenceException)(Sub() CargarCalendarioGarbeto(sPath))
-            Assert.Equal("1", JugadoresTests.Valor("SELECT GROUP_CONCAT(idCal) FROM Calendario WHERE idCompe = 992301"))
+            Assert.Equal("1", Valor("SELECT GROUP_CONCAT(idCal) FROM Calendario WHERE idCompe = 992301"))
         Finally
             Borrar_Filas()
         End Try

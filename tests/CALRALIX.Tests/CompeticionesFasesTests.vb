@@ -6,7 +6,7 @@
 Public Class CompeticionesFasesTests
 
     Private Shared Function Leer(ByVal sql As String) As String
-        Return CStr(JugadoresTests.Valor(sql))
+        Return CStr(Valor(sql))
     End Function
 
     ''' <summary>A click on a phase row as the user does it (current cell, then CellClick).</summary>
@@ -21,7 +21,7 @@ Public Class CompeticionesFasesTests
         Using mdi = CompeticionesTests.Abrir_Competiciones(), reloj = JugadoresTests.Responder_Mensajes()
             Try
                 CompeticionesTests.Crear_Competicion(992111, 2)
-                CompeticionesTests.Ejecutar("INSERT INTO CompeticionesFases (idCompe, CodFase, TFases, NJornadas, Puesto) VALUES (992111, 2, 1, 2, 2), (992111, 1, 1, 1, 1)")
+                Ejecutar("INSERT INTO CompeticionesFases (idCompe, CodFase, TFases, NJornadas, Puesto) VALUES (992111, 2, 1, 2, 2), (992111, 1, 1, 1, 1)")
                 frmCom_MNTO.Cambiar_de_Deporte()
                 Using fas = CompeticionesTests.Abrir_Fases(992111)
                     Assert.Equal(2, fas.dgvFases.RowCount)
@@ -30,14 +30,14 @@ Public Class CompeticionesFasesTests
                     Pulsar_Fase(fas, 2)
                     Assert.True(fas.btnModificar.Enabled)
                     Assert.Equal(2, CInt(fas.cb_NJornadas.SelectedItem.indice))
-                    TelevisionesTests.Elegir(fas.cb_TFases, 3)
-                    TelevisionesTests.Elegir(fas.cb_NJornadas, 1)
+                    Elegir(fas.cb_TFases, 3)
+                    Elegir(fas.cb_NJornadas, 1)
                     fas.cb_Grupos.SelectedIndex = 1
-                    TelevisionesTests.Elegir(fas.cb_NGrupos, 2)
-                    TelevisionesTests.Elegir(fas.cb_TGrupos, 1)
-                    TelevisionesTests.Elegir(fas.cb_GrupoInicio, 1)
-                    TelevisionesTests.Elegir(fas.cb_NClasificados, 2)
-                    TelevisionesTests.Elegir(fas.cb_Puesto, 2)
+                    Elegir(fas.cb_NGrupos, 2)
+                    Elegir(fas.cb_TGrupos, 1)
+                    Elegir(fas.cb_GrupoInicio, 1)
+                    Elegir(fas.cb_NClasificados, 2)
+                    Elegir(fas.cb_Puesto, 2)
                     fas.btnModificar.PerformClick()
                     Assert.Equal("3:1:2:1:1:2:2", Leer("SELECT CONCAT(TFases, ':', NJornadas, ':', NGrupos, ':', TGrupos, ':', GrupoInicio, ':', NClasificados, ':', Puesto) FROM CompeticionesFases WHERE idCompe = 992111 AND CodFase = 2"))
                     Assert.False(fas.btnModificar.Enabled)

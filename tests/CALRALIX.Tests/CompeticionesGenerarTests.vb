@@ -9,25 +9,25 @@ Public Class CompeticionesGenerarTests
     Private Shared Sub Borrar_Filas()
         For Each s As String In {"DELETE FROM Equipos WHERE idEquipo BETWEEN 992601 AND 992603", "DELETE FROM Jugadores WHERE idJugador BETWEEN 992601 AND 992603",
                                  "DELETE FROM EquiposPlantillas WHERE idTemporada = 992", "DELETE FROM ConceptosDeportes WHERE idDeporte = 992"}
-            JugadoresTests.Ejecutar(s)
+            Ejecutar(s)
         Next
         CompeticionesTests.Borrar_Filas()
     End Sub
 
     ''' <summary>The window with competition 992601 (team type iTipoEquipo, division 1) and three teams of 992.</summary>
     Private Shared Function Abrir_Generar(ByVal iTipoEquipo As Integer) As frmCompeticiones
-        JugadoresTests.Conectar()
+        Conectar()
         Borrar_Filas()
         Dim mdi As frmCompeticiones = CompeticionesTests.Abrir_Competiciones()
-        CompeticionesTests.Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoCompe, idTipoEquipo, Division, Pais, Temporada, idTemporada, opcAgencia) " &
+        Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoCompe, idTipoEquipo, Division, Pais, Temporada, idTemporada, opcAgencia) " &
                                     "VALUES (992601, 992, 'TESTCJD LIGA', 0, 1, ?, 1, 'ESP', 2099, 992, 0), (992602, 992, 'TESTCJD COPA', 0, 2, 1, 1, 'ESP', 2099, 992, 0)", iTipoEquipo)
-        CompeticionesTests.Ejecutar("INSERT INTO ConceptosDeportes (idDeporte, idTipo, idConcepto, nbConcepto) VALUES (992, 12, 1, 'TESTCJD MUNDIAL')")
-        CompeticionesTests.Ejecutar("INSERT INTO Equipos (idEquipo, nbEquipo, idDeporte, idTipoEquipo, Division, Pais, idEntrenador) VALUES " &
+        Ejecutar("INSERT INTO ConceptosDeportes (idDeporte, idTipo, idConcepto, nbConcepto) VALUES (992, 12, 1, 'TESTCJD MUNDIAL')")
+        Ejecutar("INSERT INTO Equipos (idEquipo, nbEquipo, idDeporte, idTipoEquipo, Division, Pais, idEntrenador) VALUES " &
                                     "(992601, 'TESTCJD UNO', 992, ?, 1, 'ESP', 992601), (992602, 'TESTCJD DOS', 992, ?, 1, 'ESP', 992602), (992603, 'TESTCJD TRES', 992, ?, 1, 'ESP', 0)", iTipoEquipo, iTipoEquipo, iTipoEquipo)
-        CompeticionesTests.Ejecutar("INSERT INTO Jugadores (idJugador, idDeporte, idEquipo, idEquipoSeleccion, idEquipoPlantilla, nbJugador, Dorsal, DorsalSeleccion) VALUES " &
+        Ejecutar("INSERT INTO Jugadores (idJugador, idDeporte, idEquipo, idEquipoSeleccion, idEquipoPlantilla, nbJugador, Dorsal, DorsalSeleccion) VALUES " &
                                     "(992601, 992, 992601, 992601, 992601, 'TESTCJD JUG UNO', 7, 17), (992602, 992, 992602, 992602, 992602, 'TESTCJD JUG DOS', 9, 19)")
         ' Team UNO also plays the cup, an active competition of the sport.
-        CompeticionesTests.Ejecutar("INSERT INTO EquiposTemporadas (idCompe, idEquipo, nbEquipoTem, Division, Temporada) VALUES (992602, 992601, 'TESTCJD UNO', 1, 2099)")
+        Ejecutar("INSERT INTO EquiposTemporadas (idCompe, idEquipo, nbEquipoTem, Division, Temporada) VALUES (992602, 992601, 'TESTCJD UNO', 1, 2099)")
         frmCom_GEN.Cambiar_de_Deporte()
         frmCom_MDI.menuFrmGENERAR.PerformClick()
         Dim gen As frmCompeticiones_GENERAR = frmCom_GEN
@@ -43,7 +43,7 @@ Public Class CompeticionesGenerarTests
     End Sub
 
     Private Shared Function Leer(ByVal sql As String) As String
-        Return CStr(JugadoresTests.Valor(sql))
+        Return CStr(Valor(sql))
     End Function
 
     <Fact>
@@ -87,8 +87,8 @@ Public Class CompeticionesGenerarTests
                 Pasar_Equipo(gen.dgvEqu, 992601)
                 gen.btnAceptar.PerformClick()
                 Assert.Equal("992601", Leer("SELECT GROUP_CONCAT(idEquipo) FROM EquiposTemporadas WHERE idCompe = 992601"))
-                Assert.Equal(0, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM JugadoresTemporadas WHERE idCompe IN (992601, 992602)")))
-                Assert.Equal(0, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM EquiposPlantillas WHERE idTemporada = 992")))
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM JugadoresTemporadas WHERE idCompe IN (992601, 992602)")))
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM EquiposPlantillas WHERE idTemporada = 992")))
 
                 ' With "¿ Actualizar Jugadores ?" the called-up players, with their national number, and only in this competition.
                 gen.chkJug.Checked = True

@@ -10,16 +10,8 @@ Public Class CompeticionesTests
 
     Private Const DEP As Integer = 992
 
-    Friend Shared Sub Ejecutar(ByVal sql As String, ParamArray valores() As Object)
-        Dim cmd As New Odbc.OdbcCommand(sql, odbcMysql)
-        For Each v As Object In valores
-            cmd.Parameters.AddWithValue("?", v)
-        Next
-        cmd.ExecuteNonQuery()
-    End Sub
-
     Friend Shared Sub Borrar_Filas()
-        JugadoresTests.Conectar()
+        Conectar()
         For Each t As String In {"Calendario", "CalendarioDavis", "CompeticionesFases", "CompeticionesUID_Detalle", "EquiposTemporadas", "JugadoresTemporadas", "EntrenadoresTemporadas"}
             Ejecutar("DELETE FROM " & t & " WHERE idCompe BETWEEN 992000 AND 992999")
         Next
@@ -62,7 +54,7 @@ Public Class CompeticionesTests
     End Sub
 
     Private Shared Function Leer(ByVal sql As String, ParamArray valores() As Object) As String
-        Return CStr(JugadoresTests.Valor(sql, valores))
+        Return CStr(Valor(sql, valores))
     End Function
 
     <Fact>
@@ -100,7 +92,7 @@ Public Class CompeticionesTests
                 ' C4
                 Elegir_Fila(frm, frm.dgvCompe, "idCompe", 992000)
                 frm.btnEliminar.PerformClick()
-                Assert.Equal(0, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM Competiciones WHERE idCompe = 992000")))
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Competiciones WHERE idCompe = 992000")))
             Finally
                 Borrar_Filas()
             End Try
@@ -116,10 +108,10 @@ Public Class CompeticionesTests
     End Function
 
     Private Shared Sub Alta_Fase(ByVal fas As frmCompeticiones_FASES, ByVal iCodFase As Integer, ByVal iJornadas As Integer, ByVal iPuesto As Integer)
-        TelevisionesTests.Elegir(fas.cb_CodFase, iCodFase)
-        TelevisionesTests.Elegir(fas.cb_TFases, 1)
-        TelevisionesTests.Elegir(fas.cb_NJornadas, iJornadas)
-        TelevisionesTests.Elegir(fas.cb_Puesto, iPuesto)
+        Elegir(fas.cb_CodFase, iCodFase)
+        Elegir(fas.cb_TFases, 1)
+        Elegir(fas.cb_NJornadas, iJornadas)
+        Elegir(fas.cb_Puesto, iPuesto)
         fas.btnAceptar.PerformClick()
     End Sub
 
@@ -135,7 +127,7 @@ Public Class CompeticionesTests
                     Alta_Fase(fas, 1, 1, 1)
                     Assert.Equal("1:1:1 2:2:2", Leer("SELECT GROUP_CONCAT(CodFase, ':', NJornadas, ':', Puesto ORDER BY CodFase SEPARATOR ' ') FROM CompeticionesFases WHERE idCompe = 992101"))
                     ' C6: the draw from the semi-finals on.
-                    TelevisionesTests.Elegir(fas.cbFases_Cuadro, 2)
+                    Elegir(fas.cbFases_Cuadro, 2)
                     fas.btnGenerar_Cuadro.PerformClick()
                 End Using
                 Assert.Equal("1:1:F01-F02:-1001:-1002 2:1:S01-S02:-2001:-2002 2:1:S03-S04:-2003:-2004 2:2:S01-S02:-2001:-2002 2:2:S03-S04:-2003:-2004",
@@ -167,7 +159,7 @@ Public Class CompeticionesTests
                 Ejecutar("UPDATE Calendario SET idLoc = 5 WHERE idCompe = 992201 AND nbLoc = 'AE01'")
                 Assert.Equal(2S, Calendario_Existe_Cuadro(5, 992201))
                 Calendario_Crear_Cuadro("", 5, 992201, 2099, 2)
-                Assert.Equal(4, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM Calendario WHERE idCompe = 992201")))
+                Assert.Equal(4, CInt(Valor("SELECT COUNT(*) FROM Calendario WHERE idCompe = 992201")))
             Finally
                 Borrar_Filas()
             End Try
@@ -176,21 +168,21 @@ Public Class CompeticionesTests
 
     <Fact>
     Public Sub Rangos_de_competiciones_se_rebasan_una_sola_vez()
-        JugadoresTests.Conectar()
+        Conectar()
         Dim guardado As New DataTable
         Call New Odbc.OdbcDataAdapter("SELECT * FROM Rangos WHERE Tabla IN ('COMPETICIONES', 'EQUIPOS', 'ESTADIOS')", odbcMysql).Fill(guardado)
         Try
             Ejecutar("UPDATE Rangos SET Desde = 1 WHERE Tabla = 'COMPETICIONES' AND Desde = 53000")
             Ejecutar("INSERT INTO Rangos (Tabla, idDeporte, Desde, Hasta) VALUES ('COMPETICIONES', ?, 1, 2)", DEP)
             ModificarRangos()
-            Dim n As Integer = CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM Rangos WHERE Tabla = 'COMPETICIONES'"))
+            Dim n As Integer = CInt(Valor("SELECT COUNT(*) FROM Rangos WHERE Tabla = 'COMPETICIONES'"))
             ' Each sport its own start, 200 apart, in the order of the rows.
-            Assert.Equal(53000 + 200 * CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM Rangos WHERE Tabla = 'COMPETICIONES' AND idDeporte < ?", DEP)), CInt(JugadoresTests.Valor("SELECT Desde FROM Rangos WHERE Tabla = 'COMPETICIONES' AND idDeporte = ? AND Hasta = 59999", DEP)))
-            Assert.Equal(n, CInt(JugadoresTests.Valor("SELECT COUNT(DISTINCT Desde) FROM Rangos WHERE Tabla = 'COMPETICIONES'")))
+            Assert.Equal(53000 + 200 * CInt(Valor("SELECT COUNT(*) FROM Rangos WHERE Tabla = 'COMPETICIONES' AND idDeporte < ?", DEP)), CInt(Valor("SELECT Desde FROM Rangos WHERE Tabla = 'COMPETICIONES' AND idDeporte = ? AND Hasta = 59999", DEP)))
+            Assert.Equal(n, CInt(Valor("SELECT COUNT(DISTINCT Desde) FROM Rangos WHERE Tabla = 'COMPETICIONES'")))
             ' Done once: the next press leaves the ranges alone.
             Ejecutar("UPDATE Rangos SET Desde = 7 WHERE Tabla = 'COMPETICIONES' AND idDeporte = ?", DEP)
             ModificarRangos()
-            Assert.Equal(7, CInt(JugadoresTests.Valor("SELECT Desde FROM Rangos WHERE Tabla = 'COMPETICIONES' AND idDeporte = ?", DEP)))
+            Assert.Equal(7, CInt(Valor("SELECT Desde FROM Rangos WHERE Tabla = 'COMPETICIONES' AND idDeporte = ?", DEP)))
         Finally
             Ejecutar("DELETE FROM Rangos WHERE Tabla IN ('COMPETICIONES', 'EQUIPOS', 'ESTADIOS')")
             For Each r As DataRow In guardado.Rows

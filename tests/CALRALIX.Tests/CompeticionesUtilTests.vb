@@ -9,7 +9,7 @@ Imports Xunit
 Public Class CompeticionesUtilTests
 
     Private Shared Function Leer(ByVal sql As String) As String
-        Return CStr(JugadoresTests.Valor(sql))
+        Return CStr(Valor(sql))
     End Function
 
     <Fact>
@@ -19,7 +19,7 @@ Public Class CompeticionesUtilTests
                 mdi.menuFrmHIS.PerformClick()
                 Dim frm As frmCompeticiones_HIS = frmCom_HIS
                 frm.txt_nbCompeUnico.Text = "TESTCJA UID"
-                TelevisionesTests.Elegir(frm.cb_idTipoEquipo, 1)
+                Elegir(frm.cb_idTipoEquipo, 1)
                 frm.btnAceptar.PerformClick()
                 Assert.Equal("TESTCJA UID:1", Leer("SELECT CONCAT(nbCompe, ':', idTipoEquipo) FROM CompeticionesUID WHERE idCompeUnico = 992000 AND idDeporte = 992"))
 
@@ -50,7 +50,7 @@ Public Class CompeticionesUtilTests
     Public Sub Cambio_masivo_de_fechas_y_de_ids_Opta()
         Using mdi = CompeticionesTests.Abrir_Competiciones(), reloj = JugadoresTests.Responder_Mensajes()
             Try
-                CompeticionesTests.Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, FechaInicio, FechaFin, idCompeOpta, idSeasonOpta) VALUES (992401, 992, 'TESTCJA UTIL', 0, '20990101', '20990601', -1, -1)")
+                Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, FechaInicio, FechaFin, idCompeOpta, idSeasonOpta) VALUES (992401, 992, 'TESTCJA UTIL', 0, '20990101', '20990601', -1, -1)")
                 ' C12
                 Dim fila = Abrir_Util(10)
                 fila.Cells("FechaInicioDMA").Value = "01-02-2099"
@@ -81,20 +81,20 @@ Public Class CompeticionesUtilTests
                 frmCom_AYU = New frmCompeticiones_AYUDA
                 frmCom_AYU.Show()
                 ' C7: the whole document, loaded from the Config folder and saved to Documentacion.
-                TelevisionesTests.Elegir(frmCom_AYU.cb_idTipoClasificacion, -1)
+                Elegir(frmCom_AYU.cb_idTipoClasificacion, -1)
                 Assert.Contains("TIPOS DE CLASIFICACIONES", frmCom_AYU.RichTextBox.Text)
                 IO.File.Delete("c:\Documentacion\Clasificaciones\TiposClasificaciones.rtf")
                 frmCom_AYU.btnAceptar.PerformClick()
                 Assert.True(IO.File.Exists("c:\Documentacion\Clasificaciones\TiposClasificaciones.rtf"))
 
                 ' The help text of one type, kept in Conceptos.
-                TelevisionesTests.Elegir(frmCom_AYU.cb_idTipoClasificacion, 1)
+                Elegir(frmCom_AYU.cb_idTipoClasificacion, 1)
                 frmCom_AYU.RichTextBox.Text = "TESTCJA AYUDA"
                 frmCom_AYU.btnAceptar.PerformClick()
                 frmCom_AYU.Close()
                 Assert.Equal("TESTCJA AYUDA", Leer("SELECT descripcion FROM Conceptos WHERE idTipo = 10 AND idConcepto = 1"))
             Finally
-                CompeticionesTests.Ejecutar("UPDATE Conceptos SET descripcion = ? WHERE idTipo = 10 AND idConcepto = 1", sGuardado)
+                Ejecutar("UPDATE Conceptos SET descripcion = ? WHERE idTipo = 10 AND idConcepto = 1", sGuardado)
                 CompeticionesTests.Borrar_Filas()
             End Try
         End Using
@@ -104,22 +104,22 @@ Public Class CompeticionesUtilTests
     Public Sub Puntos_por_puesto_se_guardan_por_diez_y_no_se_duplican()
         Using mdi = CompeticionesTests.Abrir_Competiciones(), reloj = JugadoresTests.Responder_Mensajes()
             Try
-                CompeticionesTests.Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idCompeUnico, idEstado, NJornadas) VALUES (992601, 992, 'TESTCJA GP', 992601, 0, 3)")
-                CompeticionesTests.Ejecutar("INSERT INTO PuntosTipos (idCompeUnico, idPruebaUnico, nbPruebaPuntos) VALUES (992601, 1, 'Carrera')")
+                Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idCompeUnico, idEstado, NJornadas) VALUES (992601, 992, 'TESTCJA GP', 992601, 0, 3)")
+                Ejecutar("INSERT INTO PuntosTipos (idCompeUnico, idPruebaUnico, nbPruebaPuntos) VALUES (992601, 1, 'Carrera')")
                 ' C11, as for the motor sports (frmCompeticiones.Cambiar_Deporte).
                 frmCom_PUN.Cambiar_de_Deporte()
                 mdi.Reorganizar_Formularios(frmCom_PUN, "menuFrmPuntos")
                 Dim frm As frmCompeticiones_PUNTOS = frmCom_PUN
                 CompeticionesTests.Elegir_Fila(frm, frm.dgvCom, "idCompe", 992601)
                 Assert.Equal(6, frm.cbJor.Items.Count)
-                TelevisionesTests.Elegir(frm.cbJor, 99)
+                Elegir(frm.cbJor, 99)
                 frm.txt_Puesto.Text = "1"
                 frm.txt_Puntos.Text = "25"
                 frm.btnAceptar.PerformClick()
                 Assert.Equal("250", Leer("SELECT Puntos FROM Puntos WHERE idCompeUnico = 992601 AND Jornada = 99 AND idPruebaUnico = 1 AND Puesto = 1"))
                 Assert.Equal(25, CInt(frm.dgvPun.Rows(0).Cells("Puntos").Value))
 
-                TelevisionesTests.Elegir(frm.cbJor, 99)
+                Elegir(frm.cbJor, 99)
                 frm.txt_Puesto.Text = "1"
                 frm.txt_Puntos.Text = "18"
                 frm.btnAceptar.PerformClick()

@@ -51,21 +51,21 @@ Public Class EquiposTests
                                  "DELETE FROM Entrenadores WHERE idDeporte = 997", "DELETE FROM EntrenadoresEquipos WHERE idEquipo BETWEEN 997000 AND 997999",
                                  "DELETE FROM Equipaciones WHERE idEquipo BETWEEN 997000 AND 997999", "DELETE FROM Competiciones WHERE idCompe = 997001",
                                  "DELETE FROM EquiposTemporadas WHERE idCompe = 997001", "DELETE FROM Calendario WHERE idCompe = 997001"}
-            JugadoresTests.Ejecutar(s)
+            Ejecutar(s)
         Next
     End Sub
 
     ''' <summary>Own sport, range, stadium, president and coaches; a team 997000 when asked.</summary>
     Friend Shared Sub Crear_Filas(Optional ByVal bEquipo As Boolean = True)
-        JugadoresTests.Conectar()
+        Conectar()
         Borrar_Filas()
-        JugadoresTests.Ejecutar("INSERT INTO Conceptos (idTipo, idConcepto, nbConcepto, abrConcepto) VALUES (4, 997, 'TESTCJB DEPORTE', 'TCJ'), (25, 97, 'TESTCJB AYUDANTE', ''), (25, 98, 'TESTCJB DELEGADO', '')")
-        JugadoresTests.Ejecutar("INSERT INTO Rangos (Tabla, idDeporte, Desde, Hasta) VALUES ('EQUIPOS', 997, 997000, 997999)")
-        JugadoresTests.Ejecutar("INSERT INTO Estadios (idEstadio, nbEstadio, idDeporte, Pais, Localidad, Provincia) VALUES (997001, 'TESTCJB ESTADIO', 997, 'ESP', 'VIGO', 'PONTEVEDRA')")
-        JugadoresTests.Ejecutar("INSERT INTO Presidentes (idPresidente, nbPresidente, Pais) VALUES (997001, 'TESTCJB PRESIDENTE', 'ESP')")
-        JugadoresTests.Ejecutar("INSERT INTO Entrenadores (idEntrenador, nbEntrenador, idDeporte, idTipoEntrenador) VALUES (997001, 'TESTCJB MISTER', 997, 1), (997002, 'TESTCJB DELEGADO UNO', 997, 98)")
+        Ejecutar("INSERT INTO Conceptos (idTipo, idConcepto, nbConcepto, abrConcepto) VALUES (4, 997, 'TESTCJB DEPORTE', 'TCJ'), (25, 97, 'TESTCJB AYUDANTE', ''), (25, 98, 'TESTCJB DELEGADO', '')")
+        Ejecutar("INSERT INTO Rangos (Tabla, idDeporte, Desde, Hasta) VALUES ('EQUIPOS', 997, 997000, 997999)")
+        Ejecutar("INSERT INTO Estadios (idEstadio, nbEstadio, idDeporte, Pais, Localidad, Provincia) VALUES (997001, 'TESTCJB ESTADIO', 997, 'ESP', 'VIGO', 'PONTEVEDRA')")
+        Ejecutar("INSERT INTO Presidentes (idPresidente, nbPresidente, Pais) VALUES (997001, 'TESTCJB PRESIDENTE', 'ESP')")
+        Ejecutar("INSERT INTO Entrenadores (idEntrenador, nbEntrenador, idDeporte, idTipoEntrenador) VALUES (997001, 'TESTCJB MISTER', 997, 1), (997002, 'TESTCJB DELEGADO UNO', 997, 98)")
         If bEquipo Then
-            JugadoresTests.Ejecutar("INSERT INTO Equipos (idEquipo, nbEquipo, abrEquipo, idDeporte, Division, idTipoEquipo, Pais, Localidad, Provincia, idEstadio, idPresidente, idEntrenador) " &
+            Ejecutar("INSERT INTO Equipos (idEquipo, nbEquipo, abrEquipo, idDeporte, Division, idTipoEquipo, Pais, Localidad, Provincia, idEstadio, idPresidente, idEntrenador) " &
                                     "VALUES (997000, 'TESTCJB EQUIPO', 'TCE', 997, 1, 1, 'ESP', 'VIGO', 'PONTEVEDRA', 997001, 997001, 997001)")
         End If
         CodigoDeporte = DEP : NombreDeporte = "TESTCJB DEPORTE" : Nivel_Usuario = 99
@@ -86,14 +86,14 @@ Public Class EquiposTests
                 Dim frm As frmEquipos_MNTO = frmEqu_MNTO
                 frm.txt_nbEquipo.Text = "TESTCJB NUEVO"
                 frm.txt_abrEquipo.Text = "TCN"
-                TelevisionesTests.Elegir(frm.cb_Division, 1)
-                TelevisionesTests.Elegir(frm.cb_Pais, "ESP")
-                TelevisionesTests.Elegir(frm.cb_idEstadio, 997001)
-                TelevisionesTests.Elegir(frm.cb_idPresidente, 997001)
-                TelevisionesTests.Elegir(frm.cb_idEntrenador, 997001)
+                Elegir(frm.cb_Division, 1)
+                Elegir(frm.cb_Pais, "ESP")
+                Elegir(frm.cb_idEstadio, 997001)
+                Elegir(frm.cb_idPresidente, 997001)
+                Elegir(frm.cb_idEntrenador, 997001)
                 frm.btnAceptar.PerformClick()
                 Assert.Equal({"EQUIPO DADO DE ALTA"}, m.Textos)
-                Assert.Equal("TESTCJB NUEVO:VIGO:PONTEVEDRA:997001:997001", JugadoresTests.Valor("SELECT CONCAT(nbEquipo, ':', Localidad, ':', Provincia, ':', idEstadio, ':', idPresidente) FROM Equipos WHERE idEquipo = 997000 AND idDeporte = 997 AND abrEquipo = 'TCN'"))
+                Assert.Equal("TESTCJB NUEVO:VIGO:PONTEVEDRA:997001:997001", Valor("SELECT CONCAT(nbEquipo, ':', Localidad, ':', Provincia, ':', idEstadio, ':', idPresidente) FROM Equipos WHERE idEquipo = 997000 AND idDeporte = 997 AND abrEquipo = 'TCN'"))
                 Assert.Equal("1", frm.txtTotal.Text)
             Finally
                 Borrar_Filas()
@@ -117,11 +117,11 @@ Public Class EquiposTests
                 Assert.Equal("997000", frm.txt_idEquipo.Text)
                 frm.txt_nbEquipo.Text = "TESTCJB CAMBIADO"
                 frm.btnModificar.PerformClick()
-                Assert.Equal("TESTCJB CAMBIADO", JugadoresTests.Valor("SELECT nbEquipo FROM Equipos WHERE idEquipo = 997000 AND usrModif LIKE '20300101-%-930-TEST'"))
+                Assert.Equal("TESTCJB CAMBIADO", Valor("SELECT nbEquipo FROM Equipos WHERE idEquipo = 997000 AND usrModif LIKE '20300101-%-930-TEST'"))
                 ' E4: pick it again and delete it.
                 Clic(frm.dgvEqu, Fila(frm.dgvEqu, "idEquipo", 997000))
                 frm.btnEliminar.PerformClick()
-                Assert.Equal(0, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM Equipos WHERE idEquipo = 997000")))
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Equipos WHERE idEquipo = 997000")))
                 Assert.Equal({"EQUIPO MODIFICADO", "SE VA A ELIMINAR EL EQUIPO DE LA BASE DE DATOS" & vbCr & vbCr & "¿ESTÁS SEGUROS ?", "EQUIPO DADO DE BAJA"}, m.Textos)
             Finally
                 Borrar_Filas()
@@ -148,7 +148,7 @@ Public Class EquiposTests
                         Select Case paso
                             Case 1
                                 sRol = dlg.Label1.Text
-                                TelevisionesTests.Elegir(dlg.cb_idEntrenador, 997002)
+                                Elegir(dlg.cb_idEntrenador, 997002)
                                 dlg.txt_FechaAlta.Text = "01-07-2030"
                                 dlg.btnAceptar.PerformClick()
                             Case 2
@@ -161,7 +161,7 @@ Public Class EquiposTests
                     End Sub
                 reloj.Start()
                 Clic(frm.dgvEnt, iRol)
-                Assert.Equal("997002:7:20300701:20310630", JugadoresTests.Valor("SELECT CONCAT(idEntrenador, ':', idEstado, ':', FechaAlta, ':', FechaBaja) FROM EntrenadoresEquipos WHERE idEquipo = 997000"))
+                Assert.Equal("997002:7:20300701:20310630", Valor("SELECT CONCAT(idEntrenador, ':', idEstado, ':', FechaAlta, ':', FechaBaja) FROM EntrenadoresEquipos WHERE idEquipo = 997000"))
                 Assert.Equal("TESTCJB DELEGADO", sRol)
                 Assert.Equal("TESTCJB DELEGADO dado de Alta en el Equipo", m.Textos(0))
             Finally
@@ -182,7 +182,7 @@ Public Class EquiposTests
                 Dim txt = frm.Controls.Find("TEXTO_2_2", True).OfType(Of TextBox).Single()
                 txt.Text = "FF8000"
                 frm.btnAceptar.PerformClick()
-                Assert.Equal("2:2:33023:FF8000", JugadoresTests.Valor("SELECT CONCAT(idEquipacion, ':', idPrenda, ':', codColor, ':', codColorHtml) FROM Equipaciones WHERE idEquipo = 997000"))
+                Assert.Equal("2:2:33023:FF8000", Valor("SELECT CONCAT(idEquipacion, ':', idPrenda, ':', codColor, ':', codColorHtml) FROM Equipaciones WHERE idEquipo = 997000"))
                 ' The team screen's Equipación button shows the saved kit.
                 frm.btnCancelar.PerformClick()
                 mdi.menuFrmEQU.PerformClick()
@@ -199,8 +199,8 @@ Public Class EquiposTests
     <Fact>
     Public Sub E7_nombre_y_division_del_equipo_en_la_competicion()
         Crear_Filas()
-        JugadoresTests.Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoCompe, idTipoEquipo, Temporada) VALUES (997001, 997, 'TESTCJB LIGA', 0, 1, 1, 2030)")
-        JugadoresTests.Ejecutar("INSERT INTO EquiposTemporadas (idCompe, idEquipo, nbEquipoTem, Division) VALUES (997001, 997000, 'TESTCJB', 1)")
+        Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoCompe, idTipoEquipo, Temporada) VALUES (997001, 997, 'TESTCJB LIGA', 0, 1, 1, 2030)")
+        Ejecutar("INSERT INTO EquiposTemporadas (idCompe, idEquipo, nbEquipoTem, Division) VALUES (997001, 997000, 'TESTCJB', 1)")
         Using mdi = Abrir_Equipos(), m As New Mensajes
             Try
                 mdi.menufrmEqu_COMPE.PerformClick()
@@ -214,10 +214,10 @@ Public Class EquiposTests
                 ' Not in the calendar: refused.
                 frm.Btn_Salvar.PerformClick()
                 Assert.StartsWith("Este equipo no esta incluido en los calendarios", m.Textos(0))
-                JugadoresTests.Ejecutar("INSERT INTO Calendario (idCompe, idCal, idLoc, idVis) VALUES (997001, 1, 997000, 5)")
+                Ejecutar("INSERT INTO Calendario (idCompe, idCal, idLoc, idVis) VALUES (997001, 1, 997000, 5)")
                 frm.Btn_Salvar.PerformClick()
                 Assert.Equal("Datos salvados.", m.Textos.Last())
-                Assert.Equal("2:TESTCJB 2030:2030:997", JugadoresTests.Valor("SELECT CONCAT(Division, ':', nbEquipoTem, ':', Temporada, ':', idDeporte) FROM EquiposTemporadas WHERE idCompe = 997001 AND idEquipo = 997000"))
+                Assert.Equal("2:TESTCJB 2030:2030:997", Valor("SELECT CONCAT(Division, ':', nbEquipoTem, ':', Temporada, ':', idDeporte) FROM EquiposTemporadas WHERE idCompe = 997001 AND idEquipo = 997000"))
             Finally
                 Borrar_Filas()
             End Try
@@ -231,20 +231,20 @@ Public Class EquiposTests
             Try
                 Dim frm As frmEquipos_MNTO = frmEqu_MNTO
                 ' The range 997000-997000 is full: the id the allocator gives is -1.
-                JugadoresTests.Ejecutar("UPDATE Rangos SET Hasta = 997000 WHERE idDeporte = 997")
+                Ejecutar("UPDATE Rangos SET Hasta = 997000 WHERE idDeporte = 997")
                 Assert.Equal(-1, Sacar_Maximo_id_Tabla_con_Rangos("Equipos", "idEquipo", "", "EQUIPOS", DEP))
                 ' No range at all: the screen shows the error and writes nothing.
-                JugadoresTests.Ejecutar("DELETE FROM Rangos WHERE idDeporte = 997")
+                Ejecutar("DELETE FROM Rangos WHERE idDeporte = 997")
                 frm.txt_nbEquipo.Text = "TESTCJB SIN RANGO"
                 frm.txt_abrEquipo.Text = "TSR"
-                TelevisionesTests.Elegir(frm.cb_Division, 1)
-                TelevisionesTests.Elegir(frm.cb_Pais, "ESP")
-                TelevisionesTests.Elegir(frm.cb_idEstadio, 997001)
-                TelevisionesTests.Elegir(frm.cb_idPresidente, 997001)
-                TelevisionesTests.Elegir(frm.cb_idEntrenador, 997001)
+                Elegir(frm.cb_Division, 1)
+                Elegir(frm.cb_Pais, "ESP")
+                Elegir(frm.cb_idEstadio, 997001)
+                Elegir(frm.cb_idPresidente, 997001)
+                Elegir(frm.cb_idEntrenador, 997001)
                 Assert.True(frm.Chequear_Campos("A"))
                 frm.Grabar_Equipos("A")
-                Assert.Equal(1, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM Equipos WHERE idDeporte = 997")))
+                Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM Equipos WHERE idDeporte = 997")))
                 Assert.Equal({"NO EXISTEN RANGOS SUFICIENTES EN LA TABLA 'EQUIPOS", "NO EXISTEN RANGOS SUFICIENTES EN LA TABLA 'EQUIPOS'", "ERROR EN RANGOS. NO SE GRABA EL EQUIPO ON ID = -1"}, m.Textos)
             Finally
                 Borrar_Filas()
@@ -262,11 +262,11 @@ Public Class EquiposTests
                 frm.txt_abrEquipo.Text = "TC"
                 Assert.False(frm.Chequear_Campos("A"))
                 frm.txt_abrEquipo.Text = "TCE"
-                TelevisionesTests.Elegir(frm.cb_Division, 1)
-                TelevisionesTests.Elegir(frm.cb_Pais, "ESP")
-                TelevisionesTests.Elegir(frm.cb_idEstadio, 997001)
-                TelevisionesTests.Elegir(frm.cb_idPresidente, 997001)
-                TelevisionesTests.Elegir(frm.cb_idEntrenador, 997001)
+                Elegir(frm.cb_Division, 1)
+                Elegir(frm.cb_Pais, "ESP")
+                Elegir(frm.cb_idEstadio, 997001)
+                Elegir(frm.cb_idPresidente, 997001)
+                Elegir(frm.cb_idEntrenador, 997001)
                 Assert.False(frm.Chequear_Campos("A"))
                 Assert.Equal({"Debe de introducir el NOMBRE CORTO del Equipo con 3 caracteres", "YA EXISTE UN EQUIPO CON EL MISMO NOMBRE"}, m.Textos)
             Finally

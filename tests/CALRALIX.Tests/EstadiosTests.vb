@@ -20,14 +20,14 @@ Public Class EstadiosTests
                 Dim frm As frmEstadios_MNTO = frmEST_MNTO
                 Assert.Equal(1, frm.dgvMnto.RowCount)
                 ' ES2: a new stadium takes MAX(idEstadio)+1.
-                Dim idNuevo As Integer = CInt(JugadoresTests.Valor("SELECT MAX(idEstadio) + 1 FROM Estadios"))
+                Dim idNuevo As Integer = CInt(Valor("SELECT MAX(idEstadio) + 1 FROM Estadios"))
                 frm.txt_nbEstadio.Text = "TESTCJB CAMPO NUEVO"
                 frm.txt_Capacidad.Text = "D"
-                TelevisionesTests.Elegir(frm.cb_Pais, "ESP")
+                Elegir(frm.cb_Pais, "ESP")
                 frm.txt_Localidad.Text = "LUGO" : frm.txt_Provincia.Text = "LUGO"
                 frm.txt_Coordenadas.Text = "(43.0,-7.5)"
                 frm.btnAceptar.PerformClick()
-                Assert.Equal("0:LUGO:(43.0,-7.5)", JugadoresTests.Valor("SELECT CONCAT(Capacidad, ':', Localidad, ':', Coordenadas) FROM Estadios WHERE idEstadio = ? AND idDeporte = 997 AND nbEstadio = 'TESTCJB CAMPO NUEVO'", idNuevo))
+                Assert.Equal("0:LUGO:(43.0,-7.5)", Valor("SELECT CONCAT(Capacidad, ':', Localidad, ':', Coordenadas) FROM Estadios WHERE idEstadio = ? AND idDeporte = 997 AND nbEstadio = 'TESTCJB CAMPO NUEVO'", idNuevo))
                 Assert.Equal(2, frm.dgvMnto.RowCount)
                 ' ES1: capacity "D" finds the unknown ones.
                 frm.txt_Capacidad.Text = "D"
@@ -37,10 +37,10 @@ Public Class EstadiosTests
                 EquiposTests.Clic(frm.dgvMnto, 0)
                 frm.txt_Capacidad.Text = "12000"
                 frm.btnModificar.PerformClick()
-                Assert.Equal(12000, CInt(JugadoresTests.Valor("SELECT Capacidad FROM Estadios WHERE idEstadio = ?", idNuevo)))
+                Assert.Equal(12000, CInt(Valor("SELECT Capacidad FROM Estadios WHERE idEstadio = ?", idNuevo)))
                 EquiposTests.Clic(frm.dgvMnto, EquiposTests.Fila(frm.dgvMnto, "idEstadio", idNuevo))
                 frm.btnEliminar.PerformClick()
-                Assert.Equal(0, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM Estadios WHERE idEstadio = ?", idNuevo)))
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Estadios WHERE idEstadio = ?", idNuevo)))
                 Assert.Equal({"ESTADIO DADO DE ALTA", "ESTADIO MODIFICADO", "SE VA A ELIMINAR EL ESTADIO" & vbCr & vbCr & "¿ ESTÁS SEGURO ?", "ESTADIO ELIMINADO"}, m.Textos)
             Finally
                 EquiposTests.Borrar_Filas()
@@ -62,14 +62,14 @@ Public Class EstadiosTests
                         reloj.Stop()
                         frmEST_MNTO.txt_nbEstadio.Text = "TESTCJB CAMPO EQUIPO"
                         frmEST_MNTO.txt_Capacidad.Text = "500"
-                        TelevisionesTests.Elegir(frmEST_MNTO.cb_Pais, "ESP")
+                        Elegir(frmEST_MNTO.cb_Pais, "ESP")
                         frmEST_MNTO.btnAceptar.PerformClick()
                     End Sub
                 reloj.Start()
                 frmEST_MNTO = Nothing
                 frmEqu_MNTO.btnEstadio.PerformClick()
                 Assert.Null(frmEST_MDI)
-                Assert.Equal(1, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM Estadios WHERE nbEstadio = 'TESTCJB CAMPO EQUIPO' AND idDeporte = 997")))
+                Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM Estadios WHERE nbEstadio = 'TESTCJB CAMPO EQUIPO' AND idDeporte = 997")))
                 Assert.Equal({"ESTADIO DADO DE ALTA"}, m.Textos)
             Finally
                 EquiposTests.Borrar_Filas()
@@ -81,27 +81,27 @@ Public Class EstadiosTests
     Public Sub ES5_estadios_de_la_competicion_por_pais_observaciones_y_calendario()
         Using mdi = Abrir_Estadios(), m As New EquiposTests.Mensajes
             Try
-                JugadoresTests.Ejecutar("INSERT INTO Estadios (idEstadio, nbEstadio, idDeporte, Pais, Observaciones) VALUES (997002, 'TESTCJB OTRO', 997, 'ESP', 'CUBIERTO')")
-                JugadoresTests.Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoCompe, Temporada) VALUES (997001, 997, 'TESTCJB LIGA', 0, 1, 2030)")
-                JugadoresTests.Ejecutar("INSERT INTO Calendario (idCompe, idCal, idLoc, idVis, idEstadio) VALUES (997001, 1, 1, 2, 997001)")
+                Ejecutar("INSERT INTO Estadios (idEstadio, nbEstadio, idDeporte, Pais, Observaciones) VALUES (997002, 'TESTCJB OTRO', 997, 'ESP', 'CUBIERTO')")
+                Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoCompe, Temporada) VALUES (997001, 997, 'TESTCJB LIGA', 0, 1, 2030)")
+                Ejecutar("INSERT INTO Calendario (idCompe, idCal, idLoc, idVis, idEstadio) VALUES (997001, 1, 1, 2, 997001)")
                 mdi.menuFrmCompe.PerformClick()
                 Dim frm As frmEstadios_COMPE = frmEST_COMPE
                 frm.Cambiar_de_Deporte("")
                 ' The pool filters by country and remarks.
-                TelevisionesTests.Elegir(frm.cb_Pais, "ESP")
+                Elegir(frm.cb_Pais, "ESP")
                 frm.txt_Observaciones.Text = "CUBI*"
                 frm.btnBuscar.PerformClick()
                 Assert.Equal("997002", CStr(frm.dgvMnto(0, 0).Value) & If(frm.dgvMnto.RowCount = 1, "", "+"))
-                TelevisionesTests.Elegir(frm.cbCom, 997001)
+                Elegir(frm.cbCom, 997001)
                 ' Take the calendar's stadium, add the other one by its row button, save.
                 frm.btnCal.PerformClick()
                 EquiposTests.Clic(frm.dgvMnto, 0, 2, "OnCellContentClick")
                 Assert.Equal("2", frm.txtTotalCOM.Text)
                 frm.btnActualizar.PerformClick()
-                Assert.Equal("997001,997002", JugadoresTests.Valor("SELECT GROUP_CONCAT(idEstadio ORDER BY idEstadio) FROM EstadiosTemporadas WHERE idCompe = 997001"))
+                Assert.Equal("997001,997002", Valor("SELECT GROUP_CONCAT(idEstadio ORDER BY idEstadio) FROM EstadiosTemporadas WHERE idCompe = 997001"))
                 Assert.Equal({"ESTADIOS ACTUALIZADOS"}, m.Textos)
             Finally
-                JugadoresTests.Ejecutar("DELETE FROM EstadiosTemporadas WHERE idCompe = 997001")
+                Ejecutar("DELETE FROM EstadiosTemporadas WHERE idCompe = 997001")
                 EquiposTests.Borrar_Filas()
             End Try
         End Using
@@ -116,7 +116,7 @@ Public Class EstadiosTests
                 Assert.False(frm.Chequear_Campos("A"))
                 frm.txt_nbEstadio.Text = "TESTCJB ESTADIO"
                 frm.txt_Capacidad.Text = "100"
-                TelevisionesTests.Elegir(frm.cb_Pais, "ESP")
+                Elegir(frm.cb_Pais, "ESP")
                 frm.txt_Coordenadas.Text = "43N"
                 Assert.False(frm.Chequear_Campos("A"))
                 frm.txt_Coordenadas.Text = ""

@@ -29,16 +29,16 @@ Public Class ExcelExportTests
 
     <Fact>
     Public Sub Alias_Excel_escribe_las_traducciones_en_xls_y_csv()
-        JugadoresTests.Conectar()
+        Conectar()
         For Each t In {"Competiciones WHERE idCompe = 994701", "Equipos WHERE idEquipo IN (994701, 994702)", "EquiposTemporadas WHERE idCompe = 994701",
                        "Alias WHERE idTipoItem = 2 AND idItem IN (994701, 994702)", "AliasClientes WHERE idCliente = 994"}
-            JugadoresTests.Ejecutar("DELETE FROM " & t)
+            Ejecutar("DELETE FROM " & t)
         Next
-        JugadoresTests.Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado) VALUES (994701, 994, 'TESTXLS LIGA', 0)")
-        JugadoresTests.Ejecutar("INSERT INTO Equipos (idEquipo, nbEquipo, idDeporte) VALUES (994701, 'TESTXLS UNO', 994), (994702, 'TESTXLS DOS', 994)")
-        JugadoresTests.Ejecutar("INSERT INTO EquiposTemporadas (idCompe, idEquipo) VALUES (994701, 994701), (994701, 994702)")
-        JugadoresTests.Ejecutar("INSERT INTO Alias (idTipoItem, idAlias, idItem, nbAlias) VALUES (2, 9941, 994701, 'ONE'), (2, 9942, 994702, 'DEUX')")
-        JugadoresTests.Ejecutar("INSERT INTO AliasClientes (idCliente, nbCliente, lstIdAlias, lstNbAlias) VALUES (994, 'TESTXLS', '9941,9942', 'EN,FR')")
+        Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado) VALUES (994701, 994, 'TESTXLS LIGA', 0)")
+        Ejecutar("INSERT INTO Equipos (idEquipo, nbEquipo, idDeporte) VALUES (994701, 'TESTXLS UNO', 994), (994702, 'TESTXLS DOS', 994)")
+        Ejecutar("INSERT INTO EquiposTemporadas (idCompe, idEquipo) VALUES (994701, 994701), (994701, 994702)")
+        Ejecutar("INSERT INTO Alias (idTipoItem, idAlias, idItem, nbAlias) VALUES (2, 9941, 994701, 'ONE'), (2, 9942, 994702, 'DEUX')")
+        Ejecutar("INSERT INTO AliasClientes (idCliente, nbCliente, lstIdAlias, lstNbAlias) VALUES (994, 'TESTXLS', '9941,9942', 'EN,FR')")
         Dim sFichero = "C:\Drasara\Doc\Traducciones_TESTXLS"
         File.Delete(sFichero & ".xls")
         File.Delete(sFichero & ".csv")

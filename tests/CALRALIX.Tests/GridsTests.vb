@@ -13,9 +13,9 @@ Public Class GridsTests
 
     <Fact>
     Public Sub Presidentes_se_listan_y_se_buscan_en_su_grid()
-        JugadoresTests.Conectar()
-        JugadoresTests.Ejecutar("DELETE FROM Presidentes WHERE idPresidente IN (998901, 998902)")
-        JugadoresTests.Ejecutar("INSERT INTO Presidentes (idPresidente, nbPresidente, Pais, FechaNac) VALUES (998901, 'TESTCAL PRESIDENTE A', 'ESP', '19500101'), (998902, 'TESTCAL PRESIDENTE B', 'ESP', '')")
+        Conectar()
+        Ejecutar("DELETE FROM Presidentes WHERE idPresidente IN (998901, 998902)")
+        Ejecutar("INSERT INTO Presidentes (idPresidente, nbPresidente, Pais, FechaNac) VALUES (998901, 'TESTCAL PRESIDENTE A', 'ESP', '19500101'), (998902, 'TESTCAL PRESIDENTE B', 'ESP', '')")
         Try
             Using frm As New frmPresidentes
                 frm.Show()
@@ -27,15 +27,15 @@ Public Class GridsTests
                 Assert.Equal({"998901"}, Columna(frm.dgvMnto, "idPresidente").ToArray())
             End Using
         Finally
-            JugadoresTests.Ejecutar("DELETE FROM Presidentes WHERE idPresidente IN (998901, 998902)")
+            Ejecutar("DELETE FROM Presidentes WHERE idPresidente IN (998901, 998902)")
         End Try
     End Sub
 
     <Fact>
     Public Sub Productos_se_listan_en_su_grid()
-        JugadoresTests.Conectar()
-        JugadoresTests.Ejecutar("DELETE FROM Productos WHERE idProducto IN (99801, 99802)")
-        JugadoresTests.Ejecutar("INSERT INTO Productos (idProducto, siglasProducto, nbProducto, idTipoXml) VALUES (99801, 'TC1', 'TESTCAL PRODUCTO 1', 3), (99802, 'TC2', 'TESTCAL PRODUCTO 2', 4)")
+        Conectar()
+        Ejecutar("DELETE FROM Productos WHERE idProducto IN (99801, 99802)")
+        Ejecutar("INSERT INTO Productos (idProducto, siglasProducto, nbProducto, idTipoXml) VALUES (99801, 'TC1', 'TESTCAL PRODUCTO 1', 3), (99802, 'TC2', 'TESTCAL PRODUCTO 2', 4)")
         Try
             Using frm As New frmServicios_PRO
                 frm.Show()
@@ -43,16 +43,16 @@ Public Class GridsTests
                 Assert.Contains("TC2", Columna(frm.dgvMnto, "SiglasProducto"))
             End Using
         Finally
-            JugadoresTests.Ejecutar("DELETE FROM Productos WHERE idProducto IN (99801, 99802)")
+            Ejecutar("DELETE FROM Productos WHERE idProducto IN (99801, 99802)")
         End Try
     End Sub
 
     ''' <summary>The services screen asks for the products of one XML type only.</summary>
     <Fact>
     Public Sub Productos_de_un_tipo_de_xml()
-        JugadoresTests.Conectar()
-        JugadoresTests.Ejecutar("DELETE FROM Productos WHERE idProducto IN (99801, 99802)")
-        JugadoresTests.Ejecutar("INSERT INTO Productos (idProducto, siglasProducto, nbProducto, idTipoXml) VALUES (99801, 'TC1', 'TESTCAL PRODUCTO 1', 3), (99802, 'TC2', 'TESTCAL PRODUCTO 2', 4)")
+        Conectar()
+        Ejecutar("DELETE FROM Productos WHERE idProducto IN (99801, 99802)")
+        Ejecutar("INSERT INTO Productos (idProducto, siglasProducto, nbProducto, idTipoXml) VALUES (99801, 'TC1', 'TESTCAL PRODUCTO 1', 3), (99802, 'TC2', 'TESTCAL PRODUCTO 2', 4)")
         Try
             Using frm As New Form, dgv As New DataGridView
                 frm.Controls.Add(dgv)
@@ -63,7 +63,7 @@ Public Class GridsTests
                 Assert.All(Columna(dgv, "idTipoXml"), Sub(s) Assert.Equal("3", s))
             End Using
         Finally
-            JugadoresTests.Ejecutar("DELETE FROM Productos WHERE idProducto IN (99801, 99802)")
+            Ejecutar("DELETE FROM Productos WHERE idProducto IN (99801, 99802)")
         End Try
     End Sub
 
@@ -87,9 +87,9 @@ Public Class GridsTests
     ''' <summary>A national team's grid shows its own numbers for the players it called up.</summary>
     <Fact>
     Public Sub Seleccion_muestra_el_dorsal_de_la_seleccion()
-        JugadoresTests.Conectar()
-        JugadoresTests.Ejecutar("DELETE FROM Jugadores WHERE idJugador IN (998501, 998502)")
-        JugadoresTests.Ejecutar("INSERT INTO Jugadores (idJugador, idDeporte, idEquipo, idEquipoSeleccion, nbJugador, Pais, Dorsal, DorsalSeleccion) VALUES " &
+        Conectar()
+        Ejecutar("DELETE FROM Jugadores WHERE idJugador IN (998501, 998502)")
+        Ejecutar("INSERT INTO Jugadores (idJugador, idDeporte, idEquipo, idEquipoSeleccion, nbJugador, Pais, Dorsal, DorsalSeleccion) VALUES " &
                                 "(998501, 998, 0, 998100, 'TESTCAL CONVOCADO', 'TCX', 4, 11), (998502, 998, 0, 0, 'TESTCAL NO CONVOCADO', 'TCX', 5, 12)")
         Try
             Using dgv As New DataGridView
@@ -103,7 +103,7 @@ Public Class GridsTests
                 Next
             End Using
         Finally
-            JugadoresTests.Ejecutar("DELETE FROM Jugadores WHERE idJugador IN (998501, 998502)")
+            Ejecutar("DELETE FROM Jugadores WHERE idJugador IN (998501, 998502)")
         End Try
     End Sub
 

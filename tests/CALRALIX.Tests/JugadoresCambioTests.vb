@@ -34,17 +34,17 @@ Public Class JugadoresCambioTests
         For Each s As String In {"DELETE FROM Jugadores WHERE idDeporte = 993", "DELETE FROM Equipos WHERE idDeporte = 993",
                                  "DELETE FROM Competiciones WHERE idDeporte = 993", "DELETE FROM JugadoresTemporadas WHERE idCompe BETWEEN 993000 AND 993999",
                                  "DELETE FROM ConceptosDeportes WHERE idDeporte = 993", "DELETE FROM Conceptos WHERE idTipo = 4 AND idConcepto = 993"}
-            JugadoresTests.Ejecutar(s)
+            Ejecutar(s)
         Next
     End Sub
 
     ''' <summary>Own sport, two clubs (993001, 993002) and players 993001 (dorsal 7) and 993002 (dorsal 11, of the second club).</summary>
     Friend Shared Sub Crear_Filas()
-        JugadoresTests.Conectar()
+        Conectar()
         Borrar_Filas()
-        JugadoresTests.Ejecutar("INSERT INTO Conceptos (idTipo, idConcepto, nbConcepto, abrConcepto) VALUES (4, 993, 'TESTCJD DEPORTE', 'TCD')")
-        JugadoresTests.Ejecutar("INSERT INTO Equipos (idEquipo, nbEquipo, abrEquipo, idDeporte, idTipoEquipo, Pais) VALUES (993001, 'TESTCJD CLUB UNO', 'CU1', 993, 1, 'ESP'), (993002, 'TESTCJD CLUB DOS', 'CU2', 993, 1, 'ESP')")
-        JugadoresTests.Ejecutar("INSERT INTO Jugadores (idJugador, idDeporte, idEquipo, idEquipoPlantilla, nbJugador, ncJugador, Pais, PaisNac, FechaNac, Dorsal) VALUES " &
+        Ejecutar("INSERT INTO Conceptos (idTipo, idConcepto, nbConcepto, abrConcepto) VALUES (4, 993, 'TESTCJD DEPORTE', 'TCD')")
+        Ejecutar("INSERT INTO Equipos (idEquipo, nbEquipo, abrEquipo, idDeporte, idTipoEquipo, Pais) VALUES (993001, 'TESTCJD CLUB UNO', 'CU1', 993, 1, 'ESP'), (993002, 'TESTCJD CLUB DOS', 'CU2', 993, 1, 'ESP')")
+        Ejecutar("INSERT INTO Jugadores (idJugador, idDeporte, idEquipo, idEquipoPlantilla, nbJugador, ncJugador, Pais, PaisNac, FechaNac, Dorsal) VALUES " &
                                 "(993001, 993, 993001, 993001, 'TESTCJD JUAN', 'TESTCJD JUAN PEREZ', 'ESP', 'ESP', '19950101', 7), " &
                                 "(993002, 993, 993002, 993002, 'TESTCJD PEDRO', 'TESTCJD PEDRO GIL', 'ESP', 'ESP', '19960202', 11)")
         CodigoDeporte = DEP : NombreDeporte = "TESTCJD DEPORTE" : Nivel_Usuario = 99
@@ -79,7 +79,7 @@ Public Class JugadoresCambioTests
                 ' Number 11 is taken in CLUB DOS: refused, nothing changes.
                 Dim sEquipoPlantilla As String = ""
                 Using Al_Abrir(Of frmJugadores_CAMBIO)(Sub(dlg)
-                                                          TelevisionesTests.Elegir(dlg.cb_idEquipoNuevo, 993002)
+                                                          Elegir(dlg.cb_idEquipoNuevo, 993002)
                                                           sEquipoPlantilla = dlg.txt_idEquipoPlantilla.Text
                                                           dlg.txt_DorsalNuevo.Text = "11"
                                                           dlg.btnAceptar_Nuevo.PerformClick()
@@ -88,18 +88,18 @@ Public Class JugadoresCambioTests
                 End Using
                 Assert.Equal("993002", sEquipoPlantilla)
                 Assert.Contains(msg.Textos, Function(s) s.StartsWith("YA EXISTE UN JUGADOR CON EL DORSAL 11"))
-                Assert.Equal("993001:993001:7", JugadoresTests.Valor("SELECT CONCAT(idEquipo, ':', idEquipoPlantilla, ':', Dorsal) FROM Jugadores WHERE idJugador = 993001"))
+                Assert.Equal("993001:993001:7", Valor("SELECT CONCAT(idEquipo, ':', idEquipoPlantilla, ':', Dorsal) FROM Jugadores WHERE idJugador = 993001"))
 
                 ' With number 12 he moves, squad team and all; the found row shows the new club.
                 Buscar_y_Pulsar(frm, 993001)
                 Using Al_Abrir(Of frmJugadores_CAMBIO)(Sub(dlg)
-                                                          TelevisionesTests.Elegir(dlg.cb_idEquipoNuevo, 993002)
+                                                          Elegir(dlg.cb_idEquipoNuevo, 993002)
                                                           dlg.txt_DorsalNuevo.Text = "12"
                                                           dlg.btnAceptar_Nuevo.PerformClick()
                                                       End Sub)
                     frm.btnCambioEquipo.PerformClick()
                 End Using
-                Assert.Equal("993002:993002:12", JugadoresTests.Valor("SELECT CONCAT(idEquipo, ':', idEquipoPlantilla, ':', Dorsal) FROM Jugadores WHERE idJugador = 993001"))
+                Assert.Equal("993002:993002:12", Valor("SELECT CONCAT(idEquipo, ':', idEquipoPlantilla, ':', Dorsal) FROM Jugadores WHERE idJugador = 993001"))
                 Dim i As Integer = EquiposTests.Fila(frm.dgvJug, "idJugador", 993001)
                 Assert.Equal("TESTCJD CLUB DOS", CStr(frm.dgvJug("nbEquipo", i).Value))
             Finally
@@ -117,7 +117,7 @@ Public Class JugadoresCambioTests
                 Buscar_y_Pulsar(frm, 993002)
                 frm.btnBajaCompe.PerformClick()
                 Assert.Contains("JUGADOR DADO DE BAJA DEL EQUIPO", msg.Textos)
-                Assert.Equal("9999:881:11", JugadoresTests.Valor("SELECT CONCAT(idEquipo, ':', idEquipoPlantilla, ':', Dorsal) FROM Jugadores WHERE idJugador = 993002"))
+                Assert.Equal("9999:881:11", Valor("SELECT CONCAT(idEquipo, ':', idEquipoPlantilla, ':', Dorsal) FROM Jugadores WHERE idJugador = 993002"))
                 Assert.Equal("* BAJA *", CStr(frm.dgvJug("nbEquipo", EquiposTests.Fila(frm.dgvJug, "idJugador", 993002)).Value))
             Finally
                 Borrar_Filas()

@@ -12,7 +12,7 @@ Public Class JugadoresMotorTests
         For Each s As String In {"DELETE FROM Jugadores WHERE idJugador BETWEEN 993800 AND 993899", "DELETE FROM Equipos WHERE idEquipo BETWEEN 993800 AND 993899",
                                  "DELETE FROM Competiciones WHERE idCompe = 993801", "DELETE FROM EquiposTemporadas WHERE idCompe = 993801",
                                  "DELETE FROM JugadoresTemporadas WHERE idCompe = 993801"}
-            JugadoresTests.Ejecutar(s)
+            Ejecutar(s)
         Next
         JugadoresCambioTests.Borrar_Filas()
     End Sub
@@ -21,10 +21,10 @@ Public Class JugadoresMotorTests
     Private Shared Function Abrir_Ciclismo() As frmJugadores
         JugadoresCambioTests.Crear_Filas()
         Borrar_Filas()
-        JugadoresTests.Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoEquipo, Division, Temporada) VALUES (993801, 9, 'TESTCJD VUELTA', 0, 1, 0, 2030)")
-        JugadoresTests.Ejecutar("INSERT INTO Equipos (idEquipo, nbEquipo, abrEquipo, idDeporte, idTipoEquipo, Pais) VALUES (993801, 'TESTCJD EQUIPO UNO', 'EQ1', 9, 1, 'ESP'), (993802, 'TESTCJD EQUIPO DOS', 'EQ2', 9, 1, 'ESP')")
-        JugadoresTests.Ejecutar("INSERT INTO EquiposTemporadas (idCompe, idEquipo, nbEquipoTem) VALUES (993801, 993801, 'TESTCJD EQUIPO UNO'), (993801, 993802, 'TESTCJD EQUIPO DOS')")
-        JugadoresTests.Ejecutar("INSERT INTO Jugadores (idJugador, idDeporte, idEquipo, idEquipoPlantilla, nbJugador, Pais, Dorsal, idDemarcacion) VALUES " &
+        Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoEquipo, Division, Temporada) VALUES (993801, 9, 'TESTCJD VUELTA', 0, 1, 0, 2030)")
+        Ejecutar("INSERT INTO Equipos (idEquipo, nbEquipo, abrEquipo, idDeporte, idTipoEquipo, Pais) VALUES (993801, 'TESTCJD EQUIPO UNO', 'EQ1', 9, 1, 'ESP'), (993802, 'TESTCJD EQUIPO DOS', 'EQ2', 9, 1, 'ESP')")
+        Ejecutar("INSERT INTO EquiposTemporadas (idCompe, idEquipo, nbEquipoTem) VALUES (993801, 993801, 'TESTCJD EQUIPO UNO'), (993801, 993802, 'TESTCJD EQUIPO DOS')")
+        Ejecutar("INSERT INTO Jugadores (idJugador, idDeporte, idEquipo, idEquipoPlantilla, nbJugador, Pais, Dorsal, idDemarcacion) VALUES " &
                                 "(993801, 9, 993801, 993801, 'TESTCJD ANA', 'ESP', 0, 0), (993802, 9, 993801, 993801, 'TESTCJD BEA', 'ESP', 0, 0), (993803, 9, 993802, 993802, 'TESTCJD CARLA', 'ESP', 31, 1)")
         CodigoDeporte = 9
         Return JugadoresCambioTests.Abrir_Jugadores()
@@ -35,7 +35,7 @@ Public Class JugadoresMotorTests
     End Function
 
     Private Shared Function Leer(ByVal sql As String) As String
-        Return CStr(JugadoresTests.Valor(sql))
+        Return CStr(Valor(sql))
     End Function
 
     <Fact>
@@ -45,7 +45,7 @@ Public Class JugadoresMotorTests
                 mdi.menuFrmJUG_Motor.PerformClick()
                 Dim mot As frmJugadores_MOTOR_CIC = frmJug_MOTOR
                 Assert.True(mot.Visible)
-                TelevisionesTests.Elegir(mot.cbCom, 993801)
+                Elegir(mot.cbCom, 993801)
                 Assert.Equal(2, mot.dgvEqu.RowCount)
                 EquiposTests.Clic(mot.dgvEqu, EquiposTests.Fila(mot.dgvEqu, "idEquipo", 993801))
                 Assert.Equal(2, mot.dgvMnto.RowCount)
@@ -57,13 +57,13 @@ Public Class JugadoresMotorTests
                 mot.dgvMntoCOM(0, Fila(mot.dgvMntoCOM, 993802)).Value = "1"
                 mot.btnActualizar.PerformClick()
                 Assert.Contains(msg.Textos, Function(s) s.StartsWith("EXISTEN JUGADORES CON EL MISMO DORSAL"))
-                Assert.Equal(0, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM JugadoresTemporadas WHERE idCompe = 993801")))
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM JugadoresTemporadas WHERE idCompe = 993801")))
 
                 ' BEA rides for EQUIPO DOS in this race (team change dialog from the team column).
                 mot.dgvMntoCOM(0, Fila(mot.dgvMntoCOM, 993802)).Value = "2"
                 Using JugadoresCambioTests.Al_Abrir(Of frmJugadores_CAMBIO)(Sub(dlg)
                                                                                Assert.False(dlg.txt_DorsalNuevo.Visible)
-                                                                               TelevisionesTests.Elegir(dlg.cb_idEquipoNuevo, 993802)
+                                                                               Elegir(dlg.cb_idEquipoNuevo, 993802)
                                                                                dlg.btnAceptar_Nuevo.PerformClick()
                                                                            End Sub)
                     EquiposTests.Clic(mot.dgvMntoCOM, Fila(mot.dgvMntoCOM, 993802), 3)
@@ -93,7 +93,7 @@ Public Class JugadoresMotorTests
                 Using JugadoresCambioTests.Al_Abrir(Of frmJugadores_DORSAL)(
                     Sub(dlg)
                         bBotones = dlg.btnBuscar.Visible AndAlso dlg.btnInicializar.Visible
-                        TelevisionesTests.Elegir(dlg.cbTipoEquipo, 1)
+                        Elegir(dlg.cbTipoEquipo, 1)
                         EquiposTests.Clic(dlg.dgvEqu, EquiposTests.Fila(dlg.dgvEqu, "idEquipo", 993801))
                         dlg.dgvJug("Dorsal", Fila(dlg.dgvJug, 993801)).Value = 21
                         EquiposTests.Clic(dlg.dgvJug, Fila(dlg.dgvJug, 993802), dlg.dgvJug.Columns("chkJug").Index)

@@ -8,9 +8,9 @@ Public Class JugadoresSeleccionTests
 
     Private Shared Function Abrir_Seleccion() As frmJugadores_SEL
         JugadoresCambioTests.Crear_Filas()
-        JugadoresTests.Ejecutar("INSERT INTO Equipos (idEquipo, nbEquipo, abrEquipo, idDeporte, idTipoEquipo, Pais) VALUES (993101, 'TESTCJD ESPAÑA', 'ESP', 993, 2, 'ESP')")
-        JugadoresTests.Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoEquipo, Temporada) VALUES (993701, 993, 'TESTCJD MUNDIAL', 0, 2, 2030)")
-        JugadoresTests.Ejecutar("INSERT INTO ConceptosDeportes (idDeporte, idTipo, idConcepto, nbConcepto) VALUES (993, 1, 1, 'TESTCJD PORTERO'), (993, 1, 2, 'TESTCJD DEFENSA')")
+        Ejecutar("INSERT INTO Equipos (idEquipo, nbEquipo, abrEquipo, idDeporte, idTipoEquipo, Pais) VALUES (993101, 'TESTCJD ESPAÑA', 'ESP', 993, 2, 'ESP')")
+        Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoEquipo, Temporada) VALUES (993701, 993, 'TESTCJD MUNDIAL', 0, 2, 2030)")
+        Ejecutar("INSERT INTO ConceptosDeportes (idDeporte, idTipo, idConcepto, nbConcepto) VALUES (993, 1, 1, 'TESTCJD PORTERO'), (993, 1, 2, 'TESTCJD DEFENSA')")
         JugadoresCambioTests.Abrir_Jugadores().menuFrmJUG_Seleccion.PerformClick()
         Dim sel As frmJugadores_SEL = frmJug_SEL
         EquiposTests.Clic(sel.dgvEqu, EquiposTests.Fila(sel.dgvEqu, "idEquipo", 993101))
@@ -23,7 +23,7 @@ Public Class JugadoresSeleccionTests
     End Sub
 
     Private Shared Function Leer(ByVal sql As String) As String
-        Return CStr(JugadoresTests.Valor(sql))
+        Return CStr(Valor(sql))
     End Function
 
     <Fact>
@@ -37,14 +37,14 @@ Public Class JugadoresSeleccionTests
                 Convocar(sel, 993001)
                 Convocar(sel, 993002)
                 Assert.Equal("2", sel.txtTotalCOM.Text)
-                TelevisionesTests.Elegir(sel.cbCom, 993701)
+                Elegir(sel.cbCom, 993701)
 
                 ' Two players with number 5: refused, nothing written.
                 sel.dgvMntoCOM(0, EquiposTests.Fila(sel.dgvMntoCOM, "idJugador", 993001)).Value = "5"
                 sel.dgvMntoCOM(0, EquiposTests.Fila(sel.dgvMntoCOM, "idJugador", 993002)).Value = "5"
                 sel.btnActualizar.PerformClick()
                 Assert.Contains(msg.Textos, Function(s) s.StartsWith("EXISTEN JUGADORES CON EL MISMO DORSAL"))
-                Assert.Equal(0, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM JugadoresTemporadas WHERE idCompe = 993701")))
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM JugadoresTemporadas WHERE idCompe = 993701")))
 
                 sel.dgvMntoCOM(0, EquiposTests.Fila(sel.dgvMntoCOM, "idJugador", 993002)).Value = "6"
                 sel.dgvMntoCOM(9, EquiposTests.Fila(sel.dgvMntoCOM, "idJugador", 993002)).Value = "3"
@@ -78,12 +78,12 @@ Public Class JugadoresSeleccionTests
                 Convocar(sel, 993001)
                 ' Column 1 opens the position dialog; the choice is saved at once.
                 Using JugadoresCambioTests.Al_Abrir(Of frmJugadores_DEM)(Sub(dlg)
-                                                                            TelevisionesTests.Elegir(dlg.cb_idDemarcacion, 2)
+                                                                            Elegir(dlg.cb_idDemarcacion, 2)
                                                                             dlg.btnAceptar.PerformClick()
                                                                         End Sub)
                     EquiposTests.Clic(sel.dgvMntoCOM, EquiposTests.Fila(sel.dgvMntoCOM, "idJugador", 993001), 1)
                 End Using
-                Assert.Equal(2, CInt(JugadoresTests.Valor("SELECT idDemarcacion FROM Jugadores WHERE idJugador = 993001")))
+                Assert.Equal(2, CInt(Valor("SELECT idDemarcacion FROM Jugadores WHERE idJugador = 993001")))
                 Assert.Equal("2", CStr(sel.dgvMntoCOM(14, EquiposTests.Fila(sel.dgvMntoCOM, "idJugador", 993001)).Value))
 
                 ' A click on the number header sorts as numbers: 7 before 11.

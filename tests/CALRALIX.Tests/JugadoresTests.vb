@@ -12,32 +12,6 @@ Public Class JugadoresTests
     Private Const DEP As Integer = 998
     Private Const EQU As Integer = 998001
 
-    Friend Shared Sub Conectar()
-        If odbcMysql Is Nothing OrElse odbcMysql.State <> ConnectionState.Open Then
-            varibles_Publices.iModoTrabajo = 2
-            Assert.True(Abrir_BBDD_MySQL_ODBC("W", Environment.Is64BitProcess))
-        End If
-    End Sub
-
-    Friend Shared Function Valor(ByVal sql As String, ParamArray valores() As Object) As Object
-        Dim cmd As New OdbcCommand(sql, odbcMysql)
-        For Each v As Object In valores
-            cmd.Parameters.AddWithValue("?", v)
-        Next
-        Return cmd.ExecuteScalar()
-    End Function
-
-    Friend Shared Sub Ejecutar(ByVal sql As String)
-        Call New OdbcCommand(sql, odbcMysql).ExecuteNonQuery()
-    End Sub
-
-    Private Shared Sub Elegir(ByVal cb As ComboBox, ByVal indice As Object)
-        For i As Integer = 0 To cb.Items.Count - 1
-            If CStr(cb.Items(i).indice) = CStr(indice) Then cb.SelectedIndex = i : Exit Sub
-        Next
-        Assert.Fail(cb.Name & " has no item " & CStr(indice))
-    End Sub
-
     Private Shared Sub Borrar_Filas()
         Ejecutar("DELETE FROM Jugadores WHERE idDeporte = " & DEP)
         Ejecutar("DELETE FROM Equipos WHERE idEquipo = " & EQU)

@@ -15,16 +15,16 @@ Public Class OtrosTests
                                  "DELETE FROM ConceptosDeportes WHERE idTipo = 996", "DELETE FROM Rangos WHERE idDeporte = 996",
                                  "DELETE FROM AliasClientes WHERE idCliente = 99601", "DELETE FROM Alias WHERE idAlias IN (96, 97)",
                                  "DELETE FROM Calendario WHERE idCompe = 996003"}
-            JugadoresTests.Ejecutar(s)
+            Ejecutar(s)
         Next
         ServiciosTests.Borrar_Filas()
     End Sub
 
     Private Shared Sub Crear_Filas()
-        JugadoresTests.Conectar()
+        Conectar()
         Borrar_Filas()
         ServiciosTests.Crear_Filas()
-        JugadoresTests.Ejecutar("INSERT INTO Conceptos (idTipo, idConcepto, nbConcepto, abrConcepto) VALUES (4, 996, 'TESTCJC DEPORTE', 'TCJ'), (-1, 996, 'TESTCJC TIPO', ''), (-2, 996, 'TESTCJC TIPO DEP', '')")
+        Ejecutar("INSERT INTO Conceptos (idTipo, idConcepto, nbConcepto, abrConcepto) VALUES (4, 996, 'TESTCJC DEPORTE', 'TCJ'), (-1, 996, 'TESTCJC TIPO', ''), (-2, 996, 'TESTCJC TIPO DEP', '')")
         Cargar_Deportes()
         Nivel_Usuario = 99
     End Sub
@@ -32,15 +32,15 @@ Public Class OtrosTests
     <Fact>
     Public Sub O1_alias_de_las_competiciones_de_un_cliente()
         Crear_Filas()
-        JugadoresTests.Ejecutar("INSERT INTO AliasClientes (idCliente, nbCliente, lstIdAlias, lstNbAlias) VALUES (99601, 'TESTCJC ALIAS', '96,97', 'ES,EN')")
-        JugadoresTests.Ejecutar("INSERT INTO Alias (idTipoItem, idAlias, idItem, nbAlias) VALUES (1, 97, 996001, 'TESTCJC VIEJO')")
+        Ejecutar("INSERT INTO AliasClientes (idCliente, nbCliente, lstIdAlias, lstNbAlias) VALUES (99601, 'TESTCJC ALIAS', '96,97', 'ES,EN')")
+        Ejecutar("INSERT INTO Alias (idTipoItem, idAlias, idItem, nbAlias) VALUES (1, 97, 996001, 'TESTCJC VIEJO')")
         Try
             Using msg As New EquiposTests.Mensajes, frm As New frmAlias
                 frmALI = frm
                 frm.Show()
-                TelevisionesTests.Elegir(frm.cb_idTipoItem, 1)
-                TelevisionesTests.Elegir(frm.cb_idCliente, "96,97")
-                TelevisionesTests.Elegir(frm.cb_idDeporte, 1)
+                Elegir(frm.cb_idTipoItem, 1)
+                Elegir(frm.cb_idCliente, "96,97")
+                Elegir(frm.cb_idDeporte, 1)
                 frm.btnBuscar.PerformClick()
                 Dim i As Integer = EquiposTests.Fila(frm.dgvAlias, frm.dgvAlias.Columns(0).Name, 996001)
                 Assert.Equal("TESTCJC VIEJO", frm.dgvAlias(5, i).Value)
@@ -79,11 +79,11 @@ Public Class OtrosTests
             Using msg As New EquiposTests.Mensajes, frm As New frmConceptos
                 frm.Show()
                 ' Conceptos: the next id of the type, then a change of the same concept, then its deletion.
-                TelevisionesTests.Elegir(frm.cbTipos, 996)
+                Elegir(frm.cbTipos, 996)
                 frm.txtDescri.Text = "TESTCJC UNO"
                 frm.txtDescriCorta.Text = "T1"
                 frm.btnAceptar.PerformClick()
-                Assert.Equal("T1", JugadoresTests.Valor("SELECT abrConcepto FROM Conceptos WHERE idTipo = 996 AND idConcepto = 1 AND nbConcepto = 'TESTCJC UNO'"))
+                Assert.Equal("T1", Valor("SELECT abrConcepto FROM Conceptos WHERE idTipo = 996 AND idConcepto = 1 AND nbConcepto = 'TESTCJC UNO'"))
                 EquiposTests.Clic(frm.dgvCon, 0, 2)
                 frm.txtDescri.Text = "TESTCJC UNO BIS"
                 frm.btnAceptar.PerformClick()
@@ -91,17 +91,17 @@ Public Class OtrosTests
                 Assert.Equal("TESTCJC UNO BIS", frm.dgvCon(2, 0).Value)
                 EquiposTests.Clic(frm.dgvCon, 0, 2)
                 frm.btnEliminar.PerformClick()
-                Assert.Equal(0, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM Conceptos WHERE idTipo = 996")))
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Conceptos WHERE idTipo = 996")))
 
                 ' ConceptosDeportes: the sport's next id (Btnid), saved under the sport.
                 frm.cbTabla.SelectedIndex = eTabla.ConceptosDeportes
-                TelevisionesTests.Elegir(frm.cbDep, 996)
-                TelevisionesTests.Elegir(frm.cbTipos, 996)
+                Elegir(frm.cbDep, 996)
+                Elegir(frm.cbTipos, 996)
                 frm.Btnid.PerformClick()
                 Assert.Equal("1", frm.txtIdConcepto.Text)
                 frm.txtDescri.Text = "TESTCJC DIVISION"
                 frm.btnAceptar.PerformClick()
-                Assert.Equal("TESTCJC DIVISION", JugadoresTests.Valor("SELECT nbConcepto FROM ConceptosDeportes WHERE idDeporte = 996 AND idTipo = 996 AND idConcepto = 1"))
+                Assert.Equal("TESTCJC DIVISION", Valor("SELECT nbConcepto FROM ConceptosDeportes WHERE idDeporte = 996 AND idTipo = 996 AND idConcepto = 1"))
                 Assert.Equal("1", CStr(frm.dgvCon(1, 0).Value))
             End Using
         Finally
@@ -116,21 +116,21 @@ Public Class OtrosTests
             Using msg As New EquiposTests.Mensajes, frm As New frmRangos
                 frm.Show()
                 ' A sport without ranges is offered the tables of sport 1 with 0-0; saving creates its rows.
-                TelevisionesTests.Elegir(frm.cbDep, 996)
+                Elegir(frm.cbDep, 996)
                 Dim i As Integer = EquiposTests.Fila(frm.dgvMnto, "c0", "EQUIPOS")
                 Assert.Equal({"0", "0", "996"}, {frm.dgvMnto(2, i).Value, frm.dgvMnto(3, i).Value, frm.dgvMnto(5, i).Value})
                 frm.dgvMnto(2, i).Value = "996000"
                 frm.dgvMnto(3, i).Value = "996999"
                 frm.btnAceptar.PerformClick()
-                Assert.Equal(996999, CInt(JugadoresTests.Valor("SELECT Hasta FROM Rangos WHERE Tabla = 'EQUIPOS' AND idDeporte = 996 AND Desde = 996000")))
+                Assert.Equal(996999, CInt(Valor("SELECT Hasta FROM Rangos WHERE Tabla = 'EQUIPOS' AND idDeporte = 996 AND Desde = 996000")))
 
                 ' Chosen by table, the row is there and a change is an update.
-                TelevisionesTests.Elegir(frm.cbTabla, 3)
+                Elegir(frm.cbTabla, 3)
                 i = EquiposTests.Fila(frm.dgvMnto, "c5", 996)
                 frm.dgvMnto(3, i).Value = "996500"
                 frm.btnAceptar.PerformClick()
-                Assert.Equal(996500, CInt(JugadoresTests.Valor("SELECT Hasta FROM Rangos WHERE Tabla = 'EQUIPOS' AND idDeporte = 996")))
-                Assert.Equal(1, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM Rangos WHERE Tabla = 'EQUIPOS' AND idDeporte = 996")))
+                Assert.Equal(996500, CInt(Valor("SELECT Hasta FROM Rangos WHERE Tabla = 'EQUIPOS' AND idDeporte = 996")))
+                Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM Rangos WHERE Tabla = 'EQUIPOS' AND idDeporte = 996")))
             End Using
         Finally
             Borrar_Filas()
@@ -140,18 +140,18 @@ Public Class OtrosTests
     <Fact>
     Public Sub O7_calendario_semanal_de_un_ranking()
         Crear_Filas()
-        JugadoresTests.Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoCompe) VALUES (996003, 1, 'TESTCJC RANKING', 0, 8)")
-        JugadoresTests.Ejecutar("INSERT INTO Calendario (idCompe, idCal, Jornada, Fecha, nbLoc) VALUES (996003, 1, 1, '20980105', 'Ranking'), (996003, 5, 5, '20990101', 'Ranking')")
+        Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoCompe) VALUES (996003, 1, 'TESTCJC RANKING', 0, 8)")
+        Ejecutar("INSERT INTO Calendario (idCompe, idCal, Jornada, Fecha, nbLoc) VALUES (996003, 1, 1, '20980105', 'Ranking'), (996003, 5, 5, '20990101', 'Ranking')")
         Try
             Using msg As New EquiposTests.Mensajes, frm As New frmOtros_Calendario_Ranking
                 frm.Show()
-                TelevisionesTests.Elegir(frm.cbCom, 996003)
+                Elegir(frm.cbCom, 996003)
                 frm.txt_Temporada.Text = "2099"
-                TelevisionesTests.Elegir(frm.cb_dias, 4)
+                Elegir(frm.cb_dias, 4)
                 frm.btnAceptar.PerformClick()
                 Assert.Contains("EL PRIMER DÍA DEBE SER LUNES o MARTES", msg.Textos)
                 ' 5 January 2099 is a Monday: every Monday of 2099, the season's old rows replaced.
-                TelevisionesTests.Elegir(frm.cb_dias, 5)
+                Elegir(frm.cb_dias, 5)
                 frm.btnAceptar.PerformClick()
                 Dim dt As New DataTable
                 Call New Odbc.OdbcDataAdapter("SELECT idCal, Jornada, Fecha, Hora FROM Calendario WHERE idCompe = 996003 ORDER BY idCal", odbcMysql).Fill(dt)

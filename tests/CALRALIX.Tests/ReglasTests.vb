@@ -9,7 +9,7 @@ Public Class ReglasTests
 
     <Fact>
     Public Sub Combo_de_conceptos_con_elementos_extra_delante()
-        JugadoresTests.Conectar()
+        Conectar()
         Using cb As New ComboBox
             Cargar_Conceptos_Combo(True, cb, 24, "idConcepto", "[TODOS],[Genérico]", "-999999,0")
             Assert.Equal("[TODOS]", cb.Items(0).nombre)
@@ -20,7 +20,7 @@ Public Class ReglasTests
 
             Cargar_Conceptos_Combo(True, cb, 24, "idConcepto", "", "-1")
             Assert.Equal(1, CInt(cb.Items(0).indice))
-            Assert.Equal(CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM Conceptos WHERE idTipo = 24")), cb.Items.Count)
+            Assert.Equal(CInt(Valor("SELECT COUNT(*) FROM Conceptos WHERE idTipo = 24")), cb.Items.Count)
         End Using
     End Sub
 
@@ -34,18 +34,18 @@ Public Class ReglasTests
 
     <Fact>
     Public Sub Id_siguiente_dentro_del_rango_del_deporte()
-        JugadoresTests.Conectar()
-        JugadoresTests.Ejecutar("DELETE FROM Rangos WHERE idDeporte = 997")
-        JugadoresTests.Ejecutar("DELETE FROM Jugadores WHERE idJugador IN (997004, 997500)")
-        JugadoresTests.Ejecutar("INSERT INTO Rangos (Tabla, idDeporte, Desde, Hasta) VALUES ('JUGADORES', 997, 997000, 997099)")
+        Conectar()
+        Ejecutar("DELETE FROM Rangos WHERE idDeporte = 997")
+        Ejecutar("DELETE FROM Jugadores WHERE idJugador IN (997004, 997500)")
+        Ejecutar("INSERT INTO Rangos (Tabla, idDeporte, Desde, Hasta) VALUES ('JUGADORES', 997, 997000, 997099)")
         Try
             Assert.Equal(997000, Sacar_Maximo_id_Tabla_con_Rangos("Jugadores", "idJugador", "", "JUGADORES", 997))
             ' Ids above the range (another sport's) do not count.
-            JugadoresTests.Ejecutar("INSERT INTO Jugadores (idJugador, idDeporte, nbJugador) VALUES (997004, 997, 'TESTCAL R1'), (997500, 996, 'TESTCAL R2')")
+            Ejecutar("INSERT INTO Jugadores (idJugador, idDeporte, nbJugador) VALUES (997004, 997, 'TESTCAL R1'), (997500, 996, 'TESTCAL R2')")
             Assert.Equal(997005, Sacar_Maximo_id_Tabla_con_Rangos("Jugadores", "idJugador", "", "JUGADORES", 997))
         Finally
-            JugadoresTests.Ejecutar("DELETE FROM Jugadores WHERE idJugador IN (997004, 997500)")
-            JugadoresTests.Ejecutar("DELETE FROM Rangos WHERE idDeporte = 997")
+            Ejecutar("DELETE FROM Jugadores WHERE idJugador IN (997004, 997500)")
+            Ejecutar("DELETE FROM Rangos WHERE idDeporte = 997")
         End Try
     End Sub
 

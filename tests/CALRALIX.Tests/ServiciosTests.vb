@@ -15,25 +15,25 @@ Public Class ServiciosTests
                                  "DELETE FROM ClientesMaster WHERE idClienteMaster = 99601 OR nbClienteMaster LIKE 'TESTCJC%'",
                                  "DELETE FROM Productos WHERE idProducto = 99601 OR nbProducto LIKE 'TESTCJC%'",
                                  "DELETE FROM Competiciones WHERE idCompe BETWEEN 996000 AND 996999"}
-            JugadoresTests.Ejecutar(s)
+            Ejecutar(s)
         Next
     End Sub
 
     Friend Shared Sub Crear_Filas()
-        JugadoresTests.Conectar()
+        Conectar()
         Borrar_Filas()
-        JugadoresTests.Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, Temporada) VALUES (996001, 1, 'TESTCJC LIGA', 0, 2099), (996002, 1, 'TESTCJC COPA', 0, 2099)")
-        JugadoresTests.Ejecutar("INSERT INTO Productos (idProducto, siglasProducto, nbProducto, idTipoXml) VALUES (99601, 'TC6', 'TESTCJC PRODUCTO', 0)")
-        JugadoresTests.Ejecutar("INSERT INTO ClientesMaster (idClienteMaster, nbClienteMaster) VALUES (99601, 'TESTCJC MASTER')")
-        JugadoresTests.Ejecutar("INSERT INTO Clientes (idCliente, nbCliente, idClienteMaster, idTipoEnvio, idCuarentena) VALUES (99601, 'TESTCJC CLIENTE', 99601, 1, 0), (99602, 'TESTCJC CUARENTENA', 99601, 1, 1)")
+        Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, Temporada) VALUES (996001, 1, 'TESTCJC LIGA', 0, 2099), (996002, 1, 'TESTCJC COPA', 0, 2099)")
+        Ejecutar("INSERT INTO Productos (idProducto, siglasProducto, nbProducto, idTipoXml) VALUES (99601, 'TC6', 'TESTCJC PRODUCTO', 0)")
+        Ejecutar("INSERT INTO ClientesMaster (idClienteMaster, nbClienteMaster) VALUES (99601, 'TESTCJC MASTER')")
+        Ejecutar("INSERT INTO Clientes (idCliente, nbCliente, idClienteMaster, idTipoEnvio, idCuarentena) VALUES (99601, 'TESTCJC CLIENTE', 99601, 1, 0), (99602, 'TESTCJC CUARENTENA', 99601, 1, 1)")
     End Sub
 
     Private Shared Sub Servicio(ByVal id As Integer, ByVal idCompe As Integer, ByVal idCliente As Integer, Optional ByVal sSiglas As String = "TC6")
-        JugadoresTests.Ejecutar("INSERT INTO Servicios (idServicio, idCompe, idCliente, idProducto, SiglasProducto) VALUES (" & id & ", " & idCompe & ", " & idCliente & ", 99601, '" & sSiglas & "')")
+        Ejecutar("INSERT INTO Servicios (idServicio, idCompe, idCliente, idProducto, SiglasProducto) VALUES (" & id & ", " & idCompe & ", " & idCliente & ", 99601, '" & sSiglas & "')")
     End Sub
 
     Private Shared Function Contar(ByVal sWhere As String) As Integer
-        Return CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM Servicios WHERE " & sWhere))
+        Return CInt(Valor("SELECT COUNT(*) FROM Servicios WHERE " & sWhere))
     End Function
 
     ''' <summary>The window as frmMenu.btnServicios opens it (user level 99); it starts on the services view.</summary>
@@ -84,7 +84,7 @@ Public Class ServiciosTests
                 frm.txt_nbCliente.Text = "TESTCJC MASTER DOS"
                 frm.txt_Contacto1_Nombre.Text = "TESTCJC ANA"
                 frm.btnAceptar.PerformClick()
-                Dim id As Integer = CInt(JugadoresTests.Valor("SELECT idClienteMaster FROM ClientesMaster WHERE nbClienteMaster = 'TESTCJC MASTER DOS' AND Contacto1_Nombre = 'TESTCJC ANA'"))
+                Dim id As Integer = CInt(Valor("SELECT idClienteMaster FROM ClientesMaster WHERE nbClienteMaster = 'TESTCJC MASTER DOS' AND Contacto1_Nombre = 'TESTCJC ANA'"))
 
                 ' Search by name and by contact.
                 frm.txt_nbCliente.Text = "TESTCJC MASTER DOS"
@@ -102,7 +102,7 @@ Public Class ServiciosTests
                 Assert.Contains("YA EXISTE UN CLIENTE CON EL MISMO NOMBRE", msg.Textos)
                 frm.txt_nbCliente.Text = "TESTCJC MASTER TRES"
                 frm.btnModificar.PerformClick()
-                Assert.Equal(id, CInt(JugadoresTests.Valor("SELECT idClienteMaster FROM ClientesMaster WHERE nbClienteMaster = 'TESTCJC MASTER TRES'")))
+                Assert.Equal(id, CInt(Valor("SELECT idClienteMaster FROM ClientesMaster WHERE nbClienteMaster = 'TESTCJC MASTER TRES'")))
 
                 ' Deleting a master deletes its delivery clients (their services stay).
                 frm.txt_nbCliente.Text = "TESTCJC MASTER"
@@ -111,8 +111,8 @@ Public Class ServiciosTests
                 Assert.Equal({"99601", "99602"}, Ids(frm.dgvCLIenv, "idCliente").OrderBy(Function(s) s).ToArray())
                 Servicio(9960001, 996001, 99601)
                 frm.btnEliminar.PerformClick()
-                Assert.Equal(0, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM ClientesMaster WHERE idClienteMaster = 99601")))
-                Assert.Equal(0, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM Clientes WHERE idClienteMaster = 99601")))
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM ClientesMaster WHERE idClienteMaster = 99601")))
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Clientes WHERE idClienteMaster = 99601")))
                 Assert.Equal(1, Contar("idServicio = 9960001"))
             End Using
         Finally
@@ -127,9 +127,9 @@ Public Class ServiciosTests
             Using msg As New EquiposTests.Mensajes, mdi = Abrir_Servicios()
                 mdi.menuFrmCLI_ENVIOS.PerformClick()
                 Dim frm = frmServi_CLI
-                TelevisionesTests.Elegir(frm.cbCli, 99601)
+                Elegir(frm.cbCli, 99601)
                 frm.txt_nbCliente.Text = "TESTCJC ENVIO"
-                TelevisionesTests.Elegir(frm.cb_idTipoEnvio, 1)
+                Elegir(frm.cb_idTipoEnvio, 1)
                 frm.btnAceptar.PerformClick()
                 Assert.Contains("DEBE INTRODUCIR 'Dirección FTP' DE ENVÍO DEL CLIENTE", msg.Textos)
                 frm.txt_Envio_ftp_Host.Text = "ftp.testcjc"
@@ -137,7 +137,7 @@ Public Class ServiciosTests
                 frm.txt_Envio_ftp_Password.Text = "pwd"
                 frm.txt_Contacto2_email.Text = "b@testcjc"
                 frm.btnAceptar.PerformClick()
-                Dim id As Integer = CInt(JugadoresTests.Valor("SELECT idCliente FROM Clientes WHERE nbCliente = 'TESTCJC ENVIO' AND idClienteMaster = 99601 AND Envio_ftp_Host = 'ftp.testcjc' AND idTipoEnvio = 1"))
+                Dim id As Integer = CInt(Valor("SELECT idCliente FROM Clientes WHERE nbCliente = 'TESTCJC ENVIO' AND idClienteMaster = 99601 AND Envio_ftp_Host = 'ftp.testcjc' AND idTipoEnvio = 1"))
 
                 ' Search on the FTP host and on a contact's mail.
                 frm.txt_Envio_ftp_Host.Text = "ftp.testcjc"
@@ -158,7 +158,7 @@ Public Class ServiciosTests
                 ' Deleting it deletes its services.
                 EquiposTests.Clic(frm.dgvCLI, EquiposTests.Fila(frm.dgvCLI, "idCliente", id), 1)
                 frm.btnEliminar.PerformClick()
-                Assert.Equal(0, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM Clientes WHERE idCliente = ?", id)))
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Clientes WHERE idCliente = ?", id)))
                 Assert.Equal(0, Contar("idServicio = 9960001"))
             End Using
         Finally
@@ -175,22 +175,22 @@ Public Class ServiciosTests
                 Dim frm = frmServi_PRO
                 frm.txt_siglasProducto.Text = "TC6"
                 frm.txt_nbProducto.Text = "TESTCJC NUEVO"
-                TelevisionesTests.Elegir(frm.cb_idTipoProducto, 1)
-                TelevisionesTests.Elegir(frm.cb_idTipoXml, 1)
+                Elegir(frm.cb_idTipoProducto, 1)
+                Elegir(frm.cb_idTipoXml, 1)
                 frm.btnAceptar.PerformClick()
                 Assert.Contains("YA EXISTE UN PRODUCTO CON LAS MISMAS SIGLAS", msg.Textos)
                 frm.txt_siglasProducto.Text = "TC7"
                 frm.btnAceptar.PerformClick()
-                Dim id As Integer = CInt(JugadoresTests.Valor("SELECT idProducto FROM Productos WHERE siglasProducto = 'TC7' AND nbProducto = 'TESTCJC NUEVO' AND idTipoXml = 1"))
+                Dim id As Integer = CInt(Valor("SELECT idProducto FROM Productos WHERE siglasProducto = 'TC7' AND nbProducto = 'TESTCJC NUEVO' AND idTipoXml = 1"))
 
                 EquiposTests.Clic(frm.dgvMnto, EquiposTests.Fila(frm.dgvMnto, "idProducto", id), 1)
                 frm.txt_nbProducto.Text = "TESTCJC NUEVO BIS"
                 frm.btnModificar.PerformClick()
-                Assert.Equal("TC7", JugadoresTests.Valor("SELECT siglasProducto FROM Productos WHERE idProducto = ? AND nbProducto = 'TESTCJC NUEVO BIS'", id))
+                Assert.Equal("TC7", Valor("SELECT siglasProducto FROM Productos WHERE idProducto = ? AND nbProducto = 'TESTCJC NUEVO BIS'", id))
 
                 EquiposTests.Clic(frm.dgvMnto, EquiposTests.Fila(frm.dgvMnto, "idProducto", id), 1)
                 frm.btnEliminar.PerformClick()
-                Assert.Equal(0, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM Productos WHERE idProducto = ?", id)))
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Productos WHERE idProducto = ?", id)))
                 Assert.DoesNotContain(CStr(id), Ids(frm.dgvMnto, "idProducto"))
             End Using
         Finally
@@ -209,8 +209,8 @@ Public Class ServiciosTests
         Try
             Using msg As New EquiposTests.Mensajes, mdi = Abrir_Servicios()
                 Dim frm = frmServi_SERVI
-                TelevisionesTests.Elegir(frm.cbDep, 1)
-                TelevisionesTests.Elegir(frm.cbCli, 99601)
+                Elegir(frm.cbDep, 1)
+                Elegir(frm.cbCli, 99601)
                 Assert.Equal("2", frm.txtChkCli.Text)
                 frm.btnAceptar.PerformClick()
                 Assert.Contains("DEBE DE ELEGIR AL MENOS UNA COMPETICIÓN", msg.Textos)
@@ -242,8 +242,8 @@ Public Class ServiciosTests
         Try
             Using msg As New EquiposTests.Mensajes, mdi = Abrir_Servicios()
                 Dim frm = frmServi_SERVI
-                TelevisionesTests.Elegir(frm.cbDep, 1)
-                TelevisionesTests.Elegir(frm.cbCli, 99601)
+                Elegir(frm.cbDep, 1)
+                Elegir(frm.cbCli, 99601)
                 Marcar(frm.dgvCom, "chkCom", "idCompe", 996001)
                 Marcar(frm.dgvPro, "chkPro", "idProducto", 99601)
                 En_Dialogo(Sub() frm.btnBuscar.PerformClick(),
@@ -297,7 +297,7 @@ Public Class ServiciosTests
         Servicio(9960001, 996001, 99601)
         Try
             Using msg As New EquiposTests.Mensajes, mdi = Abrir_Servicios()
-                TelevisionesTests.Elegir(frmServi_SERVI.cbDep, 1)
+                Elegir(frmServi_SERVI.cbDep, 1)
                 En_Dialogo(Sub() mdi.Util_Servicios_Clientes_Sin_Servicios.PerformClick(),
                            Sub(f)
                                Dim lista = Ids(DirectCast(f, frmServicios_SER_CON).dgvSer, "idCliente")
@@ -329,7 +329,7 @@ Public Class ServiciosTests
                            Sub(f)
                                Dim utl = DirectCast(f, frmServicios_UTIL_SER)
                                Assert.False(utl.cbCom.Visible)
-                               TelevisionesTests.Elegir(utl.cbCli, 99601)
+                               Elegir(utl.cbCli, 99601)
                                utl.BtnEliminar.PerformClick()
                            End Sub)
                 Assert.Equal({0, 1, 1, 1}, {9960002, 9960003, 9960004, 9960001}.Select(Function(i) Contar("idServicio = " & i)).ToArray())
@@ -353,12 +353,12 @@ Public Class ServiciosTests
                 En_Dialogo(Sub() mdi.Util_Servicios_Copiar_Servicios.PerformClick(),
                            Sub(f)
                                Dim utl = DirectCast(f, frmServicios_UTIL_SER)
-                               TelevisionesTests.Elegir(utl.cbCli, 99602)
+                               Elegir(utl.cbCli, 99602)
                                Assert.Contains("ESTE CLIENTE ESTÁ EN CUARENTENA. NO SE PUEDEN COPIAR LOS SERVICIOS", msg.Textos)
                                Assert.Equal(-1, utl.cbCli.SelectedIndex)
-                               TelevisionesTests.Elegir(utl.cbCli, 99601)
-                               TelevisionesTests.Elegir(utl.cbDep, 1)
-                               TelevisionesTests.Elegir(utl.cbCom, 996002)
+                               Elegir(utl.cbCli, 99601)
+                               Elegir(utl.cbDep, 1)
+                               Elegir(utl.cbCom, 996002)
                                Assert.Equal({"9960002"}, Ids(utl.dgvSer, "idServicio"))
                            End Sub)
             End Using

@@ -10,20 +10,20 @@ Imports Xunit
 Public Class TelevisionesTests
 
     Private Shared Sub Borrar_Filas()
-        JugadoresTests.Ejecutar("DELETE FROM TelevisionesProgramacion WHERE Fecha = '20990315'")
-        JugadoresTests.Ejecutar("DELETE FROM Televisiones WHERE idTV IN (992001, 992002)")
-        JugadoresTests.Ejecutar("DELETE FROM Calendario WHERE idCompe = 992001")
-        JugadoresTests.Ejecutar("DELETE FROM Competiciones WHERE idCompe = 992001")
-        JugadoresTests.Ejecutar("DELETE FROM Productos WHERE idProducto = 99201")
+        Ejecutar("DELETE FROM TelevisionesProgramacion WHERE Fecha = '20990315'")
+        Ejecutar("DELETE FROM Televisiones WHERE idTV IN (992001, 992002)")
+        Ejecutar("DELETE FROM Calendario WHERE idCompe = 992001")
+        Ejecutar("DELETE FROM Competiciones WHERE idCompe = 992001")
+        Ejecutar("DELETE FROM Productos WHERE idProducto = 99201")
     End Sub
 
     Private Shared Function Abrir_Televisiones() As frmTelevisiones
-        JugadoresTests.Conectar()
+        Conectar()
         Borrar_Filas()
-        JugadoresTests.Ejecutar("INSERT INTO Televisiones (idTV, idClase, nbTV, idCategoria, idTipo, idsTelevisiones) VALUES (992001, 1, 'TESTCJA TV', 1, 1, ''), (992002, 1, 'TESTCJA TV COMPUESTA', 1, 2, ',992001,')")
-        JugadoresTests.Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoCompe) VALUES (992001, 1, 'TESTCJA LIGA', 0, 1)")
-        JugadoresTests.Ejecutar("INSERT INTO Calendario (idCompe, idCal, CodFase, Jornada, idLoc, idVis, nbLoc, nbVis) VALUES (992001, 1, 0, 7, 1, 2, 'TESTCJA LOCAL', 'TESTCJA VISITANTE')")
-        JugadoresTests.Ejecutar("INSERT INTO Productos (idProducto, siglasProducto, nbProducto, idTipoProducto) VALUES (99201, 'TJA', 'TESTCJA SERVICIO', 2)")
+        Ejecutar("INSERT INTO Televisiones (idTV, idClase, nbTV, idCategoria, idTipo, idsTelevisiones) VALUES (992001, 1, 'TESTCJA TV', 1, 1, ''), (992002, 1, 'TESTCJA TV COMPUESTA', 1, 2, ',992001,')")
+        Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoCompe) VALUES (992001, 1, 'TESTCJA LIGA', 0, 1)")
+        Ejecutar("INSERT INTO Calendario (idCompe, idCal, CodFase, Jornada, idLoc, idVis, nbLoc, nbVis) VALUES (992001, 1, 0, 7, 1, 2, 'TESTCJA LOCAL', 'TESTCJA VISITANTE')")
+        Ejecutar("INSERT INTO Productos (idProducto, siglasProducto, nbProducto, idTipoProducto) VALUES (99201, 'TJA', 'TESTCJA SERVICIO', 2)")
         sFechaHoy = "20990315"
         Nivel_Usuario = 99
         Cargar_Titulos_Fases()
@@ -31,13 +31,6 @@ Public Class TelevisionesTests
         frm.Show()
         Return frm
     End Function
-
-    Friend Shared Sub Elegir(ByVal cb As ComboBox, ByVal indice As Object)
-        For i As Integer = 0 To cb.Items.Count - 1
-            If CStr(cb.Items(i).indice) = CStr(indice) Then cb.SelectedIndex = i : Exit Sub
-        Next
-        Assert.Fail(cb.Name & " has no item " & CStr(indice))
-    End Sub
 
     ''' <summary>Clicks a grid cell as the user does: current cell, then the form's CellClick handler.</summary>
     Friend Shared Sub Pulsar_Celda(ByVal frm As Form, ByVal dgv As DataGridView, ByVal fila As Integer)
@@ -62,7 +55,7 @@ Public Class TelevisionesTests
                 frm.txtFec.Text = "15-03-2099"
                 frm.txtHor.Text = "2100"
                 frm.btnAñadir.PerformClick()
-                Dim id As Integer = CInt(JugadoresTests.Valor("SELECT idProgramacion FROM TelevisionesProgramacion WHERE Fecha = '20990315' AND idTV = 992001 AND idCompe = 992001 AND idCal = 1 AND Jornada = 7 AND Hora = '2100' AND idTipoProgramacion = 2 AND nbProgramacion = 'TESTCJA LOCAL-TESTCJA VISITANTE'"))
+                Dim id As Integer = CInt(Valor("SELECT idProgramacion FROM TelevisionesProgramacion WHERE Fecha = '20990315' AND idTV = 992001 AND idCompe = 992001 AND idCal = 1 AND Jornada = 7 AND Hora = '2100' AND idTipoProgramacion = 2 AND nbProgramacion = 'TESTCJA LOCAL-TESTCJA VISITANTE'"))
                 Assert.Equal(1, frm.dgvProg.RowCount)
 
                 ' TV1: search by channel on the day.
@@ -79,12 +72,12 @@ Public Class TelevisionesTests
                 frm.txtCal.Text = "TESTCJA EVENTO"
                 frm.txtHor.Text = "2200"
                 frm.btnModificar.PerformClick()
-                Assert.Equal("-1 TESTCJA MANUAL 2200", JugadoresTests.Valor("SELECT CONCAT(idCompe, ' ', nbCompe, ' ', Hora) FROM TelevisionesProgramacion WHERE idProgramacion = ?", id))
+                Assert.Equal("-1 TESTCJA MANUAL 2200", Valor("SELECT CONCAT(idCompe, ' ', nbCompe, ' ', Hora) FROM TelevisionesProgramacion WHERE idProgramacion = ?", id))
 
                 ' TV4
                 TelevisionesTests.Pulsar_Celda(frm, frm.dgvProg, 0)
                 frm.btnEliminar.PerformClick()
-                Assert.Equal(0, CInt(JugadoresTests.Valor("SELECT COUNT(*) FROM TelevisionesProgramacion WHERE idProgramacion = ?", id)))
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM TelevisionesProgramacion WHERE idProgramacion = ?", id)))
             Finally
                 Borrar_Filas()
             End Try
@@ -102,8 +95,8 @@ Public Class TelevisionesTests
                 Elegir(frm.cbTV, 992001)
                 Elegir(frm.cbSer, "TJA")
                 frm.btnAceptar.PerformClick()
-                Assert.Equal(",TJA,", JugadoresTests.Valor("SELECT Servicios FROM Televisiones WHERE idTV = 992001 AND idClase = 2"))
-                Assert.Equal(",TJA,", JugadoresTests.Valor("SELECT Servicios FROM Televisiones WHERE idTV = 992002"))
+                Assert.Equal(",TJA,", Valor("SELECT Servicios FROM Televisiones WHERE idTV = 992001 AND idClase = 2"))
+                Assert.Equal(",TJA,", Valor("SELECT Servicios FROM Televisiones WHERE idTV = 992002"))
 
                 ' TV6: the channel picked again, then the service clicked in its list.
                 frm.btnCancelar.PerformClick()
@@ -112,8 +105,8 @@ Public Class TelevisionesTests
                 TelevisionesTests.Pulsar_Celda(frm, frm.dgvSer, 0)
                 Assert.True(frm.btnEliminar.Enabled)
                 frm.btnEliminar.PerformClick()
-                Assert.Equal("", JugadoresTests.Valor("SELECT Servicios FROM Televisiones WHERE idTV = 992001 AND idClase = 2"))
-                Assert.Equal("", JugadoresTests.Valor("SELECT Servicios FROM Televisiones WHERE idTV = 992002"))
+                Assert.Equal("", Valor("SELECT Servicios FROM Televisiones WHERE idTV = 992001 AND idClase = 2"))
+                Assert.Equal("", Valor("SELECT Servicios FROM Televisiones WHERE idTV = 992002"))
             Finally
                 Borrar_Filas()
             End Try
