@@ -83,7 +83,7 @@ Public Class frmCartas
     Sub Sacar_Cartas_TodosColaboradores(ByVal dgvCol As DataGridView, ByVal sDirectorio As String)
         Dim i As Short
 
-        For i = 1 To dgvCol.RowCount - 1
+        For i = 0 To dgvCol.RowCount - 1
             Call Rellenar_Carta_Colaborador(Convert.ToInt32(dgvCol.Item(1, i).Value), sDirectorio)
         Next i
     End Sub

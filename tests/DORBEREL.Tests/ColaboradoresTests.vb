@@ -1,8 +1,9 @@
 ''' <summary>
-''' frmColaboradores (J1, J3-J5): the list shows the active collaborators; ACEPTAR registers one
+''' frmColaboradores (J1-J6, J9): the list shows the active collaborators; BUSCAR filters by any field; ACEPTAR registers one
 ''' (quotes and backslashes escaped for the literal SQL), MODIFICAR rewrites the clicked one and
 ''' keeps its previous row in Historico_Cambios, ELIMINAR (answered Yes) retires it (Historico = 1)
-''' and takes it off the list. Own rows: collaborators named 'TestDor…' (99051, 99052 inserted).
+''' and takes it off the list; CALCULAR gives IBAN and BIC from the account; the Maxi button widens and
+''' narrows the list. Own rows: collaborators named 'TestDor…' (99051, 99052 inserted).
 ''' </summary>
 Public Class ColaboradoresTests
     Implements IDisposable
@@ -69,6 +70,38 @@ Public Class ColaboradoresTests
         Assert.Equal(1, CInt(Leer("SELECT Historico FROM Agencia_Colaboradores WHERE idColaborador = 99052").Rows(0)(0)))
         Assert.Equal(-1, Fila_Lista(99052))
         Assert.True(Fila_Lista(99051) >= 0)
+    End Sub
+
+    <Fact>
+    Public Sub Buscar_por_cualquier_campo()
+        Abrir_Formulario()
+        frm.txt_Localidad.Text = "*esca"
+        frm.txt_Movil.Text = "600000002"
+        frm.btnBuscar.PerformClick()
+        Assert.Equal(1, frm.dgvCOL.RowCount)
+        Assert.Equal(99052, CInt(frm.dgvCOL("idColaborador", 0).Value))
+    End Sub
+
+    <Fact>
+    Public Sub Calcular_IBAN_y_BIC_de_la_cuenta()
+        Rellenar_Codigos_BIC()
+        Abrir_Formulario()
+        frm.txt_CCC_BAN.Text = "2100" : frm.txt_CCC_OFI.Text = "0418" : frm.txt_CCC_DC.Text = "45" : frm.txt_CCC_CTA.Text = "0200051332"
+        frm.btnCalcularIBAN.PerformClick()
+        Assert.Equal("ES9121000418450200051332", frm.txt_IBAN.Text)
+        Assert.Equal("IBAN ES91 2100 0418 4502 0005 1332", frm.txt_IBAN_papel.Text)
+        Assert.Equal("CAIXESBBXXX", frm.txt_BIC.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Maxi_agranda_y_encoge_la_lista()
+        Abrir_Formulario()
+        Dim iAncho As Integer = frm.GroupBoxDGV.Width
+        frm.btnMaxi.PerformClick()
+        Assert.Equal(frm.Width - 2 * frm.GroupBoxDGV.Left, frm.GroupBoxDGV.Width)
+        Assert.Equal(frm.GroupBoxDGV.Width - 2 * frm.dgvCOL.Left, frm.dgvCOL.Width)
+        frm.btnMaxi.PerformClick()
+        Assert.Equal(frm.GroupBoxNOM.Left - frm.GroupBoxDGV.Left - 10, frm.GroupBoxDGV.Width)
     End Sub
 
     Private Sub Abrir_Formulario()
