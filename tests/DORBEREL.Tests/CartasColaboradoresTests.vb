@@ -15,7 +15,7 @@ Public Class CartasColaboradoresTests
 
     Public Sub New()
         Abrir_Base()
-        Nivel_Usuario = 99
+        Nivel_Usuario = 99 : Unidad_Servidor = "c:"
         Borrar_Filas()
         Ejecutar("INSERT INTO Agencia_Colaboradores (idColaborador, Nombre, Apellido1, Apellido2, NIF, Direccion, Localidad, CP, Provincia, Tipo, Movil) VALUES " &
                  "(99641, 'Ana', 'Aaacartas', 'DorCartas', '11223344B', 'Calle Mayor 1', 'Teruel', '44001', 'Teruel', 1, '600000041'), " &
