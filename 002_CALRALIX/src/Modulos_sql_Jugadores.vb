@@ -32,12 +32,12 @@ Module Modulos_sql_Jugadores
 
         If iEqu > 0 Then
             If iTipEqu = 2 Then
-                sqltmp = sqltmp & " AND JUG.idEquipoSeleccion = " & Trim(iEqu)
+                sqltmp = sqltmp & " AND JUG.idEquipoSeleccion = ?"
             Else
-                sqltmp = sqltmp & " AND JUG.idEquipo = " & Trim(iEqu)
+                sqltmp = sqltmp & " AND JUG.idEquipo = ?"
             End If
         Else
-            sqltmp = sqltmp & " AND JUG.idDeporte = " & Trim(CodigoDeporte)
+            sqltmp = sqltmp & " AND JUG.idDeporte = ?"
         End If
 
         If Trim(sWhere) <> "" Then
@@ -47,6 +47,7 @@ Module Modulos_sql_Jugadores
         sqltmp = sqltmp & " ORDER BY JUG.nbJugador"
 
         odbcAdapter = New OdbcDataAdapter(sqltmp, odbcMysql)
+        odbcAdapter.SelectCommand.Parameters.AddWithValue("id", If(iEqu > 0, iEqu, CodigoDeporte))
 
         Try
             odbcAdapter.Fill(ds1)
@@ -130,11 +131,22 @@ Module Modulos_sql_Jugadores
     ''' </summary>
     Public Sub Cargar_Jugadores_Seleccion_Datagrid(ByVal dgv As DataGridView, ByVal iDep As Integer, ByVal iEqu As Integer, _
                                                    ByVal sEqu As String, ByVal sWhere As String, ByVal sTextoBoton As String)
+        Cargar_Jugadores_Seleccion(dgv, iDep, iEqu, -1, sWhere, sTextoBoton)
+    End Sub
+
+    ''' <summary>
+    ''' Players of sport iDep (all when 0) and of team iEquFiltro when above 0; with iEquDorsal above
+    ''' 0 the number shown is DorsalSeleccion for the players called up by that national team.
+    ''' </summary>
+    Private Sub Cargar_Jugadores_Seleccion(ByVal dgv As DataGridView, ByVal iDep As Integer, ByVal iEquDorsal As Integer, _
+                                           ByVal iEquFiltro As Integer, ByVal sWhere As String, ByVal sTextoBoton As String)
 
         Dim sqltmp As String
+        Dim valores As New List(Of Object)
 
-        If iEqu > 0 Then
-            sqltmp = "SELECT IF(JUG.idEquipoSeleccion = " & Trim(iEqu) & ", JUG.DorsalSeleccion, JUG.Dorsal) as Dorsal"
+        If iEquDorsal > 0 Then
+            sqltmp = "SELECT IF(JUG.idEquipoSeleccion = ?, JUG.DorsalSeleccion, JUG.Dorsal) as Dorsal"
+            valores.Add(iEquDorsal)
         Else
             sqltmp = "SELECT JUG.Dorsal"
         End If
@@ -145,14 +157,19 @@ Module Modulos_sql_Jugadores
         sqltmp = sqltmp & " LEFT OUTER JOIN Equipos PLA ON PLA.idEquipo = JUG.idEquipoPlantilla"
         sqltmp = sqltmp & " WHERE JUG.idJugador IS NOT NULL"
         If iDep > 0 Then
-            sqltmp = sqltmp & " AND JUG.idDeporte = " & Trim(iDep)
+            sqltmp = sqltmp & " AND JUG.idDeporte = ?"
+            valores.Add(iDep)
+        End If
+        If iEquFiltro > 0 Then
+            sqltmp = sqltmp & " AND JUG.idEquipo = ?"
+            valores.Add(iEquFiltro)
         End If
         If Trim(sWhere) <> "" Then
             sqltmp = sqltmp & " " & sWhere
         End If
         sqltmp = sqltmp & " ORDER BY JUG.nbJugador"
 
-        Llenar_Jugadores_Seleccion_Datagrid(dgv, sqltmp, sTextoBoton)
+        Llenar_Jugadores_Seleccion_Datagrid(dgv, sqltmp, sTextoBoton, valores)
 
     End Sub
 
@@ -164,6 +181,7 @@ Module Modulos_sql_Jugadores
                                                                ByVal sWhere As String, ByVal sTextoBoton As String)
 
         Dim sqltmp As String
+        Dim valores As New List(Of Object) From {iCom}
 
         sqltmp = "SELECT TEM.Dorsal"
         sqltmp = sqltmp & ", IFNULL(NULLIF(TEM.idPuesto,0), JUG.idDemarcacion) as idDemarcacion"
@@ -173,16 +191,17 @@ Module Modulos_sql_Jugadores
         sqltmp = sqltmp & " INNER JOIN Jugadores JUG ON JUG.idJugador = TEM.idJugador"
         sqltmp = sqltmp & " LEFT OUTER JOIN Equipos EQU ON EQU.idEquipo = TEM.idEquipo"
         sqltmp = sqltmp & " LEFT OUTER JOIN Equipos PLA ON PLA.idEquipo = TEM.idEquipoPlantilla"
-        sqltmp = sqltmp & " WHERE TEM.idCompe = " & Trim(iCom)
+        sqltmp = sqltmp & " WHERE TEM.idCompe = ?"
         If iEqu > 0 Then
-            sqltmp = sqltmp & " AND TEM.idEquipo = " & Trim(iEqu)
+            sqltmp = sqltmp & " AND TEM.idEquipo = ?"
+            valores.Add(iEqu)
         End If
         If Trim(sWhere) <> "" Then
             sqltmp = sqltmp & " " & sWhere
         End If
         sqltmp = sqltmp & " ORDER BY JUG.nbJugador"
 
-        Llenar_Jugadores_Seleccion_Datagrid(dgv, sqltmp, sTextoBoton)
+        Llenar_Jugadores_Seleccion_Datagrid(dgv, sqltmp, sTextoBoton, valores)
 
     End Sub
 
@@ -192,12 +211,7 @@ Module Modulos_sql_Jugadores
     ''' </summary>
     Public Sub Cargar_Jugadores_Listas_Datagrid(ByVal dgv As DataGridView, ByVal iDep As Integer, ByVal iEqu As Integer, _
                                                 ByVal sWhere As String, ByVal sIdsListas As String, ByVal sTextoBoton As String)
-        Dim sWhereLis As String = sWhere & " " & sIdsListas
-
-        If iEqu > 0 Then
-            sWhereLis = " AND JUG.idEquipo = " & Trim(iEqu) & sWhereLis
-        End If
-        Cargar_Jugadores_Seleccion_Datagrid(dgv, iDep, -1, "", sWhereLis, sTextoBoton)
+        Cargar_Jugadores_Seleccion(dgv, iDep, -1, iEqu, sWhere & " " & sIdsListas, sTextoBoton)
     End Sub
 
     Public Sub Cargar_Jugadores_Listas_Datagrid_Competicion(ByVal iCom As Integer, ByVal dgv As DataGridView, ByVal iEqu As Integer, _
@@ -213,7 +227,7 @@ Module Modulos_sql_Jugadores
         Return sqltmp
     End Function
 
-    Private Sub Llenar_Jugadores_Seleccion_Datagrid(ByVal dgv As DataGridView, ByVal sqltmp As String, ByVal sTextoBoton As String)
+    Private Sub Llenar_Jugadores_Seleccion_Datagrid(ByVal dgv As DataGridView, ByVal sqltmp As String, ByVal sTextoBoton As String, ByVal valores As List(Of Object))
 
         Dim dt As DataTable
         Dim i As Integer
@@ -223,6 +237,9 @@ Module Modulos_sql_Jugadores
         dt = New DataTable
         Try
             Dim da As New OdbcDataAdapter(sqltmp, odbcMysql)
+            For Each v As Object In valores
+                da.SelectCommand.Parameters.AddWithValue("?", v)
+            Next
             da.Fill(dt)
             da.Dispose()
         Catch ex As Exception

@@ -26,7 +26,7 @@ Module Modulos_sql_Productos
         sqltmp = sqltmp & " WHERE idProducto IS NOT NULL"
 
         If iTipoXml <> -1 Then
-            sqltmp = sqltmp & " AND idTipoXml = " & Trim(iTipoXml)
+            sqltmp = sqltmp & " AND idTipoXml = ?"
         End If
 
         If Trim(sWhere) <> "" Then
@@ -36,6 +36,7 @@ Module Modulos_sql_Productos
         sqltmp = sqltmp & " ORDER BY SiglasProducto"
 
         odbcAdapter = New OdbcDataAdapter(sqltmp, odbcMysql)
+        If iTipoXml <> -1 Then odbcAdapter.SelectCommand.Parameters.AddWithValue("idTipoXml", iTipoXml)
 
         Try
             odbcAdapter.Fill(ds1)
