@@ -13,7 +13,7 @@ Module Modulos_sql_Servicios
         ' be rebuilt by a later call.
         If dataGrid.ColumnCount > 0 Then
             For i = 0 To dataGrid.ColumnCount - 1
-                dataGrid.Columns.Remove("C" & Trim(i))
+                dataGrid.Columns.Remove("c" & Trim(i))
             Next
         End If
         dataGrid.RowHeadersVisible = False
@@ -96,7 +96,7 @@ Module Modulos_sql_Servicios
         iNumeroColumnas = 50
         If dataGrid.ColumnCount > 0 Then
             For i = 0 To dataGrid.ColumnCount - 1
-                dataGrid.Columns.Remove("C" & Trim(i))
+                dataGrid.Columns.Remove("c" & Trim(i))
             Next
         End If
         dataGrid.RowHeadersVisible = False
@@ -403,7 +403,7 @@ Module Modulos_sql_Servicios
         iNumeroColumnas = 50
         If dataGrid.ColumnCount > 0 Then
             For i = 0 To dataGrid.ColumnCount - 1
-                dataGrid.Columns.Remove("C" & Trim(i))
+                dataGrid.Columns.Remove("c" & Trim(i))
             Next
         End If
         dataGrid.RowHeadersVisible = False
@@ -472,7 +472,7 @@ Module Modulos_sql_Servicios
         iNumeroColumnas = 50
         If dataGrid.ColumnCount > 0 Then
             For i = 0 To dataGrid.ColumnCount - 1
-                dataGrid.Columns.Remove("C" & Trim(i))
+                dataGrid.Columns.Remove("c" & Trim(i))
             Next
         End If
         dataGrid.RowHeadersVisible = False

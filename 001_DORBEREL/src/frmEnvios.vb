@@ -493,7 +493,7 @@ Public Class frmEnvios
     Public Sub Crear_Columnas_Datagrid_Servicios(dgvAuxiliar As DataGridView, ByVal dgvOrigen As DataGridView)
         If dgvAuxiliar.ColumnCount > 0 Then
             For i As Int16 = 0 To dgvAuxiliar.ColumnCount - 1
-                dgvAuxiliar.Columns.Remove("C" & Trim(i))
+                dgvAuxiliar.Columns.Remove("c" & Trim(i))
             Next
         End If
 

@@ -20,7 +20,7 @@ Partial Public Class frmFacturacion
         ' not present raises an exception.
         If dataGrid.ColumnCount > 0 Then
             For j = 0 To dataGrid.ColumnCount - 1
-                dataGrid.Columns.Remove("C" & Trim(CInt(j)))
+                dataGrid.Columns.Remove("c" & Trim(CInt(j)))
             Next
         End If
 
@@ -356,9 +356,9 @@ Partial Public Class frmFacturacion
             ' removals once dgvCAB is empty. Both grids are expected to hold matching columns
             ' before the call.
             For k = 0 To dgv.ColumnCount - 1
-                dgv.Columns.Remove("C" & Trim(CInt(k)))
+                dgv.Columns.Remove("c" & Trim(CInt(k)))
                 If dgvCAB.ColumnCount > 0 Then
-                    dgvCAB.Columns.Remove("C" & Trim(CInt(k)))
+                    dgvCAB.Columns.Remove("c" & Trim(CInt(k)))
                 End If
             Next
         End If

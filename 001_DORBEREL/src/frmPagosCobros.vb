@@ -303,7 +303,7 @@ Public Class frmPagosCobros
             For NColumn = 0 To DataGrid.ColumnCount - 1
                 ' Columns were added as "c" & n. They are removed by name so that the grid is
                 ' rebuilt from scratch for each mode.
-                DataGrid.Columns.Remove("C" & Trim(NColumn))
+                DataGrid.Columns.Remove("c" & Trim(NColumn))
             Next
         End If
 
@@ -354,7 +354,7 @@ Public Class frmPagosCobros
 
         If DataGrid.ColumnCount > 0 Then
             For NColumn = 0 To DataGrid.ColumnCount - 1
-                DataGrid.Columns.Remove("C" & Trim(NColumn))
+                DataGrid.Columns.Remove("c" & Trim(NColumn))
             Next
         End If
 

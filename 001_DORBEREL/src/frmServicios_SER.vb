@@ -428,12 +428,8 @@ Public Class frmServicios_SER
             End If
             '
             'WHERE de la tabla Agencia_Servicios
-            sql = sql & " WHERE idCompe    = ?"
-            lstParam.Add(Trim(dgvCom.Item("idCompe", iRowCom).Value))
-            sql = sql & "   AND idCliente  = ?"
-            lstParam.Add(Trim(dgvCLI.Item("idCliente", iRowCli).Value))
-            sql = sql & "   AND idProducto = ?"
-            lstParam.Add(Trim(dgvPro.Item("idProducto", iRowPro).Value))
+            sql = sql & " WHERE idServicio = ?"
+            lstParam.Add(idServicio)
             '
         Else                            ' No existe INSERTAMOS
             sql = "INSERT INTO  Agencia_Servicios ("

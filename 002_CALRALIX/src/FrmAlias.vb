@@ -386,7 +386,7 @@ Public Class frmAlias
             For i = 0 To dataGrid.ColumnCount - 1
                 ' Columns are removed by name, so the loop bound, which is read once at loop
                 ' start, stays usable even though ColumnCount shrinks on each removal.
-                dataGrid.Columns.Remove("C" & Trim(i))
+                dataGrid.Columns.Remove("c" & Trim(i))
             Next
         End If
 

@@ -153,7 +153,7 @@ Module Modulos_TV
 
         If DataGrid.ColumnCount > 0 Then
             For iMax = 0 To DataGrid.ColumnCount - 1
-                DataGrid.Columns.Remove("C" & Trim(iMax))
+                DataGrid.Columns.Remove("c" & Trim(iMax))
             Next
         End If
 

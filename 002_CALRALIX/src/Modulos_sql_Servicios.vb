@@ -7,7 +7,7 @@ Module Modulos_sql_Servicios
         '-- columnas fijas
         If dataGrid.ColumnCount > 0 Then
             For i = 0 To dataGrid.ColumnCount - 1
-                dataGrid.Columns.Remove("C" & Trim(i))
+                dataGrid.Columns.Remove("c" & Trim(i))
             Next
         End If
 
@@ -103,7 +103,7 @@ Module Modulos_sql_Servicios
 
         If dataGrid.ColumnCount > 0 Then
             For i = 0 To dataGrid.ColumnCount - 1
-                dataGrid.Columns.Remove("C" & Trim(i))
+                dataGrid.Columns.Remove("c" & Trim(i))
             Next
         End If
 
@@ -506,7 +506,7 @@ Module Modulos_sql_Servicios
 
         If dataGrid.ColumnCount > 0 Then
             For i = 0 To dataGrid.ColumnCount - 1
-                dataGrid.Columns.Remove("C" & Trim(i))
+                dataGrid.Columns.Remove("c" & Trim(i))
             Next
         End If
 

@@ -372,7 +372,7 @@ Public Class frmCompeticiones_FASES
 
         If DataGrid.ColumnCount > 0 Then
             For i = 0 To DataGrid.ColumnCount - 1
-                DataGrid.Columns.Remove("C" & Trim(i))
+                DataGrid.Columns.Remove("c" & Trim(i))
             Next
         End If
         DataGrid.RowHeadersVisible = False

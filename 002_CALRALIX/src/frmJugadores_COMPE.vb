@@ -50,7 +50,7 @@ Public Class frmJugadores_COMPE
         If dataGrid.ColumnCount > 0 Then
 
             For i As Int16 = 0 To dataGrid.ColumnCount - 1
-                dataGrid.Columns.Remove("C" & Trim(i))
+                dataGrid.Columns.Remove("c" & Trim(i))
             Next
 
         End If

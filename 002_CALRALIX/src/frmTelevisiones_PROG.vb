@@ -82,7 +82,7 @@ Public Class frmTelevisiones_PROG
         sqlTmp = "SELECT PROG.*"
         sqlTmp = sqlTmp & ", IFNULL(TV.nbTV,'')       as nbTV"
         sqlTmp = sqlTmp & "  FROM TelevisionesProgramacion PROG"
-        sqlTmp = sqlTmp & " LEFT OUTER JOIN Televisiones TV  ON PROG.idTV = TV.idTV"
+        sqlTmp = sqlTmp & " LEFT OUTER JOIN Televisiones TV  ON PROG.idTV = TV.idTV AND TV.idClase = " & TV_CLASE_DIRECTOS
 
         sqlTmp = sqlTmp & " WHERE Fecha      = '" & Trim(sFec) & "'"
         sqlTmp = sqlTmp & " ORDER BY Fecha DESC, Hora, nbTV"
@@ -102,7 +102,7 @@ Public Class frmTelevisiones_PROG
         sqlTmp = "SELECT PROG.*"
         sqlTmp = sqlTmp & ", IFNULL(TV.nbTV,'')       as nbTV"
         sqlTmp = sqlTmp & "  FROM TelevisionesProgramacion PROG"
-        sqlTmp = sqlTmp & " LEFT OUTER JOIN Televisiones TV  ON PROG.idTV = TV.idTV"
+        sqlTmp = sqlTmp & " LEFT OUTER JOIN Televisiones TV  ON PROG.idTV = TV.idTV AND TV.idClase = " & TV_CLASE_DIRECTOS
 
         sqlTmp = sqlTmp & " WHERE idProgramacion > 0"
 
@@ -333,7 +333,7 @@ Public Class frmTelevisiones_PROG
 
         If dataGrid.ColumnCount > 0 Then
             For j As Int16 = 0 To dataGrid.ColumnCount - 1
-                dataGrid.Columns.Remove("C" & Trim(CStr(j)))
+                dataGrid.Columns.Remove("c" & Trim(CStr(j)))
             Next
         End If
 

@@ -413,7 +413,7 @@ Public Class frmTelevisiones_SERV
             ' carries it. If another member has it, the containing row keeps it.
             If encontrado = False Then
                 ' E.g. removing "7" from ",3,7," leaves ",3,". Removing "3" leaves ",7,".
-                cod = Replace(dtsTV.Rows(i).Item("Servicios"), "," & txtIdSer.Text, "")
+                cod = Replace(dtsTV.Rows(i).Item("Servicios"), "," & txtIdSer.Text & ",", ",")
                 ' Removing the last code leaves a lone comma, which is stored as an empty list.
                 If cod = "," Then cod = ""
                 sql = "UPDATE Televisiones SET Servicios=?"
@@ -445,7 +445,7 @@ Public Class frmTelevisiones_SERV
             Exit Sub
         End Try
         If dtsTV.Rows.Count > 0 Then
-            cod = Replace(dtsTV.Rows(0).Item("Servicios"), "," & txtIdSer.Text, "")
+            cod = Replace(dtsTV.Rows(0).Item("Servicios"), "," & txtIdSer.Text & ",", ",")
             If cod = "," Then cod = ""
 
             sql = "UPDATE Televisiones SET Servicios=?"
@@ -524,7 +524,7 @@ Public Class frmTelevisiones_SERV
 
         If DataGrid.ColumnCount > 0 Then
             For i = 0 To DataGrid.ColumnCount - 1
-                DataGrid.Columns.Remove("C" & Trim(i))
+                DataGrid.Columns.Remove("c" & Trim(i))
             Next i
         End If
 
