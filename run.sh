@@ -6,6 +6,7 @@
 # The database is MariaDB on 127.0.0.1:3306 with its data in .run/db (socket .run/db/mysqld.sock);
 # a server already listening there is reused. Each program runs from .run/<name>, which holds the
 # files the code opens under Windows names (C:\Drasara\...), as Mono takes such a path as one file name.
+# The programs run in the Spanish culture (LANG=es_ES.UTF-8), the one their dates and numbers are written for.
 set -euo pipefail
 ROOT="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)"
 RUN="$ROOT/.run"
@@ -87,6 +88,7 @@ case "${1:-}" in
         build_if_needed "$1"
         prepare "$1"
         cd "$RUN/$1"
+        export LANG=es_ES.UTF-8; unset LC_ALL   # the culture the code reads and writes (dd-mm-yyyy, 1,5)
         if [ -n "${DISPLAY:-}" ]; then exec mono "$ROOT/${EXE[$1]}"
         else exec xvfb-run -a mono "$ROOT/${EXE[$1]}"; fi ;;
     *) echo "usage: $0 dorberel|calralix|prepare [dorberel|calralix]|build" >&2; exit 2 ;;

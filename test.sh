@@ -20,5 +20,6 @@ for p in "$ROOT"/tests/*/*.vbproj; do
 done
 cd "$ROOT/.run/tests"
 X=(); [ -n "${DISPLAY:-}" ] || X=(xvfb-run -a)
+export LANG=es_ES.UTF-8; unset LC_ALL   # the programs' culture, as run.sh starts them
 # A message box left open by a failing test would wait forever: cap the run.
 exec timeout "${TEST_TIMEOUT:-900}" "${X[@]}" mono "$RUNNER" "${DLLS[@]}" -noshadow -parallel none

@@ -188,7 +188,8 @@ Module Modulos_Funciones_MIRARIX
 
     ''' <summary>
     ''' Reorders a date between the formats "AMD" (yyyymmdd), "A-M-D" (yyyy-mm-dd), "D-M-A"
-    ''' (dd-mm-yyyy) and "D/M/A" (dd/mm/yyyy). An empty date stays empty.
+    ''' (dd-mm-yyyy) and "D/M/A" (dd/mm/yyyy); a date in text reads with "-" or "/" (a Date passed
+    ''' here is dd/mm/yyyy in the Spanish culture). An empty date stays empty.
     ''' </summary>
     Public Function Formatear_Fechas(ByVal sFecha As String, ByVal sFormatoEntrada As String, ByVal sFormatoSalida As String) As String
         Dim sDia As String
@@ -204,7 +205,7 @@ Module Modulos_Funciones_MIRARIX
             sMes = Mid(sFecha, 5, 2)
             sDia = Mid(sFecha, 7, 2)
         Else
-            aPartes = Split(sFecha, Mid(sFormatoEntrada, 2, 1))
+            aPartes = Split(Replace(sFecha, "/", "-"), "-")
             If aPartes.Length <> 3 Then Return sFecha
             If Left(sFormatoEntrada, 1) = "A" Then
                 sAño = aPartes(0) : sMes = aPartes(1) : sDia = aPartes(2)

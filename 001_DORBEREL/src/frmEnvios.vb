@@ -234,7 +234,7 @@ Public Class frmEnvios
         SubCarpeta2 = sPrev & Trim(frmPlan_FIN.dgvPla.Item("nbLoc", iRowPla).Value) & " - " & Trim(frmPlan_FIN.dgvPla.Item("nbVis", iRowPla).Value)
         ' The client id is padded to four digits, e.g. 42 becomes "[0042]". The name must match
         ' the one built in Sacar_Datos_Cliente_Confirmar for the same row.
-        SubCarpeta2 = SubCarpeta2 & "_[" & String.Format("{0:0000}", CInt(frmPlan_FIN.dgvPla.Item("idCliente", iRowPla).Value)) & "]"
+        SubCarpeta2 = System.IO.Path.Combine(Unidad_Cronicas & SubCarpeta1, SubCarpeta2 & "_[" & String.Format("{0:0000}", CInt(frmPlan_FIN.dgvPla.Item("idCliente", iRowPla).Value)) & "]")
 
         '========= Movemos el fichero a ENVIADOS =============
         Select Case Trim(frmPlan_FIN.dgvPla.Item("TP", iRowPla).Value)
@@ -244,19 +244,19 @@ Public Class frmEnvios
                     Dim sFichero As String = cbAdjuntos.Items([iS]).nombre
 
                     '== Sacamos la extension original, misma que nuevo fichero 
-                    FileCopy(sFichero, Unidad_Cronicas & SubCarpeta1 & SubCarpeta2 & "_" & String.Format("{0:00}", [iS] + 1) & "." & SV(UBound(SV)))
+                    FileCopy(sFichero, SubCarpeta2 & "_" & String.Format("{0:00}", [iS] + 1) & "." & SV(UBound(SV)))
                 Next
 
             Case "C", "R", "PR" '-- Crónicas
                 '=== Borramos el fichero de ENVIADOS si ya existe porque pudiera haberse quedado de una conexión mal realizada y volvemos a enviar el fichero ===
-                If My.Computer.FileSystem.FileExists(Unidad_Cronicas & SubCarpeta1 & SubCarpeta2 & ".rtf") Then
-                    My.Computer.FileSystem.DeleteFile(Unidad_Cronicas & SubCarpeta1 & SubCarpeta2 & ".rtf")
+                If My.Computer.FileSystem.FileExists(SubCarpeta2 & ".rtf") Then
+                    My.Computer.FileSystem.DeleteFile(SubCarpeta2 & ".rtf")
                 End If
 
                 Me.Refresh()
                 ' This saves what is on screen, including any edits made after loading. It is not
                 ' a copy of the file that was loaded.
-                txt_Mensaje.SaveFile(Unidad_Cronicas & SubCarpeta1 & SubCarpeta2 & ".rtf", RichTextBoxStreamType.RichText)
+                txt_Mensaje.SaveFile(SubCarpeta2 & ".rtf", RichTextBoxStreamType.RichText)
 
         End Select
     End Sub
@@ -367,14 +367,14 @@ Public Class frmEnvios
 
                 '--- BUSCAMOS LA CRÓNICA Y LA CARGAMOS ---
                 Dim Carpeta As String : Carpeta = "\Cronicas\Finalizadas\"
-                Dim sFile As String = Unidad_Cronicas & Carpeta
+                Dim sFile As String = ""
 
                 Select Case dgv.Item("TP", iRowPla).Value
                     Case "PR" : sFile = sFile & "Previa_"
                 End Select
 
                 sFile = sFile & Trim(dgv.Item("nbLoc", iRowPla).Value) & " - " & Trim(dgv.Item("nbVis", iRowPla).Value)
-                sFile = sFile & "_[" & String.Format("{0:0000}", CInt(dgv.Item("idCliente", iRowPla).Value)) & "].rtf"
+                sFile = System.IO.Path.Combine(Unidad_Cronicas & Carpeta, sFile & "_[" & String.Format("{0:0000}", CInt(dgv.Item("idCliente", iRowPla).Value)) & "].rtf")
 
                 If My.Computer.FileSystem.FileExists(sFile) Then
                     txt_Mensaje.LoadFile(sFile, RichTextBoxStreamType.RichText)

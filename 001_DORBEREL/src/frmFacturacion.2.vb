@@ -348,11 +348,11 @@ Partial Public Class frmFacturacion
         sDesdeMes = Mid(txt_FechaDesde.Text, 1, 2)
         sDesdeAño = Mid(txt_FechaDesde.Text, 4, 4)
 
-        ' ParseExact with "d" and es-ES (the Spanish Windows the program was written for) reads
-        ' day first, as in 01/MM/YYYY, whatever the machine's culture. A "-" between month and
-        ' year is turned into "/". Day 28 exists in every month.
-        dtDesde = Date.ParseExact(Replace("01/" & txt_FechaDesde.Text, "-", "/"), "d", New Globalization.CultureInfo("es-ES"))
-        dtHasta = Date.ParseExact(Replace("28/" & txt_FechaHasta.Text, "-", "/"), "d", New Globalization.CultureInfo("es-ES"))
+        ' ParseExact with "d" follows the current culture's short date pattern, so the text must
+        ' read day first, as in 01/MM/YYYY. A "-" between month and year is turned into "/". Day
+        ' 28 exists in every month.
+        dtDesde = Date.ParseExact(Replace("01/" & txt_FechaDesde.Text, "-", "/"), "d", Nothing)
+        dtHasta = Date.ParseExact(Replace("28/" & txt_FechaHasta.Text, "-", "/"), "d", Nothing)
 
         ' Months are counted inclusively, so 11-2013 to 02-2014 gives a DateDiff of 3 and
         ' therefore 4 entries.

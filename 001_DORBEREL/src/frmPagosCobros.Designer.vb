@@ -210,6 +210,7 @@ Partial Class frmPagosCobros
         Me.txt_FechaDesde.MaxLength = 7
         Me.txt_FechaDesde.Name = "txt_FechaDesde"
         Me.txt_FechaDesde.Size = New System.Drawing.Size(80, 25)
+        Me.txt_FechaDesde.TextBox.MinimumSize = New System.Drawing.Size(80, 0)
         Me.txt_FechaDesde.TextBoxTextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'ToolStripSeparator2
@@ -232,6 +233,7 @@ Partial Class frmPagosCobros
         Me.txt_FechaHasta.MaxLength = 7
         Me.txt_FechaHasta.Name = "txt_FechaHasta"
         Me.txt_FechaHasta.Size = New System.Drawing.Size(80, 25)
+        Me.txt_FechaHasta.TextBox.MinimumSize = New System.Drawing.Size(80, 0)
         Me.txt_FechaHasta.TextBoxTextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'cbFacturacion

@@ -657,8 +657,7 @@ Public Class frmPlanificar_Confirmar
         ' Only *.rtf files directly under the Finalizadas folder of the selected unit are read,
         ' not its subfolders.
         For Each archivo In My.Computer.FileSystem.GetFiles(Unidad_Cronicas + "\Cronicas\Finalizadas\", FileIO.SearchOption.SearchTopLevelOnly, "*.rtf")
-            x = InStrRev(archivo, "\")
-            lstFic.Items.Add(Mid(archivo, x + 1))
+            lstFic.Items.Add(System.IO.Path.GetFileName(archivo))
         Next
         ' COMPARAR LOS FICHEROS CON LOS DE PLANIFICACION
         For x = 0 To lstFic.Items.Count - 1

@@ -318,11 +318,11 @@ Public Class frmServicios_PRO
             ' A blank price adds no SET clause, so the stored price is kept.
             If Trim(txt_PrecioColab.Text) <> "" Then
                 sqltmp = sqltmp & ",PrecioColab=?"
-                oCmd.Parameters.AddWithValue("PrecioColab", Trim(txt_PrecioColab.Text))
+                oCmd.Parameters.AddWithValue("PrecioColab", Replace(Trim(txt_PrecioColab.Text), ",", "."))
             End If
             If Trim(txt_PrecioCli.Text) <> "" Then
                 sqltmp = sqltmp & ",PrecioCli=?"
-                oCmd.Parameters.AddWithValue("PrecioCli", Trim(txt_PrecioCli.Text))
+                oCmd.Parameters.AddWithValue("PrecioCli", Replace(Trim(txt_PrecioCli.Text), ",", "."))
             End If
 
             ' Stamp layout: sFechaHoy-HHMM[-ALTA|-MODIF]-user-machine, cut to 50 characters. With
@@ -380,7 +380,7 @@ Public Class frmServicios_PRO
 
             If Trim(txt_PrecioColab.Text) <> "" Then
                 sqltmp = sqltmp & ",?"
-                oCmd.Parameters.AddWithValue("PrecioColab", Trim(txt_PrecioColab.Text))
+                oCmd.Parameters.AddWithValue("PrecioColab", Replace(Trim(txt_PrecioColab.Text), ",", "."))
             Else
                 ' A blank price is inserted as a literal 0 with no parameter, so the placeholder
                 ' count still matches the parameter list.
@@ -389,7 +389,7 @@ Public Class frmServicios_PRO
 
             If Trim(txt_PrecioCli.Text) <> "" Then
                 sqltmp = sqltmp & ",?"
-                oCmd.Parameters.AddWithValue("PrecioCli", Trim(txt_PrecioCli.Text))
+                oCmd.Parameters.AddWithValue("PrecioCli", Replace(Trim(txt_PrecioCli.Text), ",", "."))
             Else
                 sqltmp = sqltmp & ",0"
             End If

@@ -166,10 +166,10 @@ Public Class frmEquipos_EQUIPACION
                 colorRGB = String.Format("#{0:X2}{1:X2}{2:X2}", pic_equipacion(id_Grp, id_pic).BackColor.R, _
                                          pic_equipacion(id_Grp, id_pic).BackColor.G, _
                                          pic_equipacion(id_Grp, id_pic).BackColor.B)
-                ' Color.Name gives the ARGB value as eight lowercase hex digits with alpha first,
-                ' so removing two characters leaves RRGGBB without '#'. Example: R=26, G=43, B=60
-                ' gives "#1A2B3C", Name "ff1a2b3c", text "1a2b3c".
-                txt_equipacion(id_Grp, id_pic).Text = ColorTranslator.FromHtml(colorRGB).Name.Remove(0, 2)
+                ' The Name of a color made from its ARGB value (not a known color's name) is eight
+                ' lowercase hex digits with alpha first, so removing two characters leaves RRGGBB
+                ' without '#'. Example: R=26, G=43, B=60 gives "#1A2B3C", Name "ff1a2b3c", text "1a2b3c".
+                txt_equipacion(id_Grp, id_pic).Text = Color.FromArgb(ColorTranslator.FromHtml(colorRGB).ToArgb()).Name.Remove(0, 2)
 
             End If
 

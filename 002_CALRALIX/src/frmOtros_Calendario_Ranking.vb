@@ -35,9 +35,9 @@ Public Class frmOtros_Calendario_Ranking
 
         Dim fec As Date
 
-        ' The chosen day of January of the season, whatever the culture (a day-first string read by
-        ' CDate is a month-first date on other cultures); a non-numeric season throws here.
-        fec = DateSerial(CInt(txt_Temporada.Text), 1, cb_dias.SelectedItem.indice)
+        ' The string is day-first and CDate reads it by the current culture; a non-numeric season
+        ' or a day that doesn't exist in January throws here.
+        fec = CDate(Trim(cb_dias.SelectedItem.indice) & "/01/" & txt_Temporada.Text)
 
         If Not fec.DayOfWeek = DayOfWeek.Monday And Not fec.DayOfWeek = DayOfWeek.Tuesday Then
             MsgBox("EL PRIMER DÍA DEBE SER LUNES o MARTES", vbOKOnly + vbExclamation, "")
@@ -87,7 +87,7 @@ Public Class frmOtros_Calendario_Ranking
 
             ' DateSerial rolls extra days into later months, e.g. 2024, 1, 8 + 35 gives 12
             ' February 2024.
-            sFec = Formatear_Fechas(Format(DateSerial(CShort(Mid(sPrimerDia, 1, 4)), CShort(Mid(sPrimerDia, 5, 2)), CShort(Mid(sPrimerDia, 7, 2)) + con_dias), "dd-MM-yyyy"), "D-M-A", "AMD")
+            sFec = Formatear_Fechas(DateSerial(CShort(Mid(sPrimerDia, 1, 4)), CShort(Mid(sPrimerDia, 5, 2)), CShort(Mid(sPrimerDia, 7, 2)) + con_dias), "D-M-A", "AMD")
             ' This compares text, so it only works while sFec has the same fixed-width
             ' year-month-day form as season & "1231".
             If sFec > txt_Temporada.Text & "1231" Then

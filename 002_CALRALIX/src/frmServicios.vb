@@ -169,6 +169,9 @@ Public Class frmServicios
         ' without competition, 7 competitions without services.
         iProcedenciaSER = 3
         frmServi_SER_CON.ShowDialog()
+        ' Disposed here: left to the finalizer, Mono lays out the closed form again for the message
+        ' boxes it owns, with its fonts already freed, and the program dies (GDI+ in Font.GetHeight).
+        frmServi_SER_CON.Dispose()
         frmServi_SER_CON = Nothing
         Me.Cursor = System.Windows.Forms.Cursors.Default
 
@@ -179,6 +182,7 @@ Public Class frmServicios
         frmServi_SER_CON = New frmServicios_SER_CON
         iProcedenciaSER = 4
         frmServi_SER_CON.ShowDialog()
+        frmServi_SER_CON.Dispose()
         frmServi_SER_CON = Nothing
         Me.Cursor = System.Windows.Forms.Cursors.Default
 
@@ -189,6 +193,7 @@ Public Class frmServicios
         frmServi_SER_CON = New frmServicios_SER_CON
         iProcedenciaSER = 5
         frmServi_SER_CON.ShowDialog()
+        frmServi_SER_CON.Dispose()
         frmServi_SER_CON = Nothing
         Me.Cursor = System.Windows.Forms.Cursors.Default
 
@@ -199,6 +204,7 @@ Public Class frmServicios
         frmServi_SER_CON = New frmServicios_SER_CON
         iProcedenciaSER = 6
         frmServi_SER_CON.ShowDialog()
+        frmServi_SER_CON.Dispose()
         frmServi_SER_CON = Nothing
         Me.Cursor = System.Windows.Forms.Cursors.Default
 
@@ -212,6 +218,7 @@ Public Class frmServicios
         frmServi_SER_CON = New frmServicios_SER_CON
         iProcedenciaSER = 7
         frmServi_SER_CON.ShowDialog()
+        frmServi_SER_CON.Dispose()
         frmServi_SER_CON = Nothing
         Me.Cursor = System.Windows.Forms.Cursors.Default
 

@@ -1026,6 +1026,7 @@ Public Class frmServicios_SER
         iProcedenciaSER = 1
 
         frmServi_SER_CON.ShowDialog()
+        frmServi_SER_CON.Dispose()
 
         frmServi_SER_CON = Nothing
     End Sub

@@ -180,15 +180,25 @@ Public Class EquiposTests
                 Assert.True(frm.Visible)
                 Clic(frm.dgvEqu, Fila(frm.dgvEqu, "idEquipo", 997000))
                 Dim txt = frm.Controls.Find("TEXTO_2_2", True).OfType(Of TextBox).Single()
-                txt.Text = "FF8000"
+                ' A colour picked in the colour dialog (Lime has a name of its own) gives its hex code.
+                Using reloj As New Timer With {.Interval = 200}
+                    AddHandler reloj.Tick, Sub()
+                                               frm.ColorDialog1.Color = Color.Lime
+                                               Dim ok = Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "DialogForm").SelectMany(Function(f) f.Controls.OfType(Of Button)).FirstOrDefault(Function(b) b.Text = "OK")
+                                               If ok IsNot Nothing Then ok.PerformClick()
+                                           End Sub
+                    reloj.Start()
+                    GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.Controls.Find("pic_2_2", True).Single(), {EventArgs.Empty})
+                End Using
+                Assert.Equal("00ff00", txt.Text)
                 frm.btnAceptar.PerformClick()
-                Assert.Equal("2:2:33023:FF8000", Valor("SELECT CONCAT(idEquipacion, ':', idPrenda, ':', codColor, ':', codColorHtml) FROM Equipaciones WHERE idEquipo = 997000"))
+                Assert.Equal("2:2:65280:00ff00", Valor("SELECT CONCAT(idEquipacion, ':', idPrenda, ':', codColor, ':', codColorHtml) FROM Equipaciones WHERE idEquipo = 997000"))
                 ' The team screen's Equipación button shows the saved kit.
                 frm.btnCancelar.PerformClick()
                 mdi.menuFrmEQU.PerformClick()
                 Clic(frmEqu_MNTO.dgvEqu, 0)
                 frmEqu_MNTO.btnEquipacion.PerformClick()
-                Assert.Equal("FF8000", txt.Text)
+                Assert.Equal("00ff00", txt.Text)
                 Assert.Equal({"EQUIPACIONES ACTUALIZADAS"}, m.Textos)
             Finally
                 Borrar_Filas()

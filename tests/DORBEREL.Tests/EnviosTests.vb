@@ -5,13 +5,14 @@ Imports System.IO
 ''' sending and put back; the finished crónica (Cronicas\Finalizadas) or the photos are mailed to the
 ''' client through frmEnvios (iOpcion_Servicios 2), archived in Cronicas\Enviadas and the service is
 ''' confirmed (Confirmar_Servicio_Planificado). Rows of DatosPlanificar, crónica and photos planned;
-''' Unidad Crónicas "c:" (files in the run folder under their Windows names).
+''' Unidad Crónicas "c:". The crónica goes into the Finalizadas folder as ASIGNAR REDACTORES creates it
+''' (Crear_Directorios; under Mono the folder "c:\Cronicas\Finalizadas\" of the run folder).
 ''' </summary>
 Public Class EnviosTests
     Implements IDisposable
 
-    Const FINALIZADA As String = "c:\Cronicas\Finalizadas\Local B - Visitante B_[9941].rtf"
-    Const ENVIADA As String = "c:\Cronicas\Enviadas\2030_02\Local B - Visitante B_[9941].rtf"
+    Shared ReadOnly FINALIZADA As String = Path.Combine("c:\Cronicas\Finalizadas\", "Local B - Visitante B_[9941].rtf")
+    Shared ReadOnly ENVIADA As String = Path.Combine("c:\Cronicas\Enviadas\2030_02\", "Local B - Visitante B_[9941].rtf")
 
     Public Sub New()
         Crear(True)
@@ -31,12 +32,14 @@ Public Class EnviosTests
         Return Leer("SELECT idEstado, usrEnvio FROM Agencia_Planificacion WHERE idCompe = 9941 AND SiglasProducto = ?", sSiglas).Rows(0)
     End Function
 
-    ''' <summary>J24: the planned services with the name of their crónica file.</summary>
+    ''' <summary>J24: the planned services with the name of their crónica file; the Finalizadas watch marks the finished one FIN.</summary>
     <Fact>
     Public Sub Lista_servicios_con_el_fichero_de_su_cronica()
         Dim dgv As DataGridView = frmPlan_FIN.dgvPla
         Assert.Equal("Local B - Visitante B_[9941].rtf", dgv("FicheroRTF", Fila(dgv, 9941, "C")).Value)
         Assert.Equal("", dgv("FicheroRTF", Fila(dgv, 9941, "F")).Value)
+        frmPlan_FIN.cb_Refresh.SelectedIndex = 1   ' watch every minute: scans the folder at once
+        Assert.Equal({"FIN", ""}, {dgv("CronicaRefresh", Fila(dgv, 9941, "C")).Value, dgv("CronicaRefresh", Fila(dgv, 9941, "F")).Value})
     End Sub
 
     ''' <summary>J25: confirmed without sending (idEstado 7), then back to planned; the criteria follow the state.</summary>
@@ -115,7 +118,7 @@ Public Class EnviosTests
         Assert.Contains("content-disposition: attachment; filename=foto9941b.png", sBuzon)
         Assert.Equal(7, CInt(Estado("T4F")(0)))
         Assert.NotEqual("", Estado("T4F")(1))
-        Assert.True(File.Exists("c:\Cronicas\Enviadas\Fotos_2030_02\Local B - Visitante B_[9941]_02.png"))
+        Assert.True(File.Exists(Path.Combine("c:\Cronicas\Enviadas\Fotos_2030_02\", "Local B - Visitante B_[9941]_02.png")))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -59,15 +59,15 @@ Public Class FacturacionTests
         Dim frm = Buscar(1, 202)
         Dim a = Fila(frm, "Cronista Siete, Ana")
         ' the second client of the same match is listed but paid once (the "*")
-        Assert.Equal({"03-07-2032", "Local A - Visit A", "Crónica Siete", "40.00"}, Celdas(frm, a, 1, 2, 3, 4))
-        Assert.Equal({"", "40.00"}, Celdas(frm, a + 1, 1, 4))
+        Assert.Equal({"03-07-2032", "Local A - Visit A", "Crónica Siete", "40,00"}, Celdas(frm, a, 1, 2, 3, 4))
+        Assert.Equal({"", "40,00"}, Celdas(frm, a + 1, 1, 4))
         Assert.Equal("*", frm.dgvFac(15, a).Value & frm.dgvFac(15, a + 1).Value)
-        Assert.Equal({"60.00", "*"}, Celdas(frm, a + 2, 4, 15))
-        Assert.Equal("100.00", frm.dgvFac(4, a + 3).Value)
-        Assert.Equal({"Fotos Siete", "25.00", "*"}, Celdas(frm, Fila(frm, "Fotógrafo Siete, Luis"), 3, 4, 15))
+        Assert.Equal({"60,00", "*"}, Celdas(frm, a + 2, 4, 15))
+        Assert.Equal("100,00", frm.dgvFac(4, a + 3).Value)
+        Assert.Equal({"Fotos Siete", "25,00", "*"}, Celdas(frm, Fila(frm, "Fotógrafo Siete, Luis"), 3, 4, 15))
         Dim e = Fila(frm, "Sindatos , Eva")
-        Assert.Equal({"30.00", "", "0"}, {CStr(frm.dgvFac(4, e).Value), CStr(frm.dgvFac(15, e).Value), CStr(frm.dgvFac(4, e + 1).Value)})
-        Assert.Equal({"TOTAL", "125.00"}, Celdas(frm, 0, 0, 4))
+        Assert.Equal({"30,00", "", "0"}, {CStr(frm.dgvFac(4, e).Value), CStr(frm.dgvFac(15, e).Value), CStr(frm.dgvFac(4, e + 1).Value)})
+        Assert.Equal({"TOTAL", "125,00"}, Celdas(frm, 0, 0, 4))
     End Sub
 
     <Fact>
@@ -75,15 +75,15 @@ Public Class FacturacionTests
         Dim frm = Buscar(1, 201)
         ' Ana: 40 at 7 % + 60 at 15 % (PorIRPF 0), km 10 once; Luis: 25 at 15 %, km 5.
         Dim a = Fila(frm, "Cronista Siete, Ana")
-        Assert.Equal({"2100", "0418", "45", "0200051332", "ES9121000418450200051332", "CAIXESBBXXX", "100.00", "11.80", "10.00", "98.20", "1180"}, Celdas(frm, a, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 20))
+        Assert.Equal({"2100", "0418", "45", "0200051332", "ES9121000418450200051332", "CAIXESBBXXX", "100,00", "11,80", "10,00", "98,20", "1180"}, Celdas(frm, a, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 20))
         Assert.Equal({"Opta. Crónicas del mes de Julio", "Calle Mayor 1", "28001", "29701", "12345678Z"}, Celdas(frm, a, 11, 12, 14, 16, 30))
-        Assert.Equal({"25.00", "3.75", "5.00", "26.25"}, Celdas(frm, Fila(frm, "Fotógrafo Siete, Luis"), 7, 8, 9, 10))
+        Assert.Equal({"25,00", "3,75", "5,00", "26,25"}, Celdas(frm, Fila(frm, "Fotógrafo Siete, Luis"), 7, 8, 9, 10))
         Assert.Equal("NO PAGAR", frm.dgvFac(4, Fila(frm, "Sindatos , Eva")).Value)
-        Assert.Equal({"TOTAL", "125.00", "15.55", "15.00", "124.45"}, Celdas(frm, 0, 0, 7, 8, 9, 10))
+        Assert.Equal({"TOTAL", "125,00", "15,55", "15,00", "124,45"}, Celdas(frm, 0, 0, 7, 8, 9, 10))
         Assert.Equal("No Cobran: 1", frm.StatusStrip_NO.Text)
         ' BANKINTER: the same sums without IBAN and BIC
         frm = Buscar(1, 206)
-        Assert.Equal("98.20", frm.dgvFac(10, Fila(frm, "Cronista Siete, Ana")).Value)
+        Assert.Equal("98,20", frm.dgvFac(10, Fila(frm, "Cronista Siete, Ana")).Value)
         Assert.False(frm.dgvFac.Columns(5).Visible Or frm.dgvFac.Columns(6).Visible)
     End Sub
 
@@ -92,8 +92,8 @@ Public Class FacturacionTests
         Dim frm = Buscar(1, 205, "06-2032", "07-2032")
         Dim a = Fila(frm, "Cronista Siete, Ana")
         ' four columns per month from 11: June (11-14) empty, July (15-18)
-        Assert.Equal({"", "", "100.00", "11.80", "10.00", "98.20"}, Celdas(frm, a, 11, 12, 15, 16, 17, 18))
-        Assert.Equal({"100.00", "98.20"}, Celdas(frm, a, 7, 10))
+        Assert.Equal({"", "", "100,00", "11,80", "10,00", "98,20"}, Celdas(frm, a, 11, 12, 15, 16, 17, 18))
+        Assert.Equal({"100,00", "98,20"}, Celdas(frm, a, 7, 10))
     End Sub
 
     <Fact>
@@ -101,10 +101,10 @@ Public Class FacturacionTests
         Dim frm = Buscar(0, 1)
         Dim a = Fila(frm, "Cliente Siete A")
         ' 90 and 50 (same day, either order), 90, 70, then the subtotal
-        Assert.Equal({"140.00", "90.00", "70.00", "300.00"}, {CStr(CDec(frm.dgvFac(4, a).Value) + CDec(frm.dgvFac(4, a + 1).Value)), CStr(frm.dgvFac(4, a + 2).Value), CStr(frm.dgvFac(4, a + 3).Value), CStr(frm.dgvFac(4, a + 4).Value)})
+        Assert.Equal({"140,00", "90,00", "70,00", "300,00"}, {CStr(CDec(frm.dgvFac(4, a).Value) + CDec(frm.dgvFac(4, a + 1).Value)), CStr(frm.dgvFac(4, a + 2).Value), CStr(frm.dgvFac(4, a + 3).Value), CStr(frm.dgvFac(4, a + 4).Value)})
         Dim b = Fila(frm, "Cliente Siete B")
-        Assert.Equal({"01-07-2032", "Crónicas Deportivas del Mes", "300.00"}, Celdas(frm, b, 1, 3, 4))
-        Assert.Equal({"80.00 (NO)", "300.00"}, {CStr(frm.dgvFac(4, b + 1).Value), CStr(frm.dgvFac(4, b + 2).Value)})
+        Assert.Equal({"01-07-2032", "Crónicas Deportivas del Mes", "300,00"}, Celdas(frm, b, 1, 3, 4))
+        Assert.Equal({"80,00 (NO)", "300,00"}, {CStr(frm.dgvFac(4, b + 1).Value), CStr(frm.dgvFac(4, b + 2).Value)})
         Assert.Equal("TOTAL", frm.dgvFac(0, 0).Value)
     End Sub
 

@@ -34,7 +34,7 @@ Public Class PagosCobrosTests
             frm.btnModificar.PerformClick()
             Assert.Equal({"SI NO SE PAGAN LOS KILÓMETROS, PONER Nº de Kilómetros y su Importe a 0 "}, c.Textos)
         End Using
-        Assert.Equal({"45.50", "203002", "100", "17.00", "1"}, Plan("PrecioColab, FechaPago, Km, ImporteKm, chkPagarKm"))
+        Assert.Equal({"45,50", "203002", "100", "17,00", "1"}, Plan("PrecioColab, FechaPago, Km, ImporteKm, chkPagarKm"))
     End Sub
 
     <Fact>
@@ -45,7 +45,7 @@ Public Class PagosCobrosTests
         frm.cb_PagarCobrar.SelectedIndex = 1
         frm.txt_Obser.Text = "TestDor cobro"
         frm.btnModificar.PerformClick()
-        Assert.Equal({"60.00", "1", "TestDor cobro"}, Plan("PrecioCli, chkCobrar, Observaciones"))
+        Assert.Equal({"60,00", "1", "TestDor cobro"}, Plan("PrecioCli, chkCobrar, Observaciones"))
     End Sub
 
     <Fact>
@@ -54,7 +54,7 @@ Public Class PagosCobrosTests
         frm.cb_idTipoPrecio.SelectedIndex = 1
         frm.txt_PrecioCli.Text = "8,25"
         frm.btnModificar.PerformClick()
-        Assert.Equal({"8.25", "2"}, Plan("PrecioCli, idTipoPrecioCli"))
+        Assert.Equal({"8,25", "2"}, Plan("PrecioCli, idTipoPrecioCli"))
     End Sub
 
     ''' <summary>Picks the kind of list, the master row of the id and the first service row.</summary>

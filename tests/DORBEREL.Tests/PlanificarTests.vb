@@ -138,14 +138,14 @@ Public Class PlanificarTests
                      End Sub
             frmPlan_MDI.btn_Especiales.PerformClick()
             Dim dr As DataRow = Leer("SELECT * FROM Agencia_Planificacion WHERE idCompe = 9941 AND idEspecial = 1").Rows(0)
-            Assert.Equal({"9942", "T4C", "1", "1", "20300219", "2000", "0", "55.00", "1", "203002", "Local B - Visitante B"},
+            Assert.Equal({"9942", "T4C", "1", "1", "20300219", "2000", "0", "55,00", "1", "203002", "Local B - Visitante B"},
                          {CStr(dr("idCliente")), dr("SiglasProducto"), CStr(dr("idTipoProducto")), CStr(dr("idCal")), dr("Fecha"), dr("Hora"),
                           CStr(dr("idEstado")), CStr(dr("PrecioCli")), CStr(dr("idTipoPrecioCli")), dr("FechaPago"), dr("Partido")})
             Assert.True(Fila(dgv, 9942, "C", "E") >= 0)   ' the board reloaded with the special row
 
             sPrecio = "65"
             Clic_Celda(dgv, Fila(dgv, 9942, "C", "E"))
-            Assert.Equal("65.00", CStr(Leer("SELECT PrecioCli FROM Agencia_Planificacion WHERE idCompe = 9941 AND idEspecial = 1").Rows(0)(0)))
+            Assert.Equal("65,00", CStr(Leer("SELECT PrecioCli FROM Agencia_Planificacion WHERE idCompe = 9941 AND idEspecial = 1").Rows(0)(0)))
             bEliminar = True
             Clic_Celda(dgv, Fila(dgv, 9942, "C", "E"))
             Assert.Equal({"SERVICIO ESPECIAL GRABADO", "SERVICIO ESPECIAL MODIFICADO", "SE VA A ELIMINAR ESTE SERVICIO ESPECIAL" & Chr(13) & Chr(13) & "¿ ESTÁS SEGURO ?", "SERVICIO ESPECIAL ELIMINADO"}, c.Textos)

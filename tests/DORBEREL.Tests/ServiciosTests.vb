@@ -155,14 +155,14 @@ Public Class ServiciosTests
             f.txt_PrecioColab.Text = "20"
             f.btnAceptar.PerformClick()
             Clic_Celda(f.dgvMnto, Fila(f.dgvMnto, "siglasProducto", "TY"))
-            f.txt_PrecioCli.Text = "35"
+            f.txt_PrecioCli.Text = "35,5"   ' typed the Spanish way
             f.btnModificar.PerformClick()
             Clic_Celda(f.dgvMnto, Fila(f.dgvMnto, "idProducto", 99061))
             f.btnEliminar.PerformClick()
             Assert.Equal({"EL PRECIO DEL COLABORADOR DEBE DE SER UN VALOR NUMÉRICO", "PRODUCTO DADO DE ALTA", "PRODUCTO MODIFICADO", "ESTE PRODUCTO SE ELIMINRÁ DE LA BASE DE DATOS" & vbCr & vbCr & "¿ ESTÁS SEGURO ?", "PRODUCTO ELIMINADO"}, c.Textos)
         End Using
         Dim pro As DataRow = Leer("SELECT nbProducto, PrecioColab, PrecioCli FROM Agencia_Productos WHERE siglasProducto = 'TY'").Rows(0)
-        Assert.Equal({"TestDorFoto", "20.00", "35.00"}, pro.ItemArray.Select(Function(v) CStr(v)).ToArray())
+        Assert.Equal({"TestDorFoto", "20,00", "35,50"}, pro.ItemArray.Select(Function(v) CStr(v)).ToArray())
         Assert.Equal(0, Leer("SELECT * FROM Agencia_Productos WHERE idProducto = 99061").Rows.Count)
         Assert.Equal(-1, Fila(f.dgvMnto, "idProducto", 99061))
     End Sub
