@@ -66,6 +66,9 @@ Module Modulos_DataGridView
                     ' Setting this can throw for a row that cannot be scrolled to. The search then
                     ' moves on to the next matching row.
                     dgv.FirstDisplayedScrollingRowIndex = i
+                    ' Mono keeps that value without scrolling: there the row's cell becomes the current one,
+                    ' which scrolls it into view (no click event is raised).
+                    If Type.GetType("Mono.Runtime") IsNot Nothing Then dgv.CurrentCell = dgv.Rows(i).Cells(nbColumn)
                 Catch
                     Continue For
                 End Try
@@ -164,7 +167,7 @@ Module Modulos_DataGridView
 
     ''' <summary>
     ''' Muestra u oculta la fila iRow. Mono no deja ocultar la fila de la posicion del CurrencyManager
-    ''' (aunque CurrentCell sea Nothing): la posicion pasa antes a otra fila visible.
+    ''' (aunque CurrentCell sea Nothing): la posicion pasa antes a otra fila, visible si la hay.
     ''' </summary>
     Public Sub Mostrar_Fila(ByVal dgv As DataGridView, ByVal iRow As Integer, ByVal bVisible As Boolean)
         Dim cm As CurrencyManager = dgv.BindingContext(dgv.DataSource)
@@ -172,6 +175,8 @@ Module Modulos_DataGridView
             For j As Integer = 0 To dgv.RowCount - 1
                 If j <> iRow AndAlso dgv.Rows(j).Visible Then cm.Position = j : Exit For
             Next
+            ' With no other row shown, the position goes to a hidden one.
+            If cm.Position = iRow AndAlso dgv.RowCount > 1 Then cm.Position = If(iRow = 0, 1, 0)
             If cm.Position = iRow Then Exit Sub
         End If
         dgv.Rows(iRow).Visible = bVisible

@@ -627,7 +627,7 @@ Public Class frmExcluir
                     ' checked, a row with idLoc 15 and idVis 7 stays, and a row with idLoc 7 and
                     ' idVis 15 is hidden.
                     If Trim(dgvCAL.Item("idVis", i).Value) = Trim(dgvSER.Item("idEquipo", iRowSer).Value) Then
-                        dgvCAL.Rows(i).Visible = False
+                        Mostrar_Fila(dgvCAL, i, False)
                     End If
                 Case Else
             End Select
@@ -635,7 +635,7 @@ Public Class frmExcluir
             Select Case chkVis.Checked
                 Case True
                     If Trim(dgvCAL.Item("idLoc", i).Value) = Trim(dgvSER.Item("idEquipo", iRowSer).Value) Then
-                        dgvCAL.Rows(i).Visible = False
+                        Mostrar_Fila(dgvCAL, i, False)
                     End If
                 Case Else
             End Select

@@ -106,6 +106,9 @@ Module Modulos_DataGridView
             If UCase(Mid(dgv.Rows(i).Cells(nbColumn).Value.ToString, 1, iLongitudStringBUsqueda)) = UCase(Trim(sBuscar)) Then
                 Try
                     dgv.FirstDisplayedScrollingRowIndex = i
+                    ' Mono keeps that value without scrolling: there the row's cell becomes the current one,
+                    ' which scrolls it into view (no click event is raised).
+                    If Type.GetType("Mono.Runtime") IsNot Nothing Then dgv.CurrentCell = dgv.Rows(i).Cells(nbColumn)
                 Catch ex As Exception
                     Continue For
                 End Try

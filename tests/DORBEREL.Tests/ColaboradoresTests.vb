@@ -82,6 +82,21 @@ Public Class ColaboradoresTests
         Assert.Equal(99052, CInt(frm.dgvCOL("idColaborador", 0).Value))
     End Sub
 
+    ''' <summary>J1: typing a name brings its row into view (40 rows above it).</summary>
+    <Fact>
+    Public Sub Buscar_mientras_se_escribe_lleva_la_lista_a_la_fila()
+        For i As Integer = 99053 To 99092
+            Ejecutar("INSERT INTO Agencia_Colaboradores (idColaborador, Nombre, Apellido1, Tipo) VALUES (?, 'TestDorRelleno', 'AAA', 1)", i)
+        Next
+        Ejecutar("INSERT INTO Agencia_Colaboradores (idColaborador, Nombre, Apellido1, Tipo) VALUES (99093, 'TestDorUltimo', 'ZZZ', 1)")
+        Abrir_Formulario()
+        Dim iFila As Integer = Fila_Lista(99093)
+        Dim Se_Ve = Function() frm.dgvCOL.ClientRectangle.Contains(frm.dgvCOL.GetRowDisplayRectangle(iFila, False))
+        Assert.False(Se_Ve())
+        frm.txtBuscar.Text = Left(CStr(frm.dgvCOL("nbColaborador", iFila).Value), 3)
+        Assert.True(Se_Ve())
+    End Sub
+
     <Fact>
     Public Sub Calcular_IBAN_y_BIC_de_la_cuenta()
         Rellenar_Codigos_BIC()
@@ -120,7 +135,7 @@ Public Class ColaboradoresTests
 
     Private Shared Sub Borrar_Filas()
         Ejecutar("DELETE FROM Historico_Cambios WHERE Clave IN('idColaborador=99051', 'idColaborador=99052')")
-        Ejecutar("DELETE FROM Agencia_Colaboradores WHERE idColaborador IN(99051, 99052) OR Nombre = 'TestDorAlta'")
+        Ejecutar("DELETE FROM Agencia_Colaboradores WHERE idColaborador BETWEEN 99051 AND 99093 OR Nombre = 'TestDorAlta'")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

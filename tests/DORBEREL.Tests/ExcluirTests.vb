@@ -59,6 +59,9 @@ Public Class ExcluirTests
         frm.chkVis.Checked = False
         Assert.True(frm.dgvCAL.Rows(Fila_Cal(1)).Visible)
         Assert.False(frm.dgvCAL.Rows(Fila_Cal(2)).Visible)
+        frm.chkVis.Checked = True
+        frm.chkLoc.Checked = False
+        Assert.Equal({False, True}, {frm.dgvCAL.Rows(Fila_Cal(1)).Visible, frm.dgvCAL.Rows(Fila_Cal(2)).Visible})
     End Sub
 
     Private Function Fila_Cal(idCal As Integer) As Integer

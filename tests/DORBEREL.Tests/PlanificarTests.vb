@@ -98,6 +98,11 @@ Public Class PlanificarTests
             frmPlan_MDI.btnBuscar.PerformClick()
             Assert.Equal({c(1), c(2), c(3)}, {dgv.Rows(Fila(dgv, 9941, "C")).Visible, dgv.Rows(Fila(dgv, 9941, "F")).Visible, dgv.Rows(Fila(dgv, 9942, "C")).Visible})
         Next
+        ' With every unplanned match excluded, "Sin Planificar" shows no row, not even the last one.
+        Ejecutar("INSERT INTO Agencia_PartidosExcluidos (idCompe, idCliente, idCal, idLoc, idTipoProducto) VALUES (9941, 9942, 2, 99413, 1), (9941, 9941, 1, 99411, 2)")
+        frmPlan_MDI.cbCriterios.SelectedIndex = frmPlan_MDI.cbCriterios.FindStringExact("Sin Planificar")
+        frmPlan_MDI.btnBuscar.PerformClick()
+        Assert.Equal(0, dgv.Rows.GetRowCount(DataGridViewElementStates.Visible))
     End Sub
 
     ''' <summary>J17b: an unplanned match is excluded and included again; a planned one cannot be excluded.</summary>
