@@ -751,13 +751,13 @@ Public Class frmServicios_CLI
                 sqltmp = sqltmp & "Precio=0"
             Else
                 sqltmp = sqltmp & "Precio=?"
-                lParametros.Add(Trim(dgvSER.Item(1, irow).Value))
+                lParametros.Add(Replace(Trim(dgvSER.Item(1, irow).Value), ",", "."))
             End If
             If Trim(dgvSER.Item(2, irow).Value) = "" Then
                 sqltmp = sqltmp & ",PrecioTel=0"
             Else
                 sqltmp = sqltmp & ",PrecioTel=?"
-                lParametros.Add(Trim(dgvSER.Item(2, irow).Value))
+                lParametros.Add(Replace(Trim(dgvSER.Item(2, irow).Value), ",", "."))
             End If
             sqltmp = sqltmp & " WHERE idCliente = " & Trim(iCli)
             sqltmp = sqltmp & "   AND siglasProducto = ?"

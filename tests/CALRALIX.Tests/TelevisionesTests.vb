@@ -14,7 +14,7 @@ Public Class TelevisionesTests
         Ejecutar("DELETE FROM Televisiones WHERE idTV IN (992001, 992002)")
         Ejecutar("DELETE FROM Calendario WHERE idCompe = 992001")
         Ejecutar("DELETE FROM Competiciones WHERE idCompe = 992001")
-        Ejecutar("DELETE FROM Productos WHERE idProducto = 99201")
+        Ejecutar("DELETE FROM Productos WHERE idProducto IN (99201, 99202)")
     End Sub
 
     Private Shared Function Abrir_Televisiones() As frmTelevisiones
@@ -23,7 +23,7 @@ Public Class TelevisionesTests
         Ejecutar("INSERT INTO Televisiones (idTV, idClase, nbTV, idCategoria, idTipo, idsTelevisiones) VALUES (992001, 1, 'TESTCJA TV', 1, 1, ''), (992002, 1, 'TESTCJA TV COMPUESTA', 1, 2, ',992001,')")
         Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoCompe) VALUES (992001, 1, 'TESTCJA LIGA', 0, 1)")
         Ejecutar("INSERT INTO Calendario (idCompe, idCal, CodFase, Jornada, idLoc, idVis, nbLoc, nbVis) VALUES (992001, 1, 0, 7, 1, 2, 'TESTCJA LOCAL', 'TESTCJA VISITANTE')")
-        Ejecutar("INSERT INTO Productos (idProducto, siglasProducto, nbProducto, idTipoProducto) VALUES (99201, 'TJA', 'TESTCJA SERVICIO', 2)")
+        Ejecutar("INSERT INTO Productos (idProducto, siglasProducto, nbProducto, idTipoProducto) VALUES (99201, 'TJA', 'TESTCJA SERVICIO', 2), (99202, 'TJAX', 'TESTCJA SERVICIO X', 2)")
         sFechaHoy = "20990315"
         Nivel_Usuario = 99
         Cargar_Titulos_Fases()
@@ -58,6 +58,18 @@ Public Class TelevisionesTests
                 Dim id As Integer = CInt(Valor("SELECT idProgramacion FROM TelevisionesProgramacion WHERE Fecha = '20990315' AND idTV = 992001 AND idCompe = 992001 AND idCal = 1 AND Jornada = 7 AND Hora = '2100' AND idTipoProgramacion = 2 AND nbProgramacion = 'TESTCJA LOCAL-TESTCJA VISITANTE'"))
                 Assert.Equal(1, frm.dgvProg.RowCount)
 
+                ' TV1: the day's list, with the channel's special-services row (idClase 2) in the table:
+                ' a second Buscar lists the event once, the next day none, the day before it again.
+                Ejecutar("INSERT INTO Televisiones (idTV, idClase, Servicios) VALUES (992001, 2, ',TJA,')")
+                frm.Limpiar_Campos_Todos()
+                frm.txtBuscarFec.Text = "15-03-2099"
+                frm.btnBuscar.PerformClick() : frm.btnBuscar.PerformClick()
+                Assert.Equal(1, frm.dgvProg.RowCount)
+                frm.btnFechaMas.PerformClick()
+                Assert.Equal({"16-03-2099", "0"}, {frm.txtBuscarFec.Text, CStr(frm.dgvProg.RowCount)})
+                frm.btnFechaMenos.PerformClick()
+                Assert.Equal("TESTCJA TV", frm.dgvProg(3, 0).Value)
+
                 ' TV1: search by channel on the day.
                 frm.Limpiar_Campos_Todos()
                 Elegir(frm.cbTV, 992001)
@@ -91,22 +103,24 @@ Public Class TelevisionesTests
                 mdi.menuFrmSERV.PerformClick()
                 Dim frm As frmTelevisiones_SERV = frmTeles_SERV
                 Assert.True(frm.Visible)
-                ' TV5
-                Elegir(frm.cbTV, 992001)
-                Elegir(frm.cbSer, "TJA")
-                frm.btnAceptar.PerformClick()
-                Assert.Equal(",TJA,", Valor("SELECT Servicios FROM Televisiones WHERE idTV = 992001 AND idClase = 2"))
-                Assert.Equal(",TJA,", Valor("SELECT Servicios FROM Televisiones WHERE idTV = 992002"))
+                ' TV5: TJAX, then TJA (a code that begins another one)
+                For Each sSer As String In {"TJAX", "TJA"}
+                    Elegir(frm.cbTV, 992001)
+                    Elegir(frm.cbSer, sSer)
+                    frm.btnAceptar.PerformClick()
+                Next
+                Assert.Equal(",TJAX,TJA,", Valor("SELECT Servicios FROM Televisiones WHERE idTV = 992001 AND idClase = 2"))
+                Assert.Equal(",TJAX,TJA,", Valor("SELECT Servicios FROM Televisiones WHERE idTV = 992002"))
 
                 ' TV6: the channel picked again, then the service clicked in its list.
                 frm.btnCancelar.PerformClick()
                 Elegir(frm.cbTV, 992001)
                 Assert.Equal(1, frm.dgvOtras.RowCount)
-                TelevisionesTests.Pulsar_Celda(frm, frm.dgvSer, 0)
+                TelevisionesTests.Pulsar_Celda(frm, frm.dgvSer, 1)
                 Assert.True(frm.btnEliminar.Enabled)
                 frm.btnEliminar.PerformClick()
-                Assert.Equal("", Valor("SELECT Servicios FROM Televisiones WHERE idTV = 992001 AND idClase = 2"))
-                Assert.Equal("", Valor("SELECT Servicios FROM Televisiones WHERE idTV = 992002"))
+                Assert.Equal(",TJAX,", Valor("SELECT Servicios FROM Televisiones WHERE idTV = 992001 AND idClase = 2"))
+                Assert.Equal(",TJAX,", Valor("SELECT Servicios FROM Televisiones WHERE idTV = 992002"))
             Finally
                 Borrar_Filas()
             End Try

@@ -98,7 +98,9 @@ Public Class FacturacionTests
 
     <Fact>
     Public Sub J30_Clientes_Facturacion_suma_cuota_fija_y_servicios_cobrables()
+        Buscar(1, 202)   ' an earlier search leaves none of its columns or rows
         Dim frm = Buscar(0, 1)
+        frm.dgvFac.Refresh()
         Dim a = Fila(frm, "Cliente Siete A")
         ' 90 and 50 (same day, either order), 90, 70, then the subtotal
         Assert.Equal({"140,00", "90,00", "70,00", "300,00"}, {CStr(CDec(frm.dgvFac(4, a).Value) + CDec(frm.dgvFac(4, a + 1).Value)), CStr(frm.dgvFac(4, a + 2).Value), CStr(frm.dgvFac(4, a + 3).Value), CStr(frm.dgvFac(4, a + 4).Value)})
@@ -110,7 +112,9 @@ Public Class FacturacionTests
 
     <Fact>
     Public Sub J31_Clientes_Productos_cuenta_servicios_por_cliente_y_producto()
+        Buscar(0, 1)
         Dim frm = Buscar(0, 2)
+        Assert.Equal(1, frm.dgvFac.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells(0).Value) = "Cliente Siete A"))
         Dim a = Fila(frm, "Cliente Siete A")
         Assert.Equal({"Crónica Siete", "3"}, Celdas(frm, a, 3, 4))
         Assert.Equal({"", "Galería", "1"}, Celdas(frm, a + 1, 0, 3, 4))

@@ -39,7 +39,9 @@ Public Class PagosCobrosTests
 
     <Fact>
     Public Sub Cliente_cambia_cobro_y_precio()
+        frm.cbFacturacion.SelectedIndex = 2   ' the collaborators first: switching lists only clients
         Elegir(0, 99091)
+        Assert.DoesNotContain(frm.dgvFac.Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)), Function(c) CStr(c.Value & "").Contains("TestDorCol"))
         Assert.Equal("TZ", frm.txt_idServicio.Text)
         frm.txt_PrecioServicio.Text = "60"
         frm.cb_PagarCobrar.SelectedIndex = 1

@@ -109,9 +109,10 @@ Public Class ServiciosTests
             f.txt_HoraCierre.Text = "23:00"
             f.btnAceptar.PerformClick()
             Clic_Celda(f.dgvCLI, Fila(f.dgvCLI, "idCliente", 99061))
-            Assert.Equal("TZ", f.dgvSER(3, 0).Value)
+            Clic_Celda(f.dgvCLI, Fila(f.dgvCLI, "idCliente", 99061))   ' a second click lists its services once
+            Assert.Equal({"TZ"}, f.dgvSER.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(3).Value)).ToArray())
             f.txt_Localidad.Text = "Soria"
-            f.dgvSER.Item(1, 0).Value = "12.5"
+            f.dgvSER.Item(1, 0).Value = "12,5"
             f.btnModificar.PerformClick()
             Clic_Celda(f.dgvCLI, Fila(f.dgvCLI, "idCliente", 99062))
             f.btnEliminar.PerformClick()
