@@ -41,7 +41,8 @@ Public Class OtrosTests
                 Elegir(frm.cb_idTipoItem, 1)
                 Elegir(frm.cb_idCliente, "96,97")
                 Elegir(frm.cb_idDeporte, 1)
-                frm.btnBuscar.PerformClick()
+                frm.btnBuscar.PerformClick() : frm.btnBuscar.PerformClick()   ' a second Buscar lists each item once
+                Assert.Equal(1, frm.dgvAlias.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells(0).Value) = "996001"))
                 Dim i As Integer = EquiposTests.Fila(frm.dgvAlias, frm.dgvAlias.Columns(0).Name, 996001)
                 Assert.Equal("TESTCJC VIEJO", frm.dgvAlias(5, i).Value)
 

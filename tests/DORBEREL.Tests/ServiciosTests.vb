@@ -39,6 +39,8 @@ Public Class ServiciosTests
 
     <Fact>
     Public Sub Aceptar_con_equipos_elegidos_da_uno_por_equipo_y_exige_casa_o_fuera()
+        ' The same service already given for team 99062, for team 99061 and for all teams (0).
+        Ejecutar("INSERT INTO Agencia_Servicios (idServicio, idCliente, idCompe, idProducto, SiglasProducto, idEquipo) VALUES (99061, 99061, 99061, 99061, 'TZ', 99062), (99062, 99061, 99061, 99061, 'TZ', 99061), (99063, 99061, 99061, 99061, 'TZ', 0)")
         Abrir(Nothing)
         Dim f As frmServicios_SER = frmServi_SERVI
         Clic_Celda(f.dgvCom, Fila(f.dgvCom, "idCompe", 99061), "chkCom")
@@ -53,7 +55,7 @@ Public Class ServiciosTests
             f.btnAceptar.PerformClick()
             Assert.Equal({"DEBE DE ELEGIR SI EL EQUIPO JUEGA EN CASA Y/O FUERA DE CASA", "NÚMERO DE SERVICIOS DADOS DE ALTA = 1"}, c.Textos)
         End Using
-        Assert.Equal(99062, CInt(Leer("SELECT idEquipo FROM Agencia_Servicios WHERE idCompe = 99061 AND idCliente = 99061").Rows(0)(0)))
+        Assert.Equal({"99061 99062 1", "99062 99061 0", "99063 0 0"}, Leer("SELECT CONCAT(idServicio, ' ', idEquipo, ' ', chkVis) FROM Agencia_Servicios WHERE idCompe = 99061 AND idCliente = 99061 ORDER BY 1").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
     End Sub
 
     <Fact>
