@@ -52,7 +52,7 @@ Public Class CargaCNCTests
         Conectar()
         Borrar_Filas()
         Try
-            Using reloj = JugadoresTests.Responder_Mensajes()
+            Using reloj As New EquiposTests.Mensajes
                 IO.File.WriteAllText("CNC_992301c.xml", "<Calendario><DG ID=""992301""")
                 CargarCalendarioGarbeto(IO.Path.GetFullPath("CNC_992301c.xml"))
             End Using

@@ -18,7 +18,7 @@ Public Class CompeticionesFasesTests
 
     <Fact>
     Public Sub C5_modifica_y_elimina_la_fase_pulsada()
-        Using mdi = CompeticionesTests.Abrir_Competiciones(), reloj = JugadoresTests.Responder_Mensajes()
+        Using mdi = CompeticionesTests.Abrir_Competiciones(), reloj As New EquiposTests.Mensajes
             Try
                 CompeticionesTests.Crear_Competicion(992111, 2)
                 Ejecutar("INSERT INTO CompeticionesFases (idCompe, CodFase, TFases, NJornadas, Puesto) VALUES (992111, 2, 1, 2, 2), (992111, 1, 1, 1, 1)")

@@ -59,7 +59,7 @@ Public Class CompeticionesTests
 
     <Fact>
     Public Sub Alta_busqueda_modificacion_y_baja_de_una_competicion()
-        Using mdi = Abrir_Competiciones(), reloj = JugadoresTests.Responder_Mensajes()
+        Using mdi = Abrir_Competiciones(), reloj As New EquiposTests.Mensajes
             Try
                 Dim frm As frmCompeticiones_MNTO = frmCom_MNTO
                 ' C2: every combo on its first item, a league (idTipoCompe 1).
@@ -117,7 +117,7 @@ Public Class CompeticionesTests
 
     <Fact>
     Public Sub Fases_de_una_copa_y_cuadro_generado_con_placeholders()
-        Using mdi = Abrir_Competiciones(), reloj = JugadoresTests.Responder_Mensajes()
+        Using mdi = Abrir_Competiciones(), reloj As New EquiposTests.Mensajes
             Try
                 Crear_Competicion(992101, 2)
                 frmCom_MNTO.Cambiar_de_Deporte()
@@ -140,7 +140,7 @@ Public Class CompeticionesTests
 
     <Fact>
     Public Sub Cuadro_de_grupos_Davis_y_cuadro_con_partidos_reales()
-        Using mdi = Abrir_Competiciones(), reloj = JugadoresTests.Responder_Mensajes()
+        Using mdi = Abrir_Competiciones(), reloj As New EquiposTests.Mensajes
             Try
                 CodigoDeporte = DEP
                 T_LETRAS_NUM(1) = "A"

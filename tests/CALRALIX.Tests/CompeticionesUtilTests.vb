@@ -14,7 +14,7 @@ Public Class CompeticionesUtilTests
 
     <Fact>
     Public Sub Competicion_unica_con_detalle_no_se_elimina()
-        Using mdi = CompeticionesTests.Abrir_Competiciones(), reloj = JugadoresTests.Responder_Mensajes()
+        Using mdi = CompeticionesTests.Abrir_Competiciones(), reloj As New EquiposTests.Mensajes
             Try
                 mdi.menuFrmHIS.PerformClick()
                 Dim frm As frmCompeticiones_HIS = frmCom_HIS
@@ -48,7 +48,7 @@ Public Class CompeticionesUtilTests
 
     <Fact>
     Public Sub Cambio_masivo_de_fechas_y_de_ids_Opta()
-        Using mdi = CompeticionesTests.Abrir_Competiciones(), reloj = JugadoresTests.Responder_Mensajes()
+        Using mdi = CompeticionesTests.Abrir_Competiciones(), reloj As New EquiposTests.Mensajes
             Try
                 Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, FechaInicio, FechaFin, idCompeOpta, idSeasonOpta) VALUES (992401, 992, 'TESTCJA UTIL', 0, '20990101', '20990601', -1, -1)")
                 ' C12
@@ -74,7 +74,7 @@ Public Class CompeticionesUtilTests
 
     <Fact>
     Public Sub Ayuda_de_tipos_de_clasificacion_documento_y_texto_del_tipo()
-        Using mdi = CompeticionesTests.Abrir_Competiciones(), reloj = JugadoresTests.Responder_Mensajes()
+        Using mdi = CompeticionesTests.Abrir_Competiciones(), reloj As New EquiposTests.Mensajes
             Dim sGuardado As String = Leer("SELECT descripcion FROM Conceptos WHERE idTipo = 10 AND idConcepto = 1")
             Try
                 Unidad_Servidor = "c:"
@@ -102,7 +102,7 @@ Public Class CompeticionesUtilTests
 
     <Fact>
     Public Sub Puntos_por_puesto_se_guardan_por_diez_y_no_se_duplican()
-        Using mdi = CompeticionesTests.Abrir_Competiciones(), reloj = JugadoresTests.Responder_Mensajes()
+        Using mdi = CompeticionesTests.Abrir_Competiciones(), reloj As New EquiposTests.Mensajes
             Try
                 Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idCompeUnico, idEstado, NJornadas) VALUES (992601, 992, 'TESTCJA GP', 992601, 0, 3)")
                 Ejecutar("INSERT INTO PuntosTipos (idCompeUnico, idPruebaUnico, nbPruebaPuntos) VALUES (992601, 1, 'Carrera')")

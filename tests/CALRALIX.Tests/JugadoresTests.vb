@@ -41,21 +41,6 @@ Public Class JugadoresTests
         Return frm
     End Function
 
-    ''' <summary>Answers every message box with its Yes (or OK) button while the form's action runs.</summary>
-    Friend Shared Function Responder_Mensajes() As Timer
-        Dim reloj As New Timer With {.Interval = 100}
-        AddHandler reloj.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                    If f.GetType().Name <> "MessageBoxForm" Then Continue For
-                    Dim btn As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) {"Yes", "&Yes", "Sí", "OK"}.Contains(b.Text))
-                    If btn IsNot Nothing Then btn.PerformClick() Else f.Close()
-                Next
-            End Sub
-        reloj.Start()
-        Return reloj
-    End Function
-
     Private Shared Function Fila(ByVal dgv As DataGridView, ByVal id As Integer) As Integer
         For i As Integer = 0 To dgv.RowCount - 1
             If CInt(dgv("idJugador", i).Value) = id Then Return i
@@ -122,9 +107,9 @@ Public Class JugadoresTests
                 iRowItem = Fila(frm.dgvJug, 998000)
                 frm.Mostrar_Datos_Jugador()
                 Assert.True(frm.btnEliminar.Enabled)
-                Dim reloj As Timer = Responder_Mensajes()
-                frm.btnEliminar.PerformClick()
-                reloj.Stop()
+                Using New EquiposTests.Mensajes
+                    frm.btnEliminar.PerformClick()
+                End Using
                 Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Jugadores WHERE idJugador = 998000")))
             End Using
         Finally

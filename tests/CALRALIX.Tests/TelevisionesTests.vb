@@ -40,7 +40,7 @@ Public Class TelevisionesTests
 
     <Fact>
     Public Sub Programacion_alta_desde_calendario_busca_modifica_y_elimina()
-        Using mdi = Abrir_Televisiones(), reloj = JugadoresTests.Responder_Mensajes()
+        Using mdi = Abrir_Televisiones(), reloj As New EquiposTests.Mensajes
             Try
                 Dim frm As frmTelevisiones_PROG = frmTeles_PROG
                 Assert.True(frm.Visible)
@@ -98,7 +98,7 @@ Public Class TelevisionesTests
 
     <Fact>
     Public Sub Servicio_especial_se_anade_al_canal_y_a_la_compuesta_y_se_quita()
-        Using mdi = Abrir_Televisiones(), reloj = JugadoresTests.Responder_Mensajes()
+        Using mdi = Abrir_Televisiones(), reloj As New EquiposTests.Mensajes
             Try
                 mdi.menuFrmSERV.PerformClick()
                 Dim frm As frmTelevisiones_SERV = frmTeles_SERV
