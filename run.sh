@@ -56,6 +56,7 @@ run_folder() {
     mkdir -p "$dir"
     cp "$ROOT/config/CFG_MYSQL_CONNECTION.Xml" "$dir/C:\\Drasara\\Config\\CFG_MYSQL_CONNECTION.Xml"
     cp "$ROOT/mail/prueba.docx" "$dir/c:\\kk\\prueba.docx"   # attachment of DORBEREL's test mail
+    : >"$dir/\\\\filer.example\\elvitra\\Editorial\\2014-15\\Spain 2014-15\\All-time results\\All-time results.xlsx"   # empty stand-in of the share file that ARREGLOS Button5 copies
     if [ -d "$ROOT/templates" ]; then   # template files: templates/<file> goes to c:\Drasara\BasesDatos\<file>
         for f in "$ROOT"/templates/*; do
             [ -f "$f" ] && cp "$f" "$dir/c:\\Drasara\\BasesDatos\\$(basename "$f")"

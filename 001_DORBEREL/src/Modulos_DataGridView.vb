@@ -178,6 +178,8 @@ Module Modulos_DataGridView
             ' With no other row shown, the position goes to a hidden one.
             If cm.Position = iRow AndAlso dgv.RowCount > 1 Then cm.Position = If(iRow = 0, 1, 0)
             If cm.Position = iRow Then Exit Sub
+            ' Moving the position selects that row under Mono; as on Windows, none is left selected.
+            dgv.ClearSelection()
         End If
         dgv.Rows(iRow).Visible = bVisible
     End Sub

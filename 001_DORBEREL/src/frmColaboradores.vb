@@ -271,7 +271,7 @@ Public Class frmColaboradores
         If Trim(txt_Fijo.Text) <> "" Then
             ' Val reads only up to the first non-number, so "1500,50" becomes 1500. Str adds a
             ' leading space for positives, hence the Trim.
-            sWHERE = sWHERE & " AND Fijo = " & Trim(Str(Val(txt_Fijo.Text))) & ""
+            sWHERE = sWHERE & " AND Fijo = " & Trim(Str(Val(Replace(txt_Fijo.Text, ",", ".")))) & ""
         End If
 
         If Me.cb_idPago.SelectedIndex <> -1 Then
@@ -476,7 +476,7 @@ Public Class frmColaboradores
             End If
             sql = sql & ",NoPagar=" & Trim(CInt(Convert.ToInt16(chk_NoPagar.Checked)))
             If Trim(txt_Fijo.Text) <> "" Then
-                sql = sql & ",Fijo=" & Trim(Str(Val(txt_Fijo.Text)))
+                sql = sql & ",Fijo=" & Trim(Str(Val(Replace(txt_Fijo.Text, ",", "."))))
             End If
             ' The audit stamp is date, "-", HHMM, "-", user, "-", machine. For example, 09:05
             ' gives "-0905-". It is cut to 50 characters, so a long machine name is truncated
@@ -590,7 +590,7 @@ Public Class frmColaboradores
             End If
             sql = sql & "," & Trim(CInt(Convert.ToInt16(chk_NoPagar.Checked)))
             If Trim(txt_Fijo.Text) <> "" Then
-                sql = sql & "," & Trim(Str(Val(txt_Fijo.Text)))
+                sql = sql & "," & Trim(Str(Val(Replace(txt_Fijo.Text, ",", "."))))
             Else
                 sql = sql & ",0"
             End If

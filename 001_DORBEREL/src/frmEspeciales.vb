@@ -443,12 +443,12 @@ Public Class frmEspeciales
             ' their stored values on update.
             If Trim(txt_Precio.Text) <> "" Then
                 sSQLtmp = sSQLtmp & ",PrecioCli=?"
-                lParams.Add(Trim(txt_Precio.Text))
+                lParams.Add(Replace(Trim(txt_Precio.Text), ",", "."))
                 sSQLtmp = sSQLtmp & ",idTipoPrecioCli=1"
             Else
                 If Trim(txt_PrecioTel.Text) <> "" Then
                     sSQLtmp = sSQLtmp & ",PrecioCli=?"
-                    lParams.Add(Trim(txt_PrecioTel.Text))
+                    lParams.Add(Replace(Trim(txt_PrecioTel.Text), ",", "."))
                     sSQLtmp = sSQLtmp & ",idTipoPrecioCli=2"
                 End If
             End If
@@ -549,12 +549,12 @@ Public Class frmEspeciales
             lParams.Add(Trim(txt_nbVis.Text))
             If Trim(txt_Precio.Text) <> "" Then
                 sSQLtmp = sSQLtmp & ",?"
-                lParams.Add(Trim(txt_Precio.Text))
+                lParams.Add(Replace(Trim(txt_Precio.Text), ",", "."))
                 sSQLtmp = sSQLtmp & ",1"
             Else
                 If Trim(txt_PrecioTel.Text) <> "" Then
                     sSQLtmp = sSQLtmp & ",?"
-                    lParams.Add(Trim(txt_PrecioTel.Text))
+                    lParams.Add(Replace(Trim(txt_PrecioTel.Text), ",", "."))
                     sSQLtmp = sSQLtmp & ",2"
                 Else
                     sSQLtmp = sSQLtmp & ",0"

@@ -67,6 +67,7 @@ Partial Class frmPlanificar_Redactores
         Me.txt_FechaDesde.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_FechaDesde.Name = "txt_FechaDesde"
         Me.txt_FechaDesde.Size = New System.Drawing.Size(80, 25)
+        Me.txt_FechaDesde.TextBox.MinimumSize = New System.Drawing.Size(80, 0)
         Me.txt_FechaDesde.TextBoxTextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'txt_FechaHasta
@@ -74,6 +75,7 @@ Partial Class frmPlanificar_Redactores
         Me.txt_FechaHasta.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_FechaHasta.Name = "txt_FechaHasta"
         Me.txt_FechaHasta.Size = New System.Drawing.Size(80, 25)
+        Me.txt_FechaHasta.TextBox.MinimumSize = New System.Drawing.Size(80, 0)
         Me.txt_FechaHasta.TextBoxTextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'cbCriterios

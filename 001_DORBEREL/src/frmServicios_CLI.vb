@@ -540,7 +540,7 @@ Public Class frmServicios_CLI
             sqltmp = sqltmp & ",PrecioFijo=?"
             ' PrecioFijo is written even when Pago Mensual is unchecked, carrying whatever the box
             ' holds, including an empty string.
-            lParametros.Add(Trim(txt_PrecioFijo.Text))
+            lParametros.Add(Replace(Trim(txt_PrecioFijo.Text), ",", "."))
             sqltmp = sqltmp & ",RazonSocial=?"
             lParametros.Add(Trim(txt_RazonSocial.Text))
             sqltmp = sqltmp & ",Direccion=?"
@@ -680,7 +680,7 @@ Public Class frmServicios_CLI
 
                     sqltmp = sqltmp & "," & Trim(Convert.ToInt16(chk_FormaPago.Checked))
                     sqltmp = sqltmp & ",?"
-                    lParametros.Add(Trim(txt_PrecioFijo.Text))
+                    lParametros.Add(Replace(Trim(txt_PrecioFijo.Text), ",", "."))
                     sqltmp = sqltmp & ",?"
                     lParametros.Add(Trim(txt_RazonSocial.Text))
                     sqltmp = sqltmp & ",?"

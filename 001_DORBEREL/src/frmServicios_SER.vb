@@ -299,7 +299,7 @@ Public Class frmServicios_SER
         idServicioFin = idServicioIni - 1
         '
         ' Competición: bucle completo de Emparejamientos
-        If CInt(txtChkCom.Text) > 2 Then
+        If CInt(txtChkCom.Text) > 1 Then
             txtChkEqu.Text = "0"
         End If
         iCuanto = 0

@@ -72,6 +72,7 @@ Partial Class frmArbitros
         Me.txtDep.ForeColor = System.Drawing.Color.RoyalBlue
         Me.txtDep.Name = "txtDep"
         Me.txtDep.Size = New System.Drawing.Size(200, 25)
+        Me.txtDep.TextBox.MinimumSize = New System.Drawing.Size(200, 0)
         '
         'menuCbDep
         '

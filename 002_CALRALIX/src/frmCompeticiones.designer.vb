@@ -69,6 +69,7 @@ Partial Class frmCompeticiones
         Me.txtDep.ForeColor = System.Drawing.Color.RoyalBlue
         Me.txtDep.Name = "txtDep"
         Me.txtDep.Size = New System.Drawing.Size(200, 25)
+        Me.txtDep.TextBox.MinimumSize = New System.Drawing.Size(200, 0)
         '
         'menuCbDep
         '

@@ -362,6 +362,7 @@ Partial Class frmCompeticiones_GENERAR
         Me.txtIdCompe.Name = "txtIdCompe"
         Me.txtIdCompe.ReadOnly = True
         Me.txtIdCompe.Size = New System.Drawing.Size(70, 25)
+        Me.txtIdCompe.TextBox.MinimumSize = New System.Drawing.Size(70, 0)
         Me.txtIdCompe.TextBoxTextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'txtCompe
@@ -372,6 +373,7 @@ Partial Class frmCompeticiones_GENERAR
         Me.txtCompe.Name = "txtCompe"
         Me.txtCompe.ReadOnly = True
         Me.txtCompe.Size = New System.Drawing.Size(300, 25)
+        Me.txtCompe.TextBox.MinimumSize = New System.Drawing.Size(300, 0)
         '
         'menuCbCompe
         '

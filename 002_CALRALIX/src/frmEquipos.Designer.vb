@@ -57,6 +57,7 @@ Partial Class frmEquipos
         Me.txtDep.ForeColor = System.Drawing.Color.RoyalBlue
         Me.txtDep.Name = "txtDep"
         Me.txtDep.Size = New System.Drawing.Size(160, 25)
+        Me.txtDep.TextBox.MinimumSize = New System.Drawing.Size(160, 0)
         '
         'menuCbDep
         '

@@ -68,6 +68,7 @@ Partial Class frmEstadios
         Me.txtDep.ForeColor = System.Drawing.Color.RoyalBlue
         Me.txtDep.Name = "txtDep"
         Me.txtDep.Size = New System.Drawing.Size(210, 25)
+        Me.txtDep.TextBox.MinimumSize = New System.Drawing.Size(210, 0)
         '
         'menuCbDep
         '

@@ -72,6 +72,7 @@ Partial Class frmJugadores
         Me.txtDep.ForeColor = System.Drawing.Color.RoyalBlue
         Me.txtDep.Name = "txtDep"
         Me.txtDep.Size = New System.Drawing.Size(160, 32)
+        Me.txtDep.TextBox.MinimumSize = New System.Drawing.Size(160, 0)
         '
         'menuCbDep
         '

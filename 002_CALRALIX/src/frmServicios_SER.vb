@@ -479,11 +479,11 @@ Public Class frmServicios_SER
             sql = sql & "   AND idProducto = ?"
             lPar.Add(Trim(dgvPro.Item("idProducto", iRowPro).Value))
 
-            ' -1 stands for all teams and is matched as idEquipo 0.
+            ' -1 stands for all teams and is matched as idEquipo 0; type 4 keeps the alias there instead.
             If iRowEqu <> -1 Then
                 sql = sql & " AND idEquipo = ?"
                 lPar.Add(Trim(dgvEqu.Item("idEquipo", iRowEqu).Value))
-            Else
+            ElseIf cbTipoXml.SelectedItem.indice <> 4 Then
                 sql = sql & " AND idEquipo = 0"
             End If
 
@@ -597,7 +597,7 @@ Public Class frmServicios_SER
                 If iRowEqu <> -1 Then
                     sql = sql & " AND idEquipo = ?"
                     lPar.Add(Trim(dgvEqu.Item("idEquipo", iRowEqu).Value))
-                Else
+                ElseIf cbTipoXml.SelectedItem.indice <> 4 Then
                     sql = sql & " AND idEquipo = 0"
                 End If
 

@@ -27,6 +27,7 @@ Public Class ArbitrosTests
     Public Sub A1_alta_busqueda_modificacion_y_baja_de_un_arbitro()
         Using mdi = Abrir_Arbitros(), m As New EquiposTests.Mensajes
             Try
+                Caja_Visible(mdi.txtDep, 200)
                 Dim frm As frmArbitros_MNTO = frmArb_MNTO
                 frm.txt_nbArbitro.Text = "TESTCJB ARBITRO"
                 frm.txt_ncArbitro.Text = "TESTCJB ARBITRO COMPLETO"

@@ -52,6 +52,7 @@ Public Class CompeticionesGenerarTests
             Try
                 Dim gen As frmCompeticiones_GENERAR = frmCom_GEN
                 Assert.Equal(3, gen.dgvEqu.RowCount)
+                Caja_Visible(gen.txtIdCompe, 70) : Caja_Visible(gen.txtCompe, 300)
                 Pasar_Equipo(gen.dgvEqu, 992601)
                 Pasar_Equipo(gen.dgvEqu, 992602)
                 Assert.Equal(2, gen.dgvEquCOM.RowCount)

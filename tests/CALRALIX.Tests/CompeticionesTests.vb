@@ -61,6 +61,7 @@ Public Class CompeticionesTests
     Public Sub Alta_busqueda_modificacion_y_baja_de_una_competicion()
         Using mdi = Abrir_Competiciones(), reloj As New EquiposTests.Mensajes
             Try
+                Caja_Visible(mdi.txtDep, 200)
                 Dim frm As frmCompeticiones_MNTO = frmCom_MNTO
                 ' C2: every combo on its first item, a league (idTipoCompe 1).
                 For Each cb As ComboBox In {frm.cb_idTemporada, frm.cb_idCategoria, frm.cb_chkNacional, frm.cb_opcAgencia, frm.cb_idCategoriaAgenda,

@@ -106,6 +106,7 @@ Public Class EquiposTests
         Crear_Filas()
         Using mdi = Abrir_Equipos(), m As New Mensajes
             Try
+                Caja_Visible(mdi.txtDep, 160)
                 Dim frm As frmEquipos_MNTO = frmEqu_MNTO
                 ' E1: search by a name pattern.
                 frm.txt_nbEquipo.Text = "TESTCJB*"

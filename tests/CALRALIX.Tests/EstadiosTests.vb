@@ -19,6 +19,7 @@ Public Class EstadiosTests
             Try
                 Dim frm As frmEstadios_MNTO = frmEST_MNTO
                 Assert.Equal(1, frm.dgvMnto.RowCount)
+                Caja_Visible(mdi.txtDep, 210)
                 ' ES2: a new stadium takes MAX(idEstadio)+1.
                 Dim idNuevo As Integer = CInt(Valor("SELECT MAX(idEstadio) + 1 FROM Estadios"))
                 frm.txt_nbEstadio.Text = "TESTCJB CAMPO NUEVO"
@@ -55,11 +56,12 @@ Public Class EstadiosTests
         Using mdi = frmEqu_MDI, m As New EquiposTests.Mensajes
             Try
                 mdi.Show()
-                Dim reloj As New Timer With {.Interval = 200}
+                Dim reloj As New Timer With {.Interval = 200}, dialogo As Form = Nothing
                 AddHandler reloj.Tick,
                     Sub()
                         If frmEST_MNTO Is Nothing OrElse Not frmEST_MNTO.Visible OrElse Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType().Name = "MessageBoxForm") Then Exit Sub
                         reloj.Stop()
+                        dialogo = frmEST_MDI
                         frmEST_MNTO.txt_nbEstadio.Text = "TESTCJB CAMPO EQUIPO"
                         frmEST_MNTO.txt_Capacidad.Text = "500"
                         Elegir(frmEST_MNTO.cb_Pais, "ESP")
@@ -68,6 +70,7 @@ Public Class EstadiosTests
                 reloj.Start()
                 frmEST_MNTO = Nothing
                 frmEqu_MNTO.btnEstadio.PerformClick()
+                dialogo.Dispose()   ' a closed dialog left to the finalizer upsets Mono's GDI+
                 Assert.Null(frmEST_MDI)
                 Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM Estadios WHERE nbEstadio = 'TESTCJB CAMPO EQUIPO' AND idDeporte = 997")))
                 Assert.Equal({"ESTADIO DADO DE ALTA"}, m.Textos)

@@ -73,6 +73,7 @@ Public Class JugadoresCambioTests
             Try
                 Dim frm As frmJugadores_MNTO = frmJug_BUSCAR
                 Assert.True(frm.Visible)
+                Caja_Visible(mdi.txtDep, 160)
                 Buscar_y_Pulsar(frm, 993001)
                 Assert.True(frm.btnCambioEquipo.Enabled)
 

@@ -41,6 +41,7 @@ Public Class PersonasTests
             Try
                 frm.Show()
                 Assert.Equal(2, frm.dgvMnto.RowCount)
+                Caja_Visible(frm.txtDep, 210)
                 frm.txt_nbEntrenador.Text = "TESTCJB NUEVO"
                 frm.txt_ncEntrenador.Text = "TESTCJB NUEVO COMPLETO"
                 Elegir(frm.cb_idTipoEntrenador, 1)

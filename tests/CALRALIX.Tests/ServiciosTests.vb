@@ -221,6 +221,16 @@ Public Class ServiciosTests
                 ' One service per ticked client; the quarantined client's service is in quarantine.
                 Assert.Equal(1, Contar("idCompe = 996001 AND idCliente = 99601 AND idProducto = 99601 AND SiglasProducto = 'TC6' AND idEquipo = 0 AND Prioridad = 2 AND idCuarentena = 0"))
                 Assert.Equal(1, Contar("idCompe = 996001 AND idCliente = 99602 AND idCuarentena = 1"))
+                ' Agenda (type 4): the alias stands in idEquipo, so saving again finds the rows and changes their priority.
+                Ejecutar("INSERT INTO Productos (idProducto, siglasProducto, nbProducto, idTipoXml) VALUES (99602, 'TA6', 'TESTCJC AGENDA', 4)")
+                Elegir(frm.cbTipoXml, 4)
+                Elegir(frm.cbRkg, 50)
+                Marcar(frm.dgvPro, "chkPro", "idProducto", 99602)
+                frm.btnAceptar.PerformClick()
+                Elegir(frm.cbPri, 1)
+                frm.btnAceptar.PerformClick()
+                Assert.Equal(2, Contar("idCompe = 996001 AND idProducto = 99602 AND idEquipo = 50 AND idTabla = 99601 AND Prioridad = 1"))
+                Assert.Equal(2, Contar("idProducto = 99602"))
 
                 ' Cancel unticks everything; "all competitions" ticks every row.
                 frm.btnCancelar.PerformClick()

@@ -67,6 +67,17 @@ Public Class ArreglosTests
         Ejecutar("DELETE FROM Agencia_Planificacion WHERE idCompe = ?", 99063)
     End Sub
 
+    ''' <summary>The office share's workbook (an empty stand-in laid out by run.sh) is copied to c:\kk.</summary>
+    <Fact>
+    Public Sub Button5_copia_el_libro_del_servidor()
+        If IO.File.Exists("c:\kk\excel_usuario.xlsx") Then IO.File.Delete("c:\kk\excel_usuario.xlsx")
+        Using c As New Contestador
+            GetType(frmArreglos).GetMethod("Button5_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(New frmArreglos, {Nothing, EventArgs.Empty})
+            Assert.Equal({"ok"}, c.Textos)
+        End Using
+        Assert.True(IO.File.Exists("c:\kk\excel_usuario.xlsx"))
+    End Sub
+
     ' Runs the handler as the button would and closes the "fin" message box it ends with.
     Private Shared Sub Pulsar(frm As Form, sHandler As String)
         Dim reloj As New Timer With {.Interval = 300}

@@ -14,7 +14,7 @@ Public Class ColaboradoresTests
         Abrir_Base()
         Nivel_Usuario = 99
         Borrar_Filas()
-        Ejecutar("INSERT INTO Agencia_Colaboradores (idColaborador, Nombre, Apellido1, Apellido2, Tipo, Movil, Localidad) VALUES (99051, 'TestDorUno', 'Prueba', 'Test', 1, '600000001', 'Teruel'), (99052, 'TestDorDos', 'Prueba', 'Test', 2, '600000002', 'Huesca')")
+        Ejecutar("INSERT INTO Agencia_Colaboradores (idColaborador, Nombre, Apellido1, Apellido2, Tipo, Movil, Localidad, Fijo) VALUES (99051, 'TestDorUno', 'Prueba', 'Test', 1, '600000001', 'Teruel', 200.75), (99052, 'TestDorDos', 'Prueba', 'Test', 2, '600000002', 'Huesca', 200.5)")
     End Sub
 
     <Fact>
@@ -26,6 +26,7 @@ Public Class ColaboradoresTests
         frm.txt_Movil.Text = "600000003"
         frm.txt_Localidad.Text = "Alcañiz"
         frm.txt_Observaciones.Text = "c:\cronicas"
+        frm.txt_Fijo.Text = "150,5"   ' typed the Spanish way
         Using c As New Contestador
             frm.btnAceptar.PerformClick()
             Assert.Equal({"COLABORADOR DADO DE ALTA"}, c.Textos)
@@ -36,6 +37,7 @@ Public Class ColaboradoresTests
         Assert.Equal("Alcañiz", fila("Localidad"))
         Assert.Equal("c:\cronicas", fila("Observaciones"))
         Assert.Equal(1, CInt(fila("Tipo")))
+        Assert.Equal(150.5D, CDec(fila("Fijo")))
         Assert.Equal(0, CInt(fila("Historico")))
         Assert.StartsWith("20300101-", CStr(fila("usrAlta")))
         Assert.True(Fila_Lista(CInt(fila("idColaborador"))) >= 0)
@@ -53,6 +55,7 @@ Public Class ColaboradoresTests
         End Using
 
         Assert.Equal("Calamocha", Leer("SELECT Localidad FROM Agencia_Colaboradores WHERE idColaborador = 99051").Rows(0)(0))
+        Assert.Equal(200.75D, CDec(Leer("SELECT Fijo FROM Agencia_Colaboradores WHERE idColaborador = 99051").Rows(0)(0)))   ' shown as "200,75", kept
         Dim historia As DataTable = Leer("SELECT Datos FROM Historico_Cambios WHERE Tabla = 'Agencia_Colaboradores' AND Clave = 'idColaborador=99051'")
         Assert.Equal(1, historia.Rows.Count)
         Assert.Contains("|Localidad=Teruel|", CStr(historia.Rows(0)(0)))
@@ -77,6 +80,7 @@ Public Class ColaboradoresTests
         Abrir_Formulario()
         frm.txt_Localidad.Text = "*esca"
         frm.txt_Movil.Text = "600000002"
+        frm.txt_Fijo.Text = "200,5"
         frm.btnBuscar.PerformClick()
         Assert.Equal(1, frm.dgvCOL.RowCount)
         Assert.Equal(99052, CInt(frm.dgvCOL("idColaborador", 0).Value))

@@ -38,6 +38,7 @@ Public Class EnviosTests
         Dim dgv As DataGridView = frmPlan_FIN.dgvPla
         Assert.Equal("Local B - Visitante B_[9941].rtf", dgv("FicheroRTF", Fila(dgv, 9941, "C")).Value)
         Assert.Equal("", dgv("FicheroRTF", Fila(dgv, 9941, "F")).Value)
+        Caja_Visible(frmPlan_FIN.txt_FechaDesde, 80) : Caja_Visible(frmPlan_FIN.txt_FechaHasta, 80)
         frmPlan_FIN.cb_Refresh.SelectedIndex = 1   ' watch every minute: scans the folder at once
         Assert.Equal({"FIN", ""}, {dgv("CronicaRefresh", Fila(dgv, 9941, "C")).Value, dgv("CronicaRefresh", Fila(dgv, 9941, "F")).Value})
     End Sub

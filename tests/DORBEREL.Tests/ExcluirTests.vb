@@ -56,9 +56,11 @@ Public Class ExcluirTests
             frm.btn_Excluir.PerformClick()
         Next
         Assert.Equal(1, Leer("SELECT * FROM Agencia_PartidosExcluidos WHERE idCliente = 99081 AND idCal = 2 AND idTipoProducto = 1").Rows.Count)
+        frm.dgvCAL.CurrentCell = frm.dgvCAL(0, Fila_Cal(2))   ' the row the mouse chose
         frm.chkVis.Checked = False
         Assert.True(frm.dgvCAL.Rows(Fila_Cal(1)).Visible)
         Assert.False(frm.dgvCAL.Rows(Fila_Cal(2)).Visible)
+        Assert.Equal(0, frm.dgvCAL.SelectedCells.Count)   ' the clicked match is hidden: no other shows as chosen
         frm.chkVis.Checked = True
         frm.chkLoc.Checked = False
         Assert.Equal({False, True}, {frm.dgvCAL.Rows(Fila_Cal(1)).Visible, frm.dgvCAL.Rows(Fila_Cal(2)).Visible})

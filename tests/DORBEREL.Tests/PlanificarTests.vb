@@ -87,6 +87,7 @@ Public Class PlanificarTests
         Assert.Equal("Otro Local", dgv("nbLoc", Fila(dgv, 9942, "C")).Value)
         Assert.Equal("Planificados: 1", frmPlan_MDI.StatusStrip_PLA.Text)
         Assert.Equal("Sin Planificar: 2", frmPlan_MDI.StatusStrip_SIN.Text)
+        Caja_Visible(frmPlan_MDI.txt_FechaDesde, 80) : Caja_Visible(frmPlan_MDI.txt_FechaHasta, 80)
     End Sub
 
     <Fact>
@@ -126,7 +127,7 @@ Public Class PlanificarTests
     <Fact>
     Public Sub Especial_alta_modificacion_y_baja()
         Dim dgv As DataGridView = frmPlan_MDI.dgvPla
-        Dim sPrecio As String = "55", bEliminar As Boolean = False
+        Dim sPrecio As String = "55,5", sPrecioTel As String = "", bEliminar As Boolean = False   ' prices typed the Spanish way
         Using c As New Contestador With {.Respuesta = DialogResult.Yes}
             c.Paso = Sub(frm)
                          If TypeOf frm Is frmPlanificar_Opciones AndAlso frm.Tag Is Nothing Then
@@ -136,21 +137,21 @@ Public Class PlanificarTests
                              frm.Tag = "hecho"
                              Dim esp As frmEspeciales = frm
                              If esp.btnAceptar.Enabled Then Rellenar_Especial(esp)
-                             esp.txt_Precio.Text = sPrecio
+                             esp.txt_Precio.Text = sPrecio : esp.txt_PrecioTel.Text = sPrecioTel
                              Dim b As Button = If(bEliminar, esp.btnEliminar, If(esp.btnAceptar.Enabled, esp.btnAceptar, esp.btnModificar))
                              frm.BeginInvoke(New Action(AddressOf b.PerformClick))
                          End If
                      End Sub
             frmPlan_MDI.btn_Especiales.PerformClick()
             Dim dr As DataRow = Leer("SELECT * FROM Agencia_Planificacion WHERE idCompe = 9941 AND idEspecial = 1").Rows(0)
-            Assert.Equal({"9942", "T4C", "1", "1", "20300219", "2000", "0", "55,00", "1", "203002", "Local B - Visitante B"},
+            Assert.Equal({"9942", "T4C", "1", "1", "20300219", "2000", "0", "55,50", "1", "203002", "Local B - Visitante B"},
                          {CStr(dr("idCliente")), dr("SiglasProducto"), CStr(dr("idTipoProducto")), CStr(dr("idCal")), dr("Fecha"), dr("Hora"),
                           CStr(dr("idEstado")), CStr(dr("PrecioCli")), CStr(dr("idTipoPrecioCli")), dr("FechaPago"), dr("Partido")})
             Assert.True(Fila(dgv, 9942, "C", "E") >= 0)   ' the board reloaded with the special row
 
-            sPrecio = "65"
+            sPrecio = "" : sPrecioTel = "95,75"
             Clic_Celda(dgv, Fila(dgv, 9942, "C", "E"))
-            Assert.Equal("65,00", CStr(Leer("SELECT PrecioCli FROM Agencia_Planificacion WHERE idCompe = 9941 AND idEspecial = 1").Rows(0)(0)))
+            Assert.Equal("95.75 2", CStr(Leer("SELECT CONCAT(PrecioCli, ' ', idTipoPrecioCli) FROM Agencia_Planificacion WHERE idCompe = 9941 AND idEspecial = 1").Rows(0)(0)))
             bEliminar = True
             Clic_Celda(dgv, Fila(dgv, 9942, "C", "E"))
             Assert.Equal({"SERVICIO ESPECIAL GRABADO", "SERVICIO ESPECIAL MODIFICADO", "SE VA A ELIMINAR ESTE SERVICIO ESPECIAL" & Chr(13) & Chr(13) & "¿ ESTÁS SEGURO ?", "SERVICIO ESPECIAL ELIMINADO"}, c.Textos)

@@ -33,6 +33,7 @@ Public Class RedactoresTests
     <Fact>
     Public Sub Asignar_y_quitar_redactor()
         Assert.Equal(-1, Fila(frmPlan_RED.dgvPla, 9941, "F"))
+        Caja_Visible(frmPlan_RED.txt_FechaDesde, 80) : Caja_Visible(frmPlan_RED.txt_FechaHasta, 80)
         Using c As New Contestador With {.Respuesta = DialogResult.Yes}
             Clic_Redactor(9941)
             Assert.Equal("ZZ REDACTOR 9941", frmPlan_RED.dgvPla("nbRedactor", Fila(frmPlan_RED.dgvPla, 9941, "C")).Value)

@@ -15,7 +15,7 @@ Public Class ServiciosTests
         Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado) VALUES (99061, 1, 'TestDorLiga', 0), (99062, 1, 'TestDorCopa', 0)")
         Ejecutar("INSERT INTO Equipos (idEquipo, nbEquipo, idDeporte) VALUES (99061, 'TestDorLocal', 1), (99062, 'TestDorVisitante', 1)")
         Ejecutar("INSERT INTO EquiposTemporadas (idCompe, idEquipo) VALUES (99061, 99061), (99061, 99062)")
-        Ejecutar("INSERT INTO Agencia_Clientes (idCliente, nbCliente, email) VALUES (99061, 'TestDorCliente', 'cli@test.example'), (99062, 'TestDorOtro', 'otro@test.example')")
+        Ejecutar("INSERT INTO Agencia_Clientes (idCliente, nbCliente, email, PrecioFijo) VALUES (99061, 'TestDorCliente', 'cli@test.example', 300.25), (99062, 'TestDorOtro', 'otro@test.example', 0)")
         Ejecutar("INSERT INTO Agencia_Productos (idProducto, siglasProducto, nbProducto, ncProducto, idTipoProducto) VALUES (99061, 'TZ', 'TestDorCronica', 'TestDor cronica', 1)")
     End Sub
 
@@ -35,6 +35,13 @@ Public Class ServiciosTests
         Dim ser As DataTable = Leer("SELECT SiglasProducto, idEquipo, chkLoc, chkVis FROM Agencia_Servicios WHERE idCompe = 99061 AND idCliente = 99061")
         Assert.Equal(1, ser.Rows.Count)
         Assert.Equal({"TZ", "0", "1", "0"}, ser.Rows(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
+        ' A second competition ticked: its teams are not listed, and each competition gets its service.
+        Clic_Celda(f.dgvCom, Fila(f.dgvCom, "idCompe", 99062), "chkCom")
+        Using c As New Contestador
+            f.btnAceptar.PerformClick()
+            Assert.Equal({"NÚMERO DE SERVICIOS DADOS DE ALTA = 2"}, c.Textos)
+        End Using
+        Assert.Equal({"99061 0", "99062 0"}, Leer("SELECT CONCAT(idCompe, ' ', idEquipo) FROM Agencia_Servicios WHERE idCliente = 99061 ORDER BY 1").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
     End Sub
 
     <Fact>
@@ -109,6 +116,8 @@ Public Class ServiciosTests
         Using c As New Contestador With {.Respuesta = DialogResult.Yes}
             f.txt_nbCliente.Text = "TestDorNuevo"
             f.txt_HoraCierre.Text = "23:00"
+            f.chk_FormaPago.Checked = True
+            f.txt_PrecioFijo.Text = "500,5"   ' Pago Mensual typed the Spanish way
             f.btnAceptar.PerformClick()
             Clic_Celda(f.dgvCLI, Fila(f.dgvCLI, "idCliente", 99061))
             Clic_Celda(f.dgvCLI, Fila(f.dgvCLI, "idCliente", 99061))   ' a second click lists its services once
@@ -120,8 +129,8 @@ Public Class ServiciosTests
             f.btnEliminar.PerformClick()
             Assert.Equal({"CLIENTE DADO DE ALTA", "CLIENTE MODIFICADO", "ESTE CLIENTE SE ELIMINRÁ DE LA BASE DE DATOS" & vbCr & vbCr & "¿ ESTÁS SEGURO ?", "CLIENTE ELIMINADO"}, c.Textos)
         End Using
-        Assert.Equal("TestDorNuevo", Leer("SELECT nbCliente FROM Agencia_Clientes WHERE idCliente = ?", iNuevo).Rows(0)(0))
-        Assert.Equal("Soria", Leer("SELECT Localidad FROM Agencia_Clientes WHERE idCliente = 99061").Rows(0)(0))
+        Assert.Equal("TestDorNuevo 500.50", Leer("SELECT CONCAT(nbCliente, ' ', PrecioFijo) FROM Agencia_Clientes WHERE idCliente = ?", iNuevo).Rows(0)(0))
+        Assert.Equal("Soria 300.25", Leer("SELECT CONCAT(Localidad, ' ', PrecioFijo) FROM Agencia_Clientes WHERE idCliente = 99061").Rows(0)(0))
         Assert.Equal(12.5D, CDec(Leer("SELECT Precio FROM Agencia_Servicios WHERE idServicio = 99061").Rows(0)(0)))
         Assert.Equal(0, Leer("SELECT * FROM Agencia_Clientes WHERE idCliente = 99062").Rows.Count)
     End Sub
