@@ -37,12 +37,4 @@ Module Pruebas
         Assert.Fail(cb.Name & " has no item " & CStr(indice))
     End Sub
 
-    ''' <summary>A tool-strip text box keeps its designer width (under Mono it would shrink to its first text) and stays clear of the next item.</summary>
-    Public Sub Caja_Visible(ByVal caja As ToolStripTextBox, ByVal iAncho As Integer)
-        Assert.Equal(iAncho, caja.TextBox.Width)
-        Dim ts As ToolStrip = caja.Owner
-        Dim siguiente = ts.Items.Cast(Of ToolStripItem).Skip(ts.Items.IndexOf(caja) + 1).FirstOrDefault(Function(i) i.Available)
-        If siguiente IsNot Nothing Then Assert.True(caja.TextBox.Right <= siguiente.Bounds.Left, siguiente.Name)
-    End Sub
-
 End Module

@@ -14,11 +14,10 @@ Public Class BarraMesTests
             For Each ts In {fac.ToolStrip1, pag.ToolStrip1}
                 Dim desde = CType(ts.Items("txt_FechaDesde"), ToolStripTextBox), hasta = CType(ts.Items("txt_FechaHasta"), ToolStripTextBox)
                 For Each caja In {desde, hasta}
-                    Assert.Equal(80, caja.TextBox.Width)
+                    Caja_Visible(caja, 80)
                     ' a click in the middle of the box reaches its TextBox
                     Assert.Same(caja.TextBox, ts.GetChildAtPoint(New Point(caja.Bounds.Left + 40, caja.TextBox.Top + 10)))
                 Next
-                Assert.True(desde.TextBox.Right <= hasta.TextBox.Left AndAlso hasta.TextBox.Right <= ts.Items("cbFacturacion").Bounds.Left)
             Next
         End Using
     End Sub

@@ -81,12 +81,4 @@ Module Pruebas
         End Sub
     End Class
 
-    ''' <summary>A tool-strip text box keeps its designer width (under Mono it would shrink to its first text) and stays clear of the next item.</summary>
-    Public Sub Caja_Visible(caja As ToolStripTextBox, iAncho As Integer)
-        Assert.Equal(iAncho, caja.TextBox.Width)
-        Dim ts As ToolStrip = caja.Owner
-        Dim siguiente = ts.Items.Cast(Of ToolStripItem).Skip(ts.Items.IndexOf(caja) + 1).FirstOrDefault(Function(i) i.Available)
-        If siguiente IsNot Nothing Then Assert.True(caja.TextBox.Right <= siguiente.Bounds.Left, siguiente.Name)
-    End Sub
-
 End Module
