@@ -269,7 +269,7 @@ Public Class frmColaboradores
         End If
 
         If Trim(txt_Fijo.Text) <> "" Then
-            ' Val reads only up to the first non-number, so "1500,50" becomes 1500. Str adds a
+            ' The typed comma becomes a point before Val, so "1500,50" is 1500.50. Str adds a
             ' leading space for positives, hence the Trim.
             sWHERE = sWHERE & " AND Fijo = " & Trim(Str(Val(Replace(txt_Fijo.Text, ",", ".")))) & ""
         End If

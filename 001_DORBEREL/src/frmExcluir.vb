@@ -390,6 +390,8 @@ Public Class frmExcluir
 
         MsgBox("PARTIDO BORRADO", MsgBoxStyle.Information, "")
 
+        iRowExc = -1
+
         Select Case chk_Excluidos.Checked
             Case False
                 Call Sacar_Excluidos(dgvEXC, -1)
@@ -606,6 +608,7 @@ Public Class frmExcluir
 
         'ELIMINACION DE CELDA SELECCIONADA
         dgvCAL.CurrentCell = Nothing
+        iRowCal = -1
 
         '--------------------------------
         'SE REFRESCA TODA LA TABLA DEL CALENDARIO

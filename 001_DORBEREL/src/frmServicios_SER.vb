@@ -83,7 +83,7 @@ Public Class frmServicios_SER
                 ElseIf CellValue = False Then
                     iNroCheckCli = iNroCheckCli + 1 ' UNO MÁS
                 End If
-                dgvCLI.Item(ColIdx, RowIdx).Value = Not dgvCLI.Item(ColIdx, RowIdx).Value ' Keep out to get a TOOGLE pattern
+                dgvCLI.Item(ColIdx, RowIdx).Value = Not CBool(dgvCLI.Item(ColIdx, RowIdx).Value) ' Keep out to get a TOOGLE pattern
         End Select
         ' The text box, not the counter, is what btnAceptar_Click validates, so the two must be
         ' kept in step.
@@ -110,7 +110,7 @@ Public Class frmServicios_SER
                 ElseIf CellValue = False Then
                     iNroCheckPro = iNroCheckPro + 1     ' UNO MÁS
                 End If
-                dgvPro.Item(ColIdx, RowIdx).Value = Not dgvPro.Item(ColIdx, RowIdx).Value ' Keep out to get a TOOGLE pattern
+                dgvPro.Item(ColIdx, RowIdx).Value = Not CBool(dgvPro.Item(ColIdx, RowIdx).Value) ' Keep out to get a TOOGLE pattern
         End Select
         txtChkPro.Text = Trim(iNroCheckPro)
     End Sub
@@ -136,7 +136,7 @@ Public Class frmServicios_SER
                 ElseIf CellValue = False Then
                     iNroCheckCom = iNroCheckCom + 1 ' UNO MÁS
                 End If
-                dgvCom.Item(ColIdx, RowIdx).Value = Not dgvCom.Item(ColIdx, RowIdx).Value ' Keep out to get a TOOGLE pattern
+                dgvCom.Item(ColIdx, RowIdx).Value = Not CBool(dgvCom.Item(ColIdx, RowIdx).Value) ' Keep out to get a TOOGLE pattern
         End Select
         txtChkCom.Text = Trim(iNroCheckCom)
 
@@ -587,7 +587,7 @@ Public Class frmServicios_SER
                 ElseIf CellValue = False Then
                     iNroCheckEqu = iNroCheckEqu + 1 ' UNO MÁS
                 End If
-                dgvEqu.Item(ColIdx, RowIdx).Value = Not dgvEqu.Item(ColIdx, RowIdx).Value ' Keep out to get a TOOGLE pattern
+                dgvEqu.Item(ColIdx, RowIdx).Value = Not CBool(dgvEqu.Item(ColIdx, RowIdx).Value) ' Keep out to get a TOOGLE pattern
         End Select
         txtChkEqu.Text = Trim(iNroCheckEqu)
     End Sub
@@ -674,7 +674,7 @@ Public Class frmServicios_SER
                 ElseIf CellValue = False Then
                     iNroCheckEqu = iNroCheckEqu + 1 ' UNO MÁS
                 End If
-                dgvEqu.Item(ColIdx, RowIdx).Value = Not dgvEqu.Item(ColIdx, RowIdx).Value ' Keep out to get a TOOGLE pattern
+                dgvEqu.Item(ColIdx, RowIdx).Value = Not CBool(dgvEqu.Item(ColIdx, RowIdx).Value) ' Keep out to get a TOOGLE pattern
         End Select
         txtChkEqu.Text = Trim(iNroCheckEqu)
     End Sub

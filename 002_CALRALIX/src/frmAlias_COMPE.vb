@@ -63,7 +63,7 @@ Public Class frmAlias_COMPE
             ElseIf passvalue = False Then
                 iNroCheckCom = iNroCheckCom + 1
             End If
-            dgvCom.Item(iCol, iFil).Value = Not dgvCom.Item(iCol, iFil).Value
+            dgvCom.Item(iCol, iFil).Value = Not CBool(dgvCom.Item(iCol, iFil).Value)
         End If
         ' The count box is refreshed on every click, even outside the checkbox column.
         txtChkCom.Text = Trim(CStr(iNroCheckCom))

@@ -70,7 +70,7 @@ Public Class frmCompeticiones_CLASI
             ElseIf idDeporte = False Then
                 iNroCheckCom += 1
             End If
-            dgvCom(iColumna, iFila).Value = Not dgvCom(iColumna, iFila).Value
+            dgvCom(iColumna, iFila).Value = Not CBool(dgvCom(iColumna, iFila).Value)
             dgvCom.Refresh()
 
             Call Sacar_Puestos()

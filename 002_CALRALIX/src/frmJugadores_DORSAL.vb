@@ -507,7 +507,7 @@ Public Class frmJugadores_DORSAL
                     iNroCheckJug = iNroCheckJug + 1
                 End If
 
-                dgvJug.Item(c, i).Value = Not (dgvJug.Item(c, i).Value)
+                dgvJug.Item(c, i).Value = Not CBool(dgvJug.Item(c, i).Value)
 
         End Select
 

@@ -47,7 +47,6 @@ Public Class frmServicios_SER
         cbTrans.SelectedIndex = 0
 
         iNroCheckCom = 0
-        iNroCheckCli = 0
         iNroCheckPro = 0
         iNroCheckEqu = 0
     End Sub
@@ -113,7 +112,7 @@ Public Class frmServicios_SER
                     End If
             End Select
 
-            dgvCLI.Item(iCol, iRow).Value = Not dgvCLI.Item(iCol, iRow).Value
+            dgvCLI.Item(iCol, iRow).Value = Not CBool(dgvCLI.Item(iCol, iRow).Value)
         End If
         txtChkCli.Text = Trim(CStr(iNroCheckCli))
     End Sub
@@ -205,7 +204,7 @@ Public Class frmServicios_SER
             End Select
 
 
-            dgvPro.Item(iCol, iRow).Value = Not dgvPro.Item(iCol, iRow).Value
+            dgvPro.Item(iCol, iRow).Value = Not CBool(dgvPro.Item(iCol, iRow).Value)
 
         End If
         txtChkPro.Text = Trim(CStr(iNroCheckPro))
@@ -233,7 +232,7 @@ Public Class frmServicios_SER
                         iNroCheckCom = iNroCheckCom + 1
                 End Select
 
-                dgvCom.Item(iCol, iRow).Value = Not dgvCom.Item(iCol, iRow).Value
+                dgvCom.Item(iCol, iRow).Value = Not CBool(dgvCom.Item(iCol, iRow).Value)
 
             End If
             txtChkCom.Text = Trim(CStr(iNroCheckCom))
@@ -929,7 +928,7 @@ Public Class frmServicios_SER
                     iNroCheckEqu = iNroCheckEqu + 1
             End Select
 
-            dgvEqu.Item(iCol, iRow).Value = Not dgvEqu.Item(iCol, iRow).Value
+            dgvEqu.Item(iCol, iRow).Value = Not CBool(dgvEqu.Item(iCol, iRow).Value)
 
         End If
         txtChkEqu.Text = Trim(CStr(iNroCheckEqu))
@@ -1013,7 +1012,7 @@ Public Class frmServicios_SER
                     iNroCheckEqu = iNroCheckEqu + 1
             End Select
 
-            dgvEqu.Item(iCol, iRow).Value = Not dgvEqu.Item(iCol, iRow).Value
+            dgvEqu.Item(iCol, iRow).Value = Not CBool(dgvEqu.Item(iCol, iRow).Value)
 
         End If
         txtChkEqu.Text = Trim(CStr(iNroCheckEqu))

@@ -210,12 +210,22 @@ Public Class ServiciosTests
             Using msg As New EquiposTests.Mensajes, mdi = Abrir_Servicios()
                 Dim frm = frmServi_SERVI
                 Elegir(frm.cbDep, 1)
-                Elegir(frm.cbCli, 99601)
-                Assert.Equal("2", frm.txtChkCli.Text)
+                ' On opening every client of [TODOS] is ticked and counted; unticking them all leaves none.
+                Dim n As Integer = frm.dgvCLI.RowCount
+                Marcar(frm.dgvCLI, "chkCli", "idCliente", 99601)
+                Assert.Equal(CStr(n - 1), frm.txtChkCli.Text)
+                For i As Integer = 0 To n - 1
+                    If CBool(frm.dgvCLI("chkCli", i).Value) Then EquiposTests.Clic(frm.dgvCLI, i, frm.dgvCLI.Columns("chkCli").Index)
+                Next
                 frm.btnAceptar.PerformClick()
                 Assert.Contains("DEBE DE ELEGIR AL MENOS UNA COMPETICIÓN", msg.Textos)
                 Marcar(frm.dgvCom, "chkCom", "idCompe", 996001)
                 Marcar(frm.dgvPro, "chkPro", "idProducto", 99601)
+                Assert.Equal(CObj(True), frm.dgvPro("chkPro", EquiposTests.Fila(frm.dgvPro, "idProducto", 99601)).Value)
+                frm.btnAceptar.PerformClick()
+                Assert.Equal("DEBE DE ELEGIR AL MENOS UN CLIENTE", msg.Textos.Last())
+                Elegir(frm.cbCli, 99601)
+                Assert.Equal("2", frm.txtChkCli.Text)
                 frm.btnAceptar.PerformClick()
                 Assert.Contains("NÚMERO DE SERVICIOS DADOS DE ALTA = 2", msg.Textos)
                 ' One service per ticked client; the quarantined client's service is in quarantine.

@@ -38,6 +38,8 @@ Public Class ExcluirTests
         Using c As New Contestador With {.Respuesta = DialogResult.Yes}
             frm.btn_Eliminar.PerformClick()
             Assert.Equal("PARTIDO BORRADO", c.Textos.Last())
+            frm.btn_Eliminar.PerformClick()   ' the deleted row's place is no choice
+            Assert.Equal("DEBES DE ELEGIR UN PARTIDO", c.Textos.Last())
         End Using
         Assert.Equal(1, Leer("SELECT * FROM Agencia_PartidosExcluidos WHERE idCliente = 99081").Rows.Count)
         Assert.Equal(1, frm.dgvEXC.RowCount)
@@ -62,8 +64,14 @@ Public Class ExcluirTests
         Assert.False(frm.dgvCAL.Rows(Fila_Cal(2)).Visible)
         Assert.Equal(0, frm.dgvCAL.SelectedCells.Count)   ' the clicked match is hidden: no other shows as chosen
         frm.chkVis.Checked = True
+        Clic_Celda(frm.dgvCAL, Fila_Cal(1))
         frm.chkLoc.Checked = False
         Assert.Equal({False, True}, {frm.dgvCAL.Rows(Fila_Cal(1)).Visible, frm.dgvCAL.Rows(Fila_Cal(2)).Visible})
+        Using c As New Contestador   ' the match clicked before the view change is no longer chosen
+            frm.btn_Excluir.PerformClick()
+            Assert.Equal({"DEBES DE ELEGIR UN PARTIDO"}, c.Textos)
+        End Using
+        Assert.Equal(0, Leer("SELECT * FROM Agencia_PartidosExcluidos WHERE idCliente = 99081 AND idCal = 1").Rows.Count)
     End Sub
 
     Private Function Fila_Cal(idCal As Integer) As Integer

@@ -24,6 +24,7 @@ Public Class ServiciosTests
         Abrir(Nothing)
         Dim f As frmServicios_SER = frmServi_SERVI
         Clic_Celda(f.dgvCom, Fila(f.dgvCom, "idCompe", 99061), "chkCom")
+        Assert.Equal(CObj(True), f.dgvCom("chkCom", Fila(f.dgvCom, "idCompe", 99061)).Value)
         Assert.Equal(2, f.dgvEqu.RowCount)
         Clic_Celda(f.dgvCLI, Fila(f.dgvCLI, "idCliente", 99061), "chkCli")
         Clic_Celda(f.dgvPro, Fila(f.dgvPro, "idProducto", 99061), "chkPro")
