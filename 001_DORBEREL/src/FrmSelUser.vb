@@ -63,7 +63,7 @@ Cerrar_ventana:
     End Sub
 
     Function Modificar_Clave() As Boolean
-        Modificar_Clave = True
+        Modificar_Clave = False
         Dim sqltmp As String
         sqltmp = "SELECT * FROM Documentadores"
         sqltmp = sqltmp & " WHERE idDoc = ?"
@@ -101,6 +101,7 @@ Cerrar_ventana:
             GoTo Cerrar
         End If
         tbTmpU = Nothing
+        Modificar_Clave = True
 Cerrar:
     End Function
 
@@ -127,7 +128,7 @@ Cerrar:
             Exit Sub
         End If
         txt_Doc_id.Text = Trim(tb.Rows(0).Item("idDoc")) ' Cuardamos el id. del documentador
-        txt_Doc_pwd.Text = Trim(tb.Rows(0).Item("PASSWORD")) ' guardamos el Password correspondiente (si esta vacio)
+        txt_Doc_pwd.Text = Trim(tb.Rows(0).Item("PASSWORD").ToString()) ' guardamos el Password correspondiente (si esta vacio)
         Nom_Usuario = Trim(tb.Rows(0).Item("nbDoc")) ' Solo el Nombre
         Nid_Usuario = String.Format("{0:0000}", tb.Rows(0).Item("idDoc")) ' Guardamos el Id del documentador formateado a 4 digitos
         If IsDBNull(tb.Rows(0).Item("Password")) Then
