@@ -80,6 +80,9 @@ Module Modulos_Correo
 
         Catch ex As Exception
             MsgBox("ERROR AL ENVIAR CORREO" & vbCr & vbCr & ex.Message & ". Error: " & ex.ToString, MsgBoxStyle.OkOnly, "Error!")
+        Finally
+            message.Dispose()
+            SmtpAdd.Dispose()
         End Try
     End Sub
 
@@ -124,6 +127,9 @@ Module Modulos_Correo
         Catch ex As Exception
             MsgBox("ERROR AL ENVIAR CORREO" & vbCr & vbCr & ex.ToString, MsgBoxStyle.OkOnly, "Error!")
             MsgBox("ERROR AL ENVIAR CORREO" & vbCr & vbCr & ex.Message, MsgBoxStyle.OkOnly, "Error!")
+        Finally
+            message.Dispose()
+            SmtpAdd.Dispose()
         End Try
     End Sub
 
