@@ -58,10 +58,10 @@ Module Modulos_DataGridView
 
     Public Sub Buscar_en_Datagrid(dgv As DataGridView, ByVal sBuscar As String, nbColumn As String)
         Dim i As Integer, k As Integer
-        k = Len(sBuscar)
+        k = Len(Trim(sBuscar))
         For i = 0 To dgv.Rows.Count - 1
             ' This is a case-insensitive prefix match. The first row that scrolls wins.
-            If UCase(Mid(dgv.Rows(i).Cells(nbColumn).Value.ToString, 1, k)) = UCase(Trim(sBuscar)) Then
+            If UCase(Mid(Convert.ToString(dgv.Rows(i).Cells(nbColumn).Value), 1, k)) = UCase(Trim(sBuscar)) Then
                 Try
                     ' Setting this can throw for a row that cannot be scrolled to. The search then
                     ' moves on to the next matching row.
@@ -110,7 +110,7 @@ Module Modulos_DataGridView
                         e.Graphics.FillRectangle(backColorBrush, e.CellBounds)
 
                         ' -- Dibuja una línea que separa filas
-                        If e.RowIndex < (dgv.Rows.Count - 2) AndAlso dgv.Rows(e.RowIndex + 1).Cells(e.ColumnIndex).Value.ToString() <> e.Value.ToString() Then
+                        If e.RowIndex < (dgv.Rows.Count - 2) AndAlso Convert.ToString(dgv.Rows(e.RowIndex + 1).Cells(e.ColumnIndex).Value) <> Convert.ToString(e.Value) Then
                             e.Graphics.DrawLine(gridLinePen, e.CellBounds.Left, e.CellBounds.Bottom - 1, e.CellBounds.Right - 1, e.CellBounds.Bottom - 1)
                         End If
                         ' --  Dibuja una línea que separa columnas
@@ -120,7 +120,7 @@ Module Modulos_DataGridView
                         If e.Value IsNot Nothing Then
                             ' The text is drawn only on the first row of a run of equal values.
                             ' Later rows stay blank.
-                            If Not (e.RowIndex > 0 AndAlso dgv.Rows(e.RowIndex - 1).Cells(e.ColumnIndex).Value.ToString() = e.Value.ToString()) Then
+                            If Not (e.RowIndex > 0 AndAlso Convert.ToString(dgv.Rows(e.RowIndex - 1).Cells(e.ColumnIndex).Value) = e.Value.ToString()) Then
                                 e.Graphics.DrawString(CType(e.Value, String), e.CellStyle.Font, Brushes.Black, e.CellBounds.X + 2, e.CellBounds.Y + 5, StringFormat.GenericDefault)
                             End If
                         End If
@@ -159,9 +159,10 @@ Module Modulos_DataGridView
         e.Paint(e.CellBounds, DataGridViewPaintParts.All)
 
         Dim celBox As DataGridViewButtonCell = TryCast(dgv.Rows(e.RowIndex).Cells(e.ColumnIndex), DataGridViewButtonCell)
-        Dim imagen As System.Drawing.Bitmap = New System.Drawing.Bitmap(pic.Image)
-        ' The image is drawn 3 pixels in from the cell's top-left corner, over the painted button.
-        e.Graphics.DrawImage(imagen, CShort(e.CellBounds.Left + 3), e.CellBounds.Top + 3)
+        Using imagen As System.Drawing.Bitmap = New System.Drawing.Bitmap(pic.Image)
+            ' The image is drawn 3 pixels in from the cell's top-left corner, over the painted button.
+            e.Graphics.DrawImage(imagen, CShort(e.CellBounds.Left + 3), e.CellBounds.Top + 3)
+        End Using
         e.Handled = True
     End Sub
 
