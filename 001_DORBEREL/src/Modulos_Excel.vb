@@ -48,8 +48,24 @@ Module Modulos_Excel
 
         xlsExcel.Quit()
 
+        xlsHoja = Nothing
+        xlsLibro = Nothing
         xlsExcel = Nothing
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
 
+    End Sub
+
+    Private Sub Excel_Abortar()
+        If xlsExcel IsNot Nothing Then
+            xlsExcel.DisplayAlerts = False
+            xlsExcel.Quit()
+        End If
+        xlsHoja = Nothing
+        xlsLibro = Nothing
+        xlsExcel = Nothing
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
     End Sub
 
 
@@ -58,6 +74,7 @@ Module Modulos_Excel
         Dim iLetras As Integer, iMaxColum As Short, iLinea_Excel As Integer, iColum_Excel As Short, iInd As Short, iIndColum As Short
         Dim sRango As String
 
+        Try
         Excel_Comenzar()
 
         ' 2 is landscape.
@@ -92,7 +109,7 @@ Module Modulos_Excel
             For iIndColum = 0 To dgv.ColumnCount - 1
                 If dgv.Columns(iIndColum).Visible = True Then
                     xlsExcel.Range(T_LETRAS(iColum_Excel) + Trim(iLinea_Excel)).Select()
-                    xlsExcel.ActiveCell.FormulaR1C1 = "'" & Trim(dgv.Item(iIndColum, iInd).Value)
+                    xlsExcel.ActiveCell.FormulaR1C1 = "'" & Trim(Convert.ToString(dgv.Item(iIndColum, iInd).Value))
                     iColum_Excel = iColum_Excel + 1
                 End If
             Next
@@ -126,6 +143,10 @@ Module Modulos_Excel
         sRango = "A3:" + T_LETRAS(iMaxColum) + "3"
         Excel_Tipo_Letra_Celdas(sRango, 9, True, -4105)
         Excel_Terminar(FicheroExcel)
+        Catch
+            Excel_Abortar()
+            Throw
+        End Try
 
     End Sub
 
@@ -136,6 +157,7 @@ Module Modulos_Excel
 
         StemActi = ""
 
+        Try
         Excel_Comenzar()
 
         xlsExcel.ActiveSheet.PageSetup.Orientation = 2
@@ -217,6 +239,10 @@ Module Modulos_Excel
         Next
 
         Excel_Terminar(FicheroExcel)
+        Catch
+            Excel_Abortar()
+            Throw
+        End Try
 
     End Sub
 
@@ -245,11 +271,11 @@ Module Modulos_Excel
         iColum_Excel = iColum_Excel + 1
 
         xlsExcel.Range(T_LETRAS(iColum_Excel) + Trim(iNroLinea)).Select()
-        xlsExcel.ActiveCell.FormulaR1C1 = "'" & Trim(dgv.Item("nbProducto", i).Value)
+        xlsExcel.ActiveCell.FormulaR1C1 = "'" & Trim(Convert.ToString(dgv.Item("nbProducto", i).Value))
         iColum_Excel = iColum_Excel + 1
 
         xlsExcel.Range(T_LETRAS(iColum_Excel) + Trim(iNroLinea)).Select()
-        xlsExcel.ActiveCell.FormulaR1C1 = "'" & Trim(dgv.Item("nbColaborador", i).Value)
+        xlsExcel.ActiveCell.FormulaR1C1 = "'" & Trim(Convert.ToString(dgv.Item("nbColaborador", i).Value))
         iColum_Excel = iColum_Excel + 1
 
         xlsExcel.Range(T_LETRAS(iColum_Excel) + Trim(iNroLinea)).Select()
@@ -257,7 +283,7 @@ Module Modulos_Excel
         iColum_Excel = iColum_Excel + 1
 
         xlsExcel.Range(T_LETRAS(iColum_Excel) + Trim(iNroLinea)).Select()
-        xlsExcel.ActiveCell.FormulaR1C1 = "'" & Trim(dgv.Item("Observaciones", i).Value)
+        xlsExcel.ActiveCell.FormulaR1C1 = "'" & Trim(Convert.ToString(dgv.Item("Observaciones", i).Value))
         iColum_Excel = iColum_Excel + 1
 
         iNroLinea = iNroLinea + 1
@@ -272,7 +298,7 @@ Module Modulos_Excel
         xlsExcel.Range(T_LETRAS(iColum_Excel) + Trim(iNroLinea)).Select()
         ' The client id is padded to four digits: 42 becomes "_[0042]". CInt throws if the cell is
         ' empty or not numeric.
-        xlsExcel.ActiveCell.FormulaR1C1 = "'" & Trim(dgv.Item("nbCliente", i).Value) & "_[" & String.Format("{0:0000}", CInt(dgv.Item("idCliente", i).Value)) & "]"
+        xlsExcel.ActiveCell.FormulaR1C1 = "'" & Trim(Convert.ToString(dgv.Item("nbCliente", i).Value)) & "_[" & String.Format("{0:0000}", CInt(dgv.Item("idCliente", i).Value)) & "]"
         iColum_Excel = iColum_Excel + 1
 
         xlsExcel.Range(T_LETRAS(iColum_Excel) + Trim(iNroLinea)).Select()
@@ -381,7 +407,7 @@ Module Modulos_Excel
 
         xlsExcel.Selection.Borders(5).LineStyle = -4142
 
-        xlsExcel.Selection.Borders(5).LineStyle = -4142
+        xlsExcel.Selection.Borders(6).LineStyle = -4142
 
         ' Borders 7-10 are the left, top, bottom and right edges at medium weight. Borders 11-12
         ' are the inside vertical and horizontal lines at hairline weight.
@@ -430,7 +456,7 @@ Module Modulos_Excel
 
         xlsExcel.Selection.Borders(5).LineStyle = -4142
 
-        xlsExcel.Selection.Borders(5).LineStyle = -4142
+        xlsExcel.Selection.Borders(6).LineStyle = -4142
 
         ' The outer edges are medium weight in theme color 4. Inside lines are added only when
         ' bInterior is True.
