@@ -13,7 +13,7 @@ Module Modulos_sql_Colaboradores
 
         'OJO, ACTUALIZAR EL FORM_LOOKUP_COLABORADORES
 
-        sql = "SELECT  CONCAT(Apellido1 ,' ', Apellido2 ,', ', Nombre) as nbColaborador"
+        sql = "SELECT  CONCAT(IFNULL(Apellido1,'') ,' ', IFNULL(Apellido2,'') ,', ', IFNULL(Nombre,'')) as nbColaborador"
         sql += ", idColaborador"
         sql += ", Nombre"
         sql += ", Apellido1"
@@ -89,7 +89,7 @@ Module Modulos_sql_Colaboradores
 
         'OJO, ACTUALIZAR EL FORM_LOOKUP_COLABORADORES
 
-		sqlTmp = "SELECT  CONCAT(Apellido1 ,' ', Apellido2 ,', ', Nombre) as nbColaborador"
+		sqlTmp = "SELECT  CONCAT(IFNULL(Apellido1,'') ,' ', IFNULL(Apellido2,'') ,', ', IFNULL(Nombre,'')) as nbColaborador"
         sqlTmp += ", idColaborador"
 
         sqlTmp += " FROM Agencia_Colaboradores"
@@ -131,7 +131,7 @@ Module Modulos_sql_Colaboradores
 
         If bLimpiar Then datos_Colaborador = New str_Colaborador
 
-        sqlTmp = "SELECT  CONCAT(Apellido1 ,' ', Apellido2 ,', ', Nombre) as nbColaborador, Agencia_Colaboradores.*"
+        sqlTmp = "SELECT  CONCAT(IFNULL(Apellido1,'') ,' ', IFNULL(Apellido2,'') ,', ', IFNULL(Nombre,'')) as nbColaborador, Agencia_Colaboradores.*"
         sqlTmp += " FROM Agencia_Colaboradores"
         sqlTmp += " WHERE idColaborador = ?"
 
