@@ -295,7 +295,7 @@ Module Modulos_sql_Servicios
         sSQL = "SELECT DISTINCT SER.idCompe as idCompe"
         sSQL = sSQL & ", nbCompe"
         sSQL = sSQL & ", idDeporte "
-        sSQL = sSQL & " FROM Competiciones COM, Servicios SER"
+        sSQL = sSQL & " FROM Competiciones COM, Agencia_Servicios SER"
         sSQL = sSQL & " WHERE idServicio > 0 "
         sSQL = sSQL & "   AND COM.idCompe = SER.idCompe"
         If iDep <> -1 Then sSQL = sSQL & " AND COM.idDeporte = " & Trim(iDep)
@@ -412,9 +412,9 @@ Module Modulos_sql_Servicios
         dataGrid.AllowUserToOrderColumns = False
         dataGrid.ReadOnly = True
         For i = 0 To wRow.Table.Columns.Count - 1
-            dataGrid.Columns.Add(wRow(i).Name, wRow(i).Name)
+            dataGrid.Columns.Add(wRow.Table.Columns(i).ColumnName, wRow.Table.Columns(i).ColumnName)
             dataGrid.Columns(i).Width = 200
-            dataGrid.Columns(i).HeaderText = wRow(i).Name
+            dataGrid.Columns(i).HeaderText = wRow.Table.Columns(i).ColumnName
         Next i
     End Sub
     Public Sub Sacar_Servicios_de_Cliente(ByVal dgv As DataGridView, ByVal iCli As Integer, ByVal sWhere As String)
