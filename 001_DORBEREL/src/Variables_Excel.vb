@@ -30,7 +30,7 @@ Module Variables_Excel
     '   Colores Excel
     Public Const COLOR_AZUL_OP_OSCURO = -4165632
     Public Const COLOR_AZUL_OP_CLARO = -1003520
-    Public Const xlThemeColorLight2 = 3
+    Public Const xlThemeColorLight2 = 4
 
     '   Impresion
     Public Const xlPortrait = 1
@@ -40,10 +40,10 @@ Module Variables_Excel
 
     Public Const xlExcel8 = 56 ' resultado = .XLS (Excel 97-2003)
     Public Const xlOpenXMLWorkbook = 51 ' resultado = .XLSX
-    Public Const xlsx As Short = 52 'Excel 2007
-    Public Const xlsm As Short = 53 'Excel 2008-2010
-    Public Const xlsb As Short = 51
-    Public Const xls As Short = 57
+    Public Const xlsx As Short = 51 'Excel 2007
+    Public Const xlsm As Short = 52 'Excel 2008-2010
+    Public Const xlsb As Short = 50
+    Public Const xls As Short = 56
 
     '   Alineacion horizontal
     Public Const xlToLeft = -4159
