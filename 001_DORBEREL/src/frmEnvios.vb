@@ -88,9 +88,10 @@ Public Class frmEnvios
                     FILEstream = openFILE.OpenFile
                     If (FILEstream IsNot Nothing) Then
                         ' Inserts the File
-                        txt_Mensaje.LoadFile(openFILE.FileName, RichTextBoxStreamType.RichText)
+                        txt_Mensaje.LoadFile(fichero, RichTextBoxStreamType.RichText)
                         ' This path is passed on when the service is confirmed after sending.
-                        txt_FicheroENV.Text = openFILE.FileName
+                        txt_FicheroENV.Text = fichero
+                        FILEstream.Close() : FILEstream = Nothing
                     End If
                 Next
 
@@ -162,7 +163,9 @@ Public Class frmEnvios
 
         ' The item's indice is its imgFOTO slot. Emptying Tag makes a click on the blank thumbnail
         ' do nothing.
+        If imgFOTO(cbAdjuntos.SelectedItem.indice).Image IsNot Nothing Then imgFOTO(cbAdjuntos.SelectedItem.indice).Image.Dispose()
         imgFOTO(cbAdjuntos.SelectedItem.indice).Image = Nothing : imgFOTO(cbAdjuntos.SelectedItem.indice).Tag = ""
+        If PicFoto.Image IsNot Nothing Then PicFoto.Image.Dispose() : PicFoto.Image = Nothing
         cbAdjuntos.Items.RemoveAt(cbAdjuntos.SelectedIndex)
         MsgBox("FICHERO ELIMINADO DE ADJUNTOS", MsgBoxStyle.Information, "")
         ' The button is enabled again only when another attachment is selected.
@@ -445,6 +448,7 @@ Public Class frmEnvios
     End Sub
 
     Public Sub Cargar_Imagen(ByVal sfoto As String)
+        Dim imgNueva As System.Drawing.Image = System.Drawing.Image.FromFile(sfoto)
         iNroImagen = iNroImagen + 1
 
         cbAdjuntos.Items.Add(New addLista(sfoto, iNroImagen, 0))
@@ -461,9 +465,9 @@ Public Class frmEnvios
         AddHandler imgFOTO(iNroImagen).Click, AddressOf imgFOTO_Click
         imgFOTO(iNroImagen).Visible = True
         ' Image.FromFile keeps the file open while the image is alive. A file that is not an image
-        ' throws here, after its list entry and thumbnail control were added, and the caller's
+        ' throws at the start, before its list entry and thumbnail control are added, and the caller's
         ' Catch shows the message.
-        imgFOTO(iNroImagen).Image = System.Drawing.Image.FromFile(sfoto)
+        imgFOTO(iNroImagen).Image = imgNueva
         imgFOTO(iNroImagen).BringToFront()
 
         iX = iX + iW + increX
@@ -480,7 +484,9 @@ Public Class frmEnvios
     End Sub
 
     Public Sub Cargar_Imagen_Grande(sFoto As String)
-        PicFoto.Image = System.Drawing.Image.FromFile(sFoto)
+        Dim imgGrande As System.Drawing.Image = System.Drawing.Image.FromFile(sFoto)
+        If PicFoto.Image IsNot Nothing Then PicFoto.Image.Dispose()
+        PicFoto.Image = imgGrande
         ' PicFoto covers the close button, so the button is brought to the front.
         PicFoto.Visible = True : btnCerrar.Visible = True : btnCerrar.BringToFront()
     End Sub
