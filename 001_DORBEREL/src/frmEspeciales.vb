@@ -1,4 +1,5 @@
 Public Class frmEspeciales
+    Private bGrabadoOK As Boolean
     Private Sub frmEspeciales_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Me.Top = frmMenu.Top
         Me.Left = frmMenu.Left
@@ -123,6 +124,9 @@ Public Class frmEspeciales
         End If
 
         Call Grabar_Servicio_Especial()
+        If Not bGrabadoOK Then
+            Exit Sub
+        End If
         ' A negative idCal marks a match created through btnAlta (see Sacar_Maximo_idCal), so only
         ' those reach the calendar write. Matches picked from the grid keep their positive idCal
         ' and leave Calendario untouched.
@@ -201,7 +205,7 @@ Public Class frmEspeciales
             sSQLtmp = sSQLtmp & ",Hora"
             sSQLtmp = sSQLtmp & ") VALUES ("
             sSQLtmp = sSQLtmp & Trim(cbCom.SelectedItem.indice)
-            sSQLtmp = sSQLtmp & "," & Trim(CStr(iIndex))
+            sSQLtmp = sSQLtmp & "," & Trim(CStr(Math.Abs(iIndex)))
             ' Team ids for an inserted row come from the negative idCal. For example, iIndex = -5
             ' gives idLoc 5 and idVis 4.
             sSQLtmp = sSQLtmp & "," & Trim(CStr(iIndex * -1))
@@ -375,6 +379,7 @@ Public Class frmEspeciales
 
         Dim iIndex As Integer
 
+        bGrabadoOK = False
         iIndex = 0
         Select Case iOpcion_Especiales
             Case Is = 1
@@ -525,7 +530,7 @@ Public Class frmEspeciales
             lParams.Add(Trim((txt_idTipoPro.Text)))
             sSQLtmp = sSQLtmp & ",0"
             sSQLtmp = sSQLtmp & ",0"
-            sSQLtmp = sSQLtmp & "," & Trim(CStr(Math.Abs(CInt(txt_idCal.Text))))
+            sSQLtmp = sSQLtmp & "," & Trim(CStr(Math.Abs(CInt(Val(txt_idCal.Text)))))
             sSQLtmp = sSQLtmp & ",?"
             lParams.Add(Trim(txt_Jornada.Text))
             sSQLtmp = sSQLtmp & ",?"
@@ -596,6 +601,7 @@ Public Class frmEspeciales
                 cmd.Parameters.AddWithValue("?", oParam)
             Next
             iRC = cmd.ExecuteNonQuery()
+            bGrabadoOK = True
             cmd = Nothing
         Catch ex As Exception
             cmd = Nothing
@@ -706,6 +712,9 @@ Public Class frmEspeciales
         Call Grabar_Servicio_Especial()
 
 
+        If Not bGrabadoOK Then
+            Exit Sub
+        End If
         MsgBox("SERVICIO ESPECIAL MODIFICADO", vbInformation, "")
 
         bRefresPlanificar = True
