@@ -72,6 +72,10 @@ Public Class frmExcluir
 
         If cbDep.SelectedIndex < 0 Then Exit Sub
 
+        iRowSer = -1
+        iRowCal = -1
+        dgvCAL.DataSource = Nothing
+
         Call Sacar_Servicios_Clientes(dgvSER)
 
 
@@ -535,7 +539,7 @@ Public Class frmExcluir
         dgv.AllowUserToAddRows = False
         dgv.AllowUserToDeleteRows = False
         dgv.AllowUserToOrderColumns = False
-        dgv.ReadOnly = False
+        dgv.ReadOnly = True
 
         'CABECERAS NORMALES COLUMNAS
         dgv.Columns("abrDeporte").HeaderText = "Deporte"
