@@ -483,7 +483,7 @@ Partial Public Class frmFacturacion
         StatusStrip_IRPF.Text = "IRPF: " & Trim(CStr(iTotalIRPF))
         StatusStrip_GASTOS.Text = "Gastos: " & Trim(CStr(iTotalGastos))
         StatusStrip_PAGAR.Text = "A Pagar: " & Trim(CStr(iTotalPagar))
-        StatusStrip_COL.Text = "Colaboradores: " & Trim(CStr(dgvFac.RowCount))
+        StatusStrip_COL.Text = "Colaboradores: " & Trim(CStr(dgvFac.RowCount - 1))
         StatusStrip_NO.Text = "No Cobran: " & Trim(CStr(iTotalNoPagar))
 
         'ORDENAMOS
