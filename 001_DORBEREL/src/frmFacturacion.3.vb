@@ -62,7 +62,7 @@ Partial Public Class frmFacturacion
         StatusStrip_IRPF.Text = "IRPF: " & Trim(iTotalIRPF)
         StatusStrip_GASTOS.Text = "Gastos: " & Trim(iTotalGastos)
         StatusStrip_PAGAR.Text = "A Pagar: " & Trim(iTotalPagar)
-        StatusStrip_COL.Text = "Colaboradores: " & Trim(dgvFac.RowCount)
+        StatusStrip_COL.Text = "Colaboradores: " & Trim(dgvFac.RowCount - 1)
         StatusStrip_NO.Text = "No Cobran: " & Trim(iTotalNoPagar)
 
         '# ORDEN ACSC
@@ -275,15 +275,15 @@ Partial Public Class frmFacturacion
                 If datos_Facturacion_FAC_2013(i).ImporteKms > 0 Then
                     dgvFac.Item(9, dgvFac.RowCount - 1).Value = String.Format("{0:0.00}", datos_Facturacion_FAC_2013(i).ImporteKms)
                 End If
-                iIMPORTE_TOTAL = datos_Facturacion_FAC_2013(i).ImporteColab - iIMPORTE_IRPF + datos_Facturacion_FAC_2013(i).ImporteKms
+                iIMPORTE_TOTAL = datos_Facturacion_FAC_2013(i).ImporteColab - iIMPORTE_IRPF_INT / 100 + datos_Facturacion_FAC_2013(i).ImporteKms
 
                 dgvFac.Item(10, dgvFac.RowCount - 1).Value = String.Format("{0:0.00}", iIMPORTE_TOTAL)
 
                 iTotalBase = iTotalBase + datos_Facturacion_FAC_2013(i).ImporteColab
-                ' The IRPF total adds the rounded cents, while the net uses the unrounded IRPF.
+                ' The IRPF total adds the rounded cents, and the net subtracts the same rounded IRPF.
                 ' With a base of 123.45 the IRPF is 18.5175, so the IRPF total gains 18.52 and the
-                ' net total gains 104.9325. IRPF plus A Pagar can therefore differ from Base plus
-                ' Gastos by cents.
+                ' net total gains 104.93. IRPF plus A Pagar therefore matches Base plus
+                ' Gastos.
                 iTotalIRPF = iTotalIRPF + (iIMPORTE_IRPF_INT / 100)
                 iTotalGastos = iTotalGastos + datos_Facturacion_FAC_2013(i).ImporteKms
                 iTotalPagar = iTotalPagar + iIMPORTE_TOTAL
