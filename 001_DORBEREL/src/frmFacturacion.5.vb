@@ -58,6 +58,7 @@ Partial Public Class frmFacturacion
             dbMyClient.Dispose()
         Catch ex As Exception
             MsgBox(", sqltmp = " & sqlTmp & ". Err: " & ex.ToString)
+            If dbMyClient IsNot Nothing Then dbMyClient.Dispose()
             Exit Sub
         End Try
         dbMyClient = Nothing
@@ -180,6 +181,7 @@ Partial Public Class frmFacturacion
             dbMyClient.Dispose()
         Catch ex As Exception
             MsgBox(", sqltmp = " & sqlTmp & ". Err: " & ex.ToString)
+            If dbMyClient IsNot Nothing Then dbMyClient.Dispose()
             Exit Sub
         End Try
         dbMyClient = Nothing
@@ -234,6 +236,7 @@ Partial Public Class frmFacturacion
                         dbMyClient.Dispose()
                     Catch ex As Exception
                         MsgBox(", sqltmp = " & sqlTmp & ". Err: " & ex.ToString)
+                        If dbMyClient IsNot Nothing Then dbMyClient.Dispose()
                         ' This ends the whole run, and amounts already added for earlier rows stay
                         ' in the totals.
                         Exit Sub
