@@ -98,7 +98,7 @@ Partial Public Class frmFacturacion
 
         Next
 
-        Excel_Ajustar_Tamaño_Celdas("A:" + T_LETRAS(4))
+        Excel_Ajustar_Tamaño_Celdas("A:" + T_LETRAS(4 + a))
 
         Select Case iOpcion_Facturacion
 
