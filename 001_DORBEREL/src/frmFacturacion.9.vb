@@ -74,6 +74,7 @@ Partial Public Class frmFacturacion
 
         ' Output mode overwrites any earlier file for the same year.
         FileOpen(1, FicheroSalida, OpenMode.Output)
+        Try
         Linea = Space(250)
 
         Linea = Space(500)
@@ -137,10 +138,10 @@ Partial Public Class frmFacturacion
             Linea = Linea & "A00000000"
 
             If Trim(dgvFac.Item(30, i).Value) <> "0" And Trim(dgvFac.Item(30, i).Value) <> "" Then
-                ' Everything except the last character must parse as a number. For example,
-                ' "1234567Z" is written as "01234567Z".
+                ' When everything except the last character is a number it is formatted with zeros.
+                ' For example, "1234567Z" is written as "01234567Z". Other IDs are left-padded with zeros.
                 CifOnce = Mid(dgvFac.Item(30, i).Value, 1, Len(dgvFac.Item(30, i).Value) - 1)
-                Linea = Linea & String.Format("{0:00000000}", CInt(CifOnce)) & Mid(dgvFac.Item(30, i).Value, Len(dgvFac.Item(30, i).Value))
+                Linea = Linea & If(IsNumeric(CifOnce), String.Format("{0:00000000}", CInt(CifOnce)), CifOnce.PadLeft(8, "0"c)) & Mid(dgvFac.Item(30, i).Value, Len(dgvFac.Item(30, i).Value))
             Else
                 ' Keeps the tax ID field 9 characters wide when the value is empty or "0".
                 Linea = Linea & "0" & "        "
@@ -151,11 +152,12 @@ Partial Public Class frmFacturacion
             ' The order is surname 1, surname 2, then name.
             Nombre = Trim(dgvFac.Item(32, i).Value) & " " & Trim(dgvFac.Item(33, i).Value) & " " & Trim(dgvFac.Item(31, i).Value)
             Nombre = Facturacion_Colaboradores_IRPF_Modelo190_Sin_Acentos(Nombre)
-            ' Space throws when the name is longer than 40 characters.
+            ' Names longer than 40 characters are truncated.
+            Nombre = Mid(Nombre, 1, 40)
             Linea = Linea & UCase(Nombre) & Space(40 - Len(Nombre))
-            ' Takes the first two characters of column 14. Short or empty values make the record
-            ' shorter.
-            Linea = Linea & Mid(dgvFac.Item(14, i).Value, 1, 2)
+            ' Takes the first two characters of column 14. Short or empty values are left-padded
+            ' with zeros.
+            Linea = Linea & Mid(dgvFac.Item(14, i).Value, 1, 2).PadLeft(2, "0"c)
             Linea = Linea & "G01"
             Linea = Linea & " "
             Linea2 = Replace(dgvFac.Item(7, i).Value, ",", "")
@@ -186,7 +188,9 @@ Partial Public Class frmFacturacion
 
         Next i
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
 
         Aviso = "-----------------------------------------------------" & Chr(13)
 
