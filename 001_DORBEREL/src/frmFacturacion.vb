@@ -492,7 +492,7 @@ Partial Public Class frmFacturacion
         '   ACTUALIZAR STATUS STRIP
         '-------------------------------
 
-        StatusStrip_BASE.Text = "Servicios: " & Trim(dgvFac.RowCount)
+        StatusStrip_BASE.Text = "Servicios: " & Trim(dgvAUX.RowCount)
         ' The Base/IRPF/Gastos labels are reused here for service count, collaborator count and
         ' total. The rest are blanked.
         StatusStrip_IRPF.Text = "Colaboradores: " & Trim(datos_Totales.iTotalColab)
