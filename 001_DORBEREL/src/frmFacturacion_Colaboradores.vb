@@ -53,9 +53,9 @@ Partial Public Class frmFacturacion
             dgvAUX.Item(14, dgvAUX.RowCount - 1).Value = Trim(dTabla.Rows(iPos).Item("idCliente"))
             ' Column 15 holds the charge flag; "1" matches chkCobrar on a chargeable service.
             dgvAUX.Item(15, dgvAUX.RowCount - 1).Value = "1"
-            ' The sort key is the bare client name. It sorts before that client's "name_date"
-            ' service keys, so the fee row comes first.
-            dgvAUX.Item(50, dgvAUX.RowCount - 1).Value = Trim(dTabla.Rows(iPos).Item("nbCliente"))
+            ' The sort key is the client name followed by "_". It sorts before that client's
+            ' "name_date" service keys, so the fee row comes first.
+            dgvAUX.Item(50, dgvAUX.RowCount - 1).Value = Trim(dTabla.Rows(iPos).Item("nbCliente")) + "_"
         Next
 
         dTabla = Nothing
@@ -290,6 +290,7 @@ Partial Public Class frmFacturacion
         End If
         '
         Dim sFichero As String
+        Dim bGenerado As Boolean = False
         sFichero = "c:\Drasara\Doc\AGE_General"
         sFichero += "_" & txt_FechaDesde.Text
         If txt_FechaDesde.Text <> txt_FechaHasta.Text Then
@@ -330,8 +331,10 @@ Partial Public Class frmFacturacion
                 Select Case cbTiposFAC.SelectedItem.indice
                     Case 202
                         Excel_Facturacion_Servicios(sFichero)
+                        bGenerado = True
                     Case 201, 206, 205, 190
                         Excel_Facturacion_Colaboradores_Resumen(sFichero)
+                        bGenerado = True
                     Case 204
                     Case 5, 6
                 End Select
@@ -339,12 +342,16 @@ Partial Public Class frmFacturacion
                 Select Case cbTiposFAC.SelectedItem.indice
                     Case 1
                         Excel_Facturacion_Servicios(sFichero)
+                        bGenerado = True
                     Case 2
                         Excel_Facturacion_Servicios(sFichero)
+                        bGenerado = True
                 End Select
         End Select
         '
-        MsgBox("FICHERO GENERADO" & vbCr & vbCr & sFichero, MsgBoxStyle.Information, "")
+        If bGenerado Then
+            MsgBox("FICHERO GENERADO" & vbCr & vbCr & sFichero, MsgBoxStyle.Information, "")
+        End If
     End Sub
 
     Private Sub btn_Cartas_Click(sender As System.Object, e As System.EventArgs) Handles btn_Cartas.Click
