@@ -546,6 +546,7 @@ Public Class frmPlanificar
     End Sub
      
     Private Sub dgvPla_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvPla.CellFormatting
+        If e.RowIndex < 0 Then Exit Sub
         ' Status cell colours: excluded is red; planning with idEstado 1 is yellow and 7 is green;
         ' no planning but a previous collaborator is orange.
         If dgvPla("Excluido", e.RowIndex).Value <> 0 Then
