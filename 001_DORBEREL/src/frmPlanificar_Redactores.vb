@@ -207,7 +207,7 @@ Public Class frmPlanificar_Redactores
         Dim iPeriodistas As Short = 0
         Dim iSin As Short = 0
 
-        StatusStripPLA.Items(1).Text = "Servicios: " + Trim(dgvPla.RowCount)
+        StatusStripPLA.Items(1).Text = "Servicios: " + Trim(dgvPla.Rows.GetRowCount(DataGridViewElementStates.Visible))
         For iRow = 0 To dgvPla.RowCount - 1
             If dgvPla.Rows(iRow).Visible Then
                 If dgvPla("idRedactor", iRow).Value = "0" Then
@@ -497,7 +497,7 @@ Public Class frmPlanificar_Redactores
                     bError = False
             End Select
 
-            Select Case CInt(dgvPla("idRedactor", iRow).Value)
+            Select Case CInt(dgvPla("idRedactorNew", iRow).Value)
                 Case 0
                     bError = False
             End Select
