@@ -62,8 +62,10 @@ Public Class frmServicios
             Me.MdiChildren(Hijos).Show()
         Next
 
-        Formulario.Top = 0
-        Formulario.Left = 0
+        For Hijos = 0 To Me.MdiChildren.Length - 1
+            Me.MdiChildren(Hijos).Top = 0
+            Me.MdiChildren(Hijos).Left = 0
+        Next
         Me.Cursor = Cursors.Default
     End Sub
 
