@@ -1,6 +1,8 @@
 Imports System.Data.Odbc
 
 Public Class frmServicios_CLI
+    ' Set by Grabar_Cliente: True only when the client row was written.
+    Private bClienteGrabado As Boolean
     Private Sub frmServicIos_CLIENTES_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         'inicializamos('y movemos') el formulario
         Me.Top = 0
@@ -163,6 +165,7 @@ Public Class frmServicios_CLI
 
         'pasamos los datos a la tabla
         Grabar_Cliente("M")
+        If Not bClienteGrabado Then Exit Sub
 
         'refrescamos el formulario
         Refrescar_Formulario("M", "CLIENTE")
@@ -175,6 +178,7 @@ Public Class frmServicios_CLI
 
         'pasamos los datos a la tabla
         Grabar_Cliente("A")
+        If Not bClienteGrabado Then Exit Sub
 
         '--refrescamos el formulario
         Refrescar_Formulario("A", "CLIENTE")
@@ -454,6 +458,8 @@ Public Class frmServicios_CLI
         Dim sDatos_Modif As String
         Dim lParametros As New List(Of String)
 
+        bClienteGrabado = False
+
         'sacamos el nuevo ID DE Cliente
         Select Case sMovimiento
             Case "A"
@@ -726,6 +732,8 @@ Public Class frmServicios_CLI
         ' Services are saved only after the client row was written. Every error path above leaves
         ' with Exit Sub and skips them.
         dt = Nothing
+
+        bClienteGrabado = True
 
         '--Grabamos SERVICIOS DEL CLIENTE
         Grabar_Cliente_Servicios(iCLiente)
