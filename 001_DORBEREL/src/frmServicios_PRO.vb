@@ -86,7 +86,7 @@ Public Class frmServicios_PRO
         ' Validation runs before any write. Refrescar_Formulario then reloads the grid and clears
         ' the fields.
         If Not (Comprobar_Datos_Entrada("A")) Then Exit Sub
-        Call Grabar_Producto("A")
+        If Not (Grabar_Producto("A")) Then Exit Sub
         Call Refrescar_Formulario("A", "PRODUCTO")
 
     End Sub
@@ -94,7 +94,7 @@ Public Class frmServicios_PRO
     Private Sub btnModificar_Click(sender As Object, e As EventArgs) Handles btnModificar.Click
 
         If Not (Comprobar_Datos_Entrada("M")) Then Exit Sub
-        Call Grabar_Producto("M")
+        If Not (Grabar_Producto("M")) Then Exit Sub
         Call Refrescar_Formulario("M", "PRODUCTO")
 
     End Sub
@@ -129,6 +129,7 @@ Public Class frmServicios_PRO
         ' r counts the deleted rows, and 0 means no row had that id.
         If r = 0 Then
             MsgBox("ERROR. No encuentra el Producto en la Base de Datos", vbCritical, "")
+            Exit Sub
         End If
 
         Me.dgvMnto.Rows.RemoveAt(iRowProducto)
@@ -426,6 +427,7 @@ Public Class frmServicios_PRO
             oCmd.Connection = odbcMysql
             numReg = oCmd.ExecuteNonQuery()
             oCmd = Nothing
+            Grabar_Producto = True
         Catch ex As Exception
             oCmd = Nothing
             MsgBox("sql = " & Trim(sqltmp) & ", Err: " & ex.ToString())
@@ -549,6 +551,7 @@ Public Class frmServicios_PRO
             da.Fill(dt)
             da.Dispose()
         Catch ex As Exception
+            FileSystem.FileClose(20)
             MsgBox(", sqltmp = " & sqltmp & ". Err: " & ex.ToString())
             Exit Sub
         End Try
