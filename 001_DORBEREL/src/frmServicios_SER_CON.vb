@@ -240,8 +240,10 @@ Public Class frmServicios_SER_CON
                 cmd = New Odbc.OdbcCommand(sql, odbcMysql)
                 cmd.Parameters.AddWithValue("@idServicio", Trim(dgvSer("idServicio", reg).Value))
                 linAfec = cmd.ExecuteNonQuery
+                cmd.Dispose()
                 cmd = Nothing
             Catch ex As Exception
+                If cmd IsNot Nothing Then cmd.Dispose()
                 cmd = Nothing
                 Cursor = Cursors.Default
                 MsgBox("sql = " & Trim(sql) & ", Err: " & ex.ToString)
