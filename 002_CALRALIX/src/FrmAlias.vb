@@ -237,10 +237,10 @@ Public Class frmAlias
                 sqlAlias = sqlAlias & "   AND Division = " & Trim(cb_Division.SelectedItem.indice)
             End If
         End If
-        ' Types 6, 7 and 8 never take the extra filters. Type 2 skips them when a competition is
+        ' Types 6, 7, 8 and 16 never take the extra filters. Type 2 skips them when a competition is
         ' picked, since the competition already restricts the teams.
         Select Case cb_idTipoItem.SelectedItem.indice
-            Case 7, 6, 8
+            Case 7, 6, 8, 16
             Case Else
                 If cb_idTipoItem.SelectedItem.indice = 2 Then
                     If cb_idCompe.SelectedIndex < 0 Then
