@@ -47,17 +47,17 @@ Module Mdl_CalendariosGarbeto
         Division = Trim(XmlFase.Item(0).SelectSingleNode("@DIV").Value)
         Temporada = Trim(XmlFase.Item(0).SelectSingleNode("@TEMP").Value)
 
-        ' Only the outer Catch in CompeticionDefinida returns -1. When its lookup query fails, it
-        ' returns the id from the XML instead, and the delete and reload below still run. Division
-        ' and Temporada are already set by this point.
+        ' CompeticionDefinida returns -1 when the competition cannot be looked up or defined.
+        ' Division and Temporada are already set by this point.
         If idCompe < 0 Then Exit Sub 'hubo un error al definir la competicion
 
         'para cada competicion borramos los partidos del calendario
         sql = "DELETE FROM Calendario WHERE idCompe = " & Trim(idCompe)
 
         Try
-            Dim adocmd As New OdbcCommand(sql, odbcMysql)
-            adocmd.ExecuteNonQuery()
+            Using adocmd As New OdbcCommand(sql, odbcMysql)
+                adocmd.ExecuteNonQuery()
+            End Using
 
         Catch ex As Exception
             MsgBox("ERROR AL MODIFICAR EL NOMBRE DEL EQUIPO LOCAL EN CALENDARIO MYSQL" & vbCr & vbCr & ex.Message, MsgBoxStyle.Critical, "")
@@ -114,6 +114,7 @@ Module Mdl_CalendariosGarbeto
                 adoDA.Fill(adoDS)
 
             Catch ex As Exception
+                CompeticionDefinida = -1
                 MsgBox(ex.ToString)
                 Exit Function
             End Try
@@ -139,16 +140,16 @@ Module Mdl_CalendariosGarbeto
                 adoRow("JornadaInicio") = 1
                 adoRow("Njornadas") = 99
 
-                ' The detail row is saved before the competition row. If the Update below fails,
-                ' the detail row remains without its competition.
-                DarAltaCompeticionesUIDDetalles(idCompe, adoRow("idCompeUnico"), adoRow("nbCompe"), adoRow("Temporada"), adoRow("idTipoCompe"))
+                ' The detail row is saved only after the competition row has been saved.
                 adoDS.Tables(0).Rows.Add(adoRow)
 
                 CompeticionDefinida = idCompe
 
                 Try
                     adoDA.Update(adoDS)
+                    DarAltaCompeticionesUIDDetalles(idCompe, adoRow("idCompeUnico"), adoRow("nbCompe"), adoRow("Temporada"), adoRow("idTipoCompe"))
                 Catch ex As Exception
+                    CompeticionDefinida = -1
                     MsgBox(ex.ToString)
                 End Try
             End If
@@ -157,7 +158,7 @@ Module Mdl_CalendariosGarbeto
             adoDS = Nothing
         Catch ex As Exception
             CompeticionDefinida = -1
-            MsgBox("No se puede definir la competicion " & Trim(XmlDG.SelectSingleNode("@DES").Value) & ". Error: " & ex.ToString, MsgBoxStyle.Critical, "Atención")
+            MsgBox("No se puede definir la competicion " & Trim(If(XmlDG.SelectSingleNode("@DES") Is Nothing, "", XmlDG.SelectSingleNode("@DES").Value)) & ". Error: " & ex.ToString, MsgBoxStyle.Critical, "Atención")
         End Try
     End Function
 
