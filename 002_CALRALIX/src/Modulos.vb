@@ -204,16 +204,16 @@ Module Modulos
                 Case 0
                     Select Case iRival
                         Case 0
-                            sqltmp = sqltmp & " WHERE idLoc     = " & Trim(iEqu)
-                            sqltmp = sqltmp & "    OR idVis = " & Trim(iEqu)
+                            sqltmp = sqltmp & " WHERE (idLoc     = " & Trim(iEqu)
+                            sqltmp = sqltmp & "    OR idVis = " & Trim(iEqu) & ")"
                         Case Else
                             ' With a rival given, both orders of the pairing are cancelled.
-                            sqltmp = sqltmp & " WHERE (idLoc     = " & Trim(iEqu)
+                            sqltmp = sqltmp & " WHERE ((idLoc     = " & Trim(iEqu)
                             sqltmp = sqltmp & "   AND  idVis = " & Trim(iRival)
                             sqltmp = sqltmp & ")"
                             sqltmp = sqltmp & "    OR (idLoc     = " & Trim(iRival)
                             sqltmp = sqltmp & "   AND  idVis = " & Trim(iEqu)
-                            sqltmp = sqltmp & ")"
+                            sqltmp = sqltmp & "))"
                     End Select
                 Case 1
                     Select Case iRival
@@ -322,8 +322,7 @@ Module Modulos
             Case 2
                 sqltmp = "SELECT * FROM Calendario CAL"
         End Select
-        sqltmp = "SELECT CAL.*"
-        sqltmp = sqltmp & ", "
+        sqltmp = Replace(sqltmp, "SELECT *", "SELECT CAL.*, EST.nbEstadio, TV.nbTV")
         sqltmp = sqltmp & " LEFT OUTER JOIN Estadios     EST ON CAL.idEstadio = EST.idEstadio"
         sqltmp = sqltmp & " LEFT OUTER JOIN Televisiones TV  ON CAL.idTV = TV.idTV"
         sqltmp = sqltmp & " WHERE idCompe = " & Trim(iCompe_ACTIVA)
@@ -357,12 +356,12 @@ Module Modulos
                 End Select
                 sqltmp = sqltmp & " ORDER BY CodFase DESC, Jornada, Orden, Fecha, Hora, nbLoc"
             Case 4
-                sqltmp = sqltmp & " WHERE FechaNBA LIKE ?"
+                sqltmp = sqltmp & " AND FechaNBA LIKE ?"
                 ' The combo index is yyyymmdd. It becomes yyyy-mm-dd% so LIKE matches any time
                 ' on that day.
                 sParametro = Mid(cbFec.Items.Item(cbFec.SelectedIndex).indice, 1, 4) & "-" & Mid(cbFec.Items.Item(cbFec.SelectedIndex).indice, 5, 2) & "-" & Mid(cbFec.Items.Item(cbFec.SelectedIndex).indice, 7, 2)
                 sParametro = sParametro & "%"
-                sqltmp = sqltmp & " ORDER BY Fecha, Hora, [Local]"
+                sqltmp = sqltmp & " ORDER BY Fecha, Hora, nbLoc"
         End Select
         dgvPar.Rows.Clear()
 
@@ -626,6 +625,7 @@ Module Modulos
                             Exit Sub
                         End Try
 
+                        sCampeo_Tenis_UK = ""
                         For j = 0 To odbcData2.Rows.Count - 1
                             If Trim(sCampeo_Tenis_UK) <> "" Then
                                 sCampeo_Tenis_UK = sCampeo_Tenis_UK & ","
@@ -1147,7 +1147,7 @@ Module Modulos
                 End If
                 odbcData = Nothing
             End If
-            iJornada_NBA = 0
+            If iJor <> 0 Then iJornada_NBA = iJor
         End If
         Return iJornada_NBA
     End Function
@@ -1246,7 +1246,7 @@ Module Modulos
                     bError = True
                 End If
             Else
-                If dgv.Item(iCol, i).Value = 0 Then
+                If dgv.Item(iCol, i).Value <> 0 Then
                     If ((Len(Trim(dgv.Item(iCol, i).Value)) <> 8) And (Trim(dgv.Item(iCol, i).Value) <> "9999")) Then
                         dgv.Item(iCol, i).Style.BackColor = Color.Red
                         dgv.Item(iCol, i).Style.ForeColor = Color.White
