@@ -100,10 +100,10 @@ Module Modulos_DataGridView
         Dim iLongitudStringBUsqueda As Integer
 
 
-        iLongitudStringBUsqueda = Len(sBuscar)
+        iLongitudStringBUsqueda = Len(Trim(sBuscar))
 
         For i = 0 To dgv.Rows.Count - 1
-            If UCase(Mid(dgv.Rows(i).Cells(nbColumn).Value.ToString, 1, iLongitudStringBUsqueda)) = UCase(Trim(sBuscar)) Then
+            If UCase(Mid(Convert.ToString(dgv.Rows(i).Cells(nbColumn).Value), 1, iLongitudStringBUsqueda)) = UCase(Trim(sBuscar)) Then
                 Try
                     dgv.FirstDisplayedScrollingRowIndex = i
                     ' Mono keeps that value without scrolling: there the row's cell becomes the current one,
