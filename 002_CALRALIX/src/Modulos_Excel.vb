@@ -48,12 +48,17 @@ Module Modulos_Excel
 
         xlsExcel.ActiveWorkbook.CheckCompatibility = False
         ' Format 56 is the Excel 97-2003 workbook (.xls).
-        xlsExcel.ActiveWorkbook.SaveAs(FileName:=Trim(FicheroXls), FileFormat:=56,
-                                       Password:="", WriteResPassword:="",
-                                       ReadOnlyRecommended:=False, CreateBackup:=False)
-
-        xlsExcel.Quit()
-        xlsExcel = Nothing
+        Try
+            xlsExcel.ActiveWorkbook.SaveAs(FileName:=Trim(FicheroXls), FileFormat:=56,
+                                           Password:="", WriteResPassword:="",
+                                           ReadOnlyRecommended:=False, CreateBackup:=False)
+        Finally
+            xlsHoja = Nothing
+            xlsLibro = Nothing
+            xlsExcel.DisplayAlerts = False
+            xlsExcel.Quit()
+            xlsExcel = Nothing
+        End Try
     End Sub
 
 #End Region
@@ -67,7 +72,7 @@ Module Modulos_Excel
         xlsExcel.Range(sRango).Select()
         ' -4142 removes the line.
         xlsExcel.Selection.Borders(5).LineStyle = -4142
-        xlsExcel.Selection.Borders(5).LineStyle = -4142
+        xlsExcel.Selection.Borders(6).LineStyle = -4142
         With xlsExcel.Selection.Borders(7)
             .LineStyle = 1
             .Weight = -4138
@@ -107,7 +112,7 @@ Module Modulos_Excel
     Public Sub Excel_Poner_Marcos_Celdas_Facturacion(ByVal sRango As String, ByVal iColor_Exterior As Integer, ByVal iColor_Interior As Integer, ByVal bInterior As Boolean)
         xlsExcel.Range(sRango).Select()
         xlsExcel.Selection.Borders(5).LineStyle = -4142
-        xlsExcel.Selection.Borders(5).LineStyle = -4142
+        xlsExcel.Selection.Borders(6).LineStyle = -4142
         With xlsExcel.Selection.Borders(7)
             .LineStyle = 1
             .Weight = -4138

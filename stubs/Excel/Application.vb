@@ -10,6 +10,8 @@ Imports System.Runtime.InteropServices
 Public Class Application
 
     Public Property Visible As Boolean
+    ' Excel's prompts, such as saving changes on Quit; there are none here, so it is only kept.
+    Public Property DisplayAlerts As Boolean = True
     Public ReadOnly Property Workbooks As New Workbooks(Me)
     Public Property ActiveWorkbook As Workbook
     ' Range.Select sets it; the active cell is its top-left cell, as Select leaves it in Excel.
