@@ -225,6 +225,7 @@ Module Modulos_Generales
         sqltmp = "SELECT MAX(" & sCampoID & ")" & " FROM " & sTabla
         sqltmp = sqltmp & " WHERE idCompe = " & Trim$(CStr(iCom))
         iTabla = 1
+        Sacar_Maximo_id_Tabla_Calendario = iTabla
         rs = New DataTable
         Try
             da = New System.Data.Odbc.OdbcDataAdapter(sqltmp, odbcMysql)
