@@ -805,6 +805,10 @@ Module Modulos_sql_Compe
         Dim dtTable As DataTable
         Dim dtTable2 As DataTable
 
+        If idTipoEquipo <> 1 And idTipoEquipo <> 2 Then
+            Exit Sub
+        End If
+
         'Ponemos los EquiposPlantillas en idEstado = 99
         sqlTmp = "UPDATE EquiposPlantillas"
         sqlTmp = sqlTmp & " SET idEstado = 99"
@@ -931,6 +935,10 @@ Module Modulos_sql_Compe
         Dim dtTable As DataTable
         Dim dtTable2 As DataTable
         Dim soNe As String
+
+        If idTipoEquipo <> 1 And idTipoEquipo <> 2 Then
+            Exit Sub
+        End If
 
         ' Stamp for usrCrea: sFechaHoy, then hour and minute as two digits each (9:05 gives 0905),
         ' the user id and the machine, joined by hyphens.
