@@ -110,9 +110,9 @@ Module Modulos_sql_Estadios
 
                 For i = 0 To tbl.Rows.Count - 1
                     If IsDBNull(tbl.Rows(i).Item(1)) Then
-                        cbEst.Items.Add(New addListaIntChar(Trim(tbl.Rows(i).Item(0)), 0, Trim(tbl.Rows(i).Item(2))))
+                        cbEst.Items.Add(New addListaIntChar(If(IsDBNull(tbl.Rows(i).Item(0)), "", Trim(tbl.Rows(i).Item(0))), 0, Trim(tbl.Rows(i).Item(2))))
                     Else
-                        cbEst.Items.Add(New addListaIntChar(Trim(tbl.Rows(i).Item(0)), tbl.Rows(i).Item(1), Trim(tbl.Rows(i).Item(2))))
+                        cbEst.Items.Add(New addListaIntChar(If(IsDBNull(tbl.Rows(i).Item(0)), "", Trim(tbl.Rows(i).Item(0))), tbl.Rows(i).Item(1), Trim(tbl.Rows(i).Item(2))))
                     End If
                 Next
 
