@@ -145,7 +145,7 @@ Public Class frmAlias_COMPE
         sFileName = "C:\Drasara\Doc\Traducciones_" & Trim(cb_ClientesAlias.SelectedItem.nombre) & ".xls"
         xLinea = "C:\Drasara\Doc\Traducciones_" & Trim(cb_ClientesAlias.SelectedItem.nombre) & ".csv"
 
-        ' The CSV is deleted only together with an existing spreadsheet. It is opened for append
+        ' The CSV is deleted whenever it exists. It is opened for append
         ' below, so deleting it here keeps a rerun from adding to its old lines.
         If My.Computer.FileSystem.FileExists(sFileName) Then
             SiNo = MsgBox(sFileName & " YA EXISTE" & vbCr & vbCr & "¿ DESEAS REEMPLAZARLO ?", vbQuestion + vbYesNo)
@@ -154,6 +154,8 @@ Public Class frmAlias_COMPE
                 Exit Sub
             End If
             My.Computer.FileSystem.DeleteFile(sFileName)
+        End If
+        If My.Computer.FileSystem.FileExists(xLinea) Then
             My.Computer.FileSystem.DeleteFile(xLinea)
         End If
 
@@ -161,13 +163,20 @@ Public Class frmAlias_COMPE
         FileOpen(10, xLinea, OpenMode.Append)
         '-------------------------------------
 
-        Excel_Comenzar()
+        Try
+            Excel_Comenzar()
 
-        ' The CSV file on channel 10 must stay open for this whole call, because both detail
-        ' routines print to it.
-        Sacar_Excel_CSV()
-
-        FileClose(10)
+            ' The CSV file on channel 10 must stay open for this whole call, because both detail
+            ' routines print to it.
+            Sacar_Excel_CSV()
+        Catch When xlsExcel IsNot Nothing
+            xlsExcel.DisplayAlerts = False
+            xlsExcel.Quit()
+            xlsExcel = Nothing
+            Throw
+        Finally
+            FileClose(10)
+        End Try
 
         Excel_Terminar(sFileName)  ' excel
 
@@ -299,7 +308,7 @@ Public Class frmAlias_COMPE
         Dim iRow As Integer
 
         ' Without DISTINCT, a venue is listed once for each Calendario row of the competition.
-        sSql = "SELECT nbLoc, idEstadio "
+        sSql = "SELECT DISTINCT nbLoc, idEstadio "
         sSql = sSql & " FROM Calendario CAL"
         sSql = sSql & " WHERE idCompe = ?"
         sSql = sSql & " ORDER BY 1"
@@ -421,8 +430,11 @@ Public Class frmAlias_COMPE
         End With
         oDataTable = Nothing
 
-        ' A client with no services keeps the previous grid contents.
+        ' A client with no services keeps the previous grid contents, all unchecked.
         If Trim(sInCompe) = "" Then
+            Seleccionar_Competiciones(False)
+            iNroCheckCom = 0
+            txtChkCom.Text = Trim(CStr(iNroCheckCom))
             MsgBox("ESTE CLIENTE NO TIENEN NINGÚN SERVICIO", vbCritical, "")
             Exit Sub
         End If
@@ -446,8 +458,12 @@ Public Class frmAlias_COMPE
     Private Sub cb_Clientes_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cb_Clientes.SelectedIndexChanged
         If cb_Clientes.SelectedIndex < 0 Then Exit Sub
         ' The grid reloads through cbDep_SelectedIndexChanged, which only fires when the index
-        ' actually changes.
-        cbDep.SelectedIndex = 0
+        ' actually changes, so it is called directly when the index is already 0.
+        If cbDep.SelectedIndex = 0 Then
+            cbDep_SelectedIndexChanged(cbDep, EventArgs.Empty)
+        Else
+            cbDep.SelectedIndex = 0
+        End If
     End Sub
 
 End Class
