@@ -1,5 +1,7 @@
 Public Class frmArbitros_COMPE
 
+    Private sUltimoWhere As String = ""
+
     Private Sub frmArbitros_COMPE_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call Cargar_Paises_Combo(cb_Pais)
 
@@ -18,6 +20,7 @@ Public Class frmArbitros_COMPE
         Call Sacar_Arbitros(sWhere)
     End Sub
     Sub Sacar_Arbitros(ByVal sWhere As String)
+        sUltimoWhere = sWhere
         Call Cargar_Arbitros_Datagrid_Competiciones(dgvMnto, CodigoDeporte, sWhere, "Añadir")
 
         ' This runs after the pool is loaded, so the pool is checked against the competition list
@@ -111,6 +114,8 @@ Public Class frmArbitros_COMPE
             ' against the pool.
             Call Cargar_Arbitros_Datagrid_Competiciones_Compe(CInt(cbCom.SelectedItem.indice), dgvMntoCOM, CodigoDeporte, "", "Eliminar")
 
+            Call Cargar_Arbitros_Datagrid_Competiciones(dgvMnto, CodigoDeporte, sUltimoWhere, "Añadir")
+
             Call Borrar_Filas_Iguales_dos_Datagrid(dgvMntoCOM, dgvMnto, 0)
 
             Call Actualizar_Totales()
@@ -183,7 +188,9 @@ Public Class frmArbitros_COMPE
         sSQL = "DELETE FROM ArbitrosTemporadas"
         sSQL = sSQL & " WHERE idCompe = ?"
 
+        Dim oTrans As System.Data.Odbc.OdbcTransaction = odbcMysql.BeginTransaction()
         Dim objCmd As New System.Data.Odbc.OdbcCommand(sSQL, odbcMysql)
+        objCmd.Transaction = oTrans
         ' ODBC binds by the position of each ?, not by name. Parameters must be added in the same
         ' order as the placeholders.
         objCmd.Parameters.AddWithValue("idCompe", cbCom.SelectedItem.indice.ToString)
@@ -193,6 +200,7 @@ Public Class frmArbitros_COMPE
         Catch myerror As Exception
             MsgBox("sql = " & Trim(sSQL) & ", Err: " & myerror.ToString)
             ' If the delete fails, nothing is inserted.
+            oTrans.Rollback()
             Exit Sub
         End Try
         iContador = 0
@@ -227,6 +235,7 @@ Public Class frmArbitros_COMPE
             sSQL = sSQL & ")"
 
             Dim objCmd2 As New System.Data.Odbc.OdbcCommand(sSQL, odbcMysql)
+            objCmd2.Transaction = oTrans
             objCmd2.Parameters.AddWithValue("idCompe", Trim(cbCom.SelectedItem.indice))
             ' Column 0 of the competition grid holds the referee id that is stored.
             objCmd2.Parameters.AddWithValue("idArbitro", Trim(dgvMntoCOM(0, iRow).Value))
@@ -236,9 +245,12 @@ Public Class frmArbitros_COMPE
 
             Catch myerror As Exception
                 MsgBox("sql = " & Trim(sSQL) & ", Err: " & myerror.ToString)
+                oTrans.Rollback()
                 Exit Sub
             End Try
         Next iRow
+
+        oTrans.Commit()
 
         Call Me.Refresh()
 
