@@ -21,20 +21,20 @@ Public Class frmArbitros_MNTO
         If SiNo = vbNo Then Exit Sub
 
         sSql = "DELETE FROM Arbitros"
-        sSql = sSql & " WHERE idArbitro = " & txt_idArbitro.Text
+        sSql = sSql & " WHERE idArbitro = ?"
         Try
             Dim cmd As New Odbc.OdbcCommand(sSql, odbcMysql)
+            cmd.Parameters.AddWithValue("@idArbitro", Trim(txt_idArbitro.Text))
             cmd.ExecuteNonQuery()
         Catch ex As Exception
             Call MsgBox("sql = " & Trim(sSql) & ", Err: " & ex.ToString)
             Exit Sub
         End Try
-        Call MsgBox("ÁRBITRO ELIMINADO", vbOKOnly + vbInformation, "")
         Call Refrescar_Formulario("B", "ÁRBITRO")
     End Sub
     Private Sub btnModificar_Click(sender As Object, e As EventArgs) Handles btnModificar.Click
         If Chequear_Campos("M") = False Then Exit Sub
-        Call Grabar_Arbitro("M")
+        If Grabar_Arbitro("M") = False Then Exit Sub
         Call Refrescar_Formulario("M", "ÁRBITRO")
     End Sub
     Private Sub btnBuscar_Click(sender As Object, e As EventArgs) Handles btnBuscar.Click
@@ -131,7 +131,7 @@ Public Class frmArbitros_MNTO
     End Sub
     Private Sub btnAceptar_Click(sender As Object, e As EventArgs) Handles btnAceptar.Click
         If Chequear_Campos("A") = False Then Exit Sub
-        Call Grabar_Arbitro("A")
+        If Grabar_Arbitro("A") = False Then Exit Sub
         Call Refrescar_Formulario("A", "ÁRBITRO")
     End Sub
     Public Sub Refrescar_Formulario(sMovimiento As String, ByVal sTitulo As String)
@@ -180,6 +180,7 @@ Public Class frmArbitros_MNTO
                 End If
             Next
             txt_Colegio.Text = dgvMnto.Rows(iRowItem).Cells("Colegio").Value
+            txt_Observaciones.Text = dgvMnto.Rows(iRowItem).Cells("Observaciones").Value
 
             Call Activar_Desactivar_Botones(False)
         End If
@@ -199,6 +200,8 @@ Public Class frmArbitros_MNTO
         Select Case Nivel_Usuario
             Case 99
                 btnEliminar.Enabled = True
+            Case Else
+                btnEliminar.Enabled = False
         End Select
     End Sub
     Private Sub cb_Pais_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cb_Pais.SelectedIndexChanged
@@ -262,7 +265,7 @@ Public Class frmArbitros_MNTO
             cb_Division.Focus()
             Exit Function
         End If
-        If IsNumeric(txt_idArbitroOpta.Text) = False Then
+        If Trim(txt_idArbitroOpta.Text) <> "" AndAlso IsNumeric(txt_idArbitroOpta.Text) = False Then
             Call MsgBox("EL id Opta DEBE DE SER UN VALOR NUMÉRICO", vbOKOnly + vbExclamation, "")
             txt_idArbitroOpta.Focus()
             Exit Function
@@ -329,15 +332,21 @@ Salir:
             sSql = sSql & ",Pais='" & Trim(txt_Pais.Text) & "'"
             If Trim(txt_Localidad.Text) <> "" Then
                 sSql = sSql & ",Localidad='" & FormatMysqlText(Trim(txt_Localidad.Text)) & "'"
+            Else
+                sSql = sSql & ",Localidad=''"
             End If
             If Trim(txt_Provincia.Text) <> "" Then
                 sSql = sSql & ",Provincia='" & FormatMysqlText(Trim(txt_Provincia.Text)) & "'"
+            Else
+                sSql = sSql & ",Provincia=''"
             End If
             If Trim(txt_FechaNac.Text) <> "" Then
                 sSql = sSql & ",FechaNac='" & Trim(Formatear_Fechas(txt_FechaNac.Text, "D-M-A", "AMD")) & "'"
             End If
             If Trim(txt_Profesion.Text) <> "" Then
                 sSql = sSql & ",Profesion='" & FormatMysqlText(Trim(txt_Profesion.Text)) & "'"
+            Else
+                sSql = sSql & ",Profesion=''"
             End If
             sSql = sSql & ",idTipoArbitro=" & Trim(CInt(Convert.ToInt16(chk_idTipoArbitro.Checked)))
             If Trim(txt_InternacionalNro.Text) <> "" Then
@@ -346,9 +355,13 @@ Salir:
             sSql = sSql & ",Division=" & Trim(txt_Division.Text)
             If Trim(txt_Colegio.Text) <> "" Then
                 sSql = sSql & ",Colegio='" & FormatMysqlText(Trim(txt_Colegio.Text)) & "'"
+            Else
+                sSql = sSql & ",Colegio=''"
             End If
             If Trim(txt_Observaciones.Text) <> "" Then
                 sSql = sSql & ",Observaciones='" & FormatMysqlText(Trim(txt_Observaciones.Text)) & "'"
+            Else
+                sSql = sSql & ",Observaciones=''"
             End If
             sSql = sSql & ",idDeporte=" & Trim(CodigoDeporte)
             If Trim(txt_idArbitroOpta.Text) <> "" Then
@@ -431,6 +444,7 @@ Salir:
         Try
             Dim cmd As New Odbc.OdbcCommand(sSql, odbcMysql)
             cmd.ExecuteNonQuery()
+            Grabar_Arbitro = True
         Catch ex As Exception
             Call MsgBox("sql = " & Trim(sSql) & ", Err: " & ex.ToString)
         End Try
