@@ -77,6 +77,10 @@ Public Class frmCompeticiones
                 Me.Text = "HISTÓRICO COMPETICIONES"
             Case "frmCompeticiones_GENERAR"
                 Me.Text = "GENERAR COMPETICIONES"
+            Case "frmCompeticiones_CLASI"
+                Me.Text = "TÍTULOS COMPETICIONES"
+            Case "frmCompeticiones_PUNTOS"
+                Me.Text = "PUNTOS COMPETICIONES"
         End Select
         '--------------------------------------------------------------------------
         Formulario.Top = 0
@@ -184,6 +188,7 @@ Public Class frmCompeticiones
         iProcedencia = 10
         frmCom_UTL = New frmCompeticiones_UTIL
         frmCom_UTL.ShowDialog()
+        frmCom_UTL.Dispose()
         ' The reference is cleared once the modal dialog closes, so the next click builds a new
         ' one.
         frmCom_UTL = Nothing
@@ -193,6 +198,7 @@ Public Class frmCompeticiones
         iProcedencia = 11
         frmCom_UTL = New frmCompeticiones_UTIL
         frmCom_UTL.ShowDialog()
+        frmCom_UTL.Dispose()
         frmCom_UTL = Nothing
     End Sub
 
@@ -211,5 +217,6 @@ Public Class frmCompeticiones
     Private Sub MnLCompeSDAPI_Click(sender As Object, e As EventArgs) Handles MnLCompeSDAPI.Click
         Dim frmCom As New FrmCompeticionesLista
         Call frmCom.ShowDialog
+        frmCom.Dispose()
     End Sub
 End Class    'frmCompeticiones
