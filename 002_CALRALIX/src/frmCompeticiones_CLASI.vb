@@ -1,5 +1,6 @@
 Imports System.Data.Odbc
 Public Class frmCompeticiones_CLASI
+    Private bPuestosGrabados As Boolean
     Private Sub frmCompeticiones_CLASI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Me.Top = frmCom_MDI.Top
@@ -32,6 +33,7 @@ Public Class frmCompeticiones_CLASI
     End Sub
     Public Sub Cambiar_de_Deporte()
         Call Cargar_Competiciones_DataGrid(dgvCom, CodigoDeporte, 0, " AND idTipoCompe = " & Trim(cb_idTipoCompe.SelectedItem.indice))
+        iNroCheckCom = 0 : txtChkCom.Text = Trim(iNroCheckCom)
     End Sub
     ''' <summary>
     ''' Parameter names are only labels. The ODBC ? markers are filled in the order the values are
@@ -90,11 +92,10 @@ Public Class frmCompeticiones_CLASI
                         MsgBox("NO SE PUEDE ELEGIR MÁS DE UNA COMPETICIÓN CON FASES DE GRUPOS", MsgBoxStyle.Exclamation, "")
                         iNroCheckCom -= 1
                         dgvCom("chkCom", iFila).Value = False
-                    End If
 
                     ' Besides the check, this call refills cb_CodFase with the phases of this
                     ' competition.
-                    If Not Sacar_Fases_Grupos(dgvCom("idCompe", iFila).Value) Then
+                    ElseIf Not Sacar_Fases_Grupos(dgvCom("idCompe", iFila).Value) Then
                         MsgBox("ESTA COMPETICIÓN NO TIENE FASES DE GRUPOS", MsgBoxStyle.Exclamation, "")
                         iNroCheckCom -= 1
                         dgvCom("chkCom", iFila).Value = False
@@ -167,6 +168,8 @@ Public Class frmCompeticiones_CLASI
 
         End Select
 
+        If Not bPuestosGrabados Then Exit Sub
+
         MsgBox("PUESTOS DADOS DE ALTA", MsgBoxStyle.Information, "")
         Call Limpiar_Campos()
 
@@ -177,6 +180,8 @@ Public Class frmCompeticiones_CLASI
         Dim sSql As String
         Dim ii As Short
         Dim aValores As List(Of Object)
+
+        bPuestosGrabados = False
 
         ' Each ticked competition is written separately. If one fails, the method exits and the
         ' rows already written stay.
@@ -264,6 +269,8 @@ Public Class frmCompeticiones_CLASI
 
         Next
 
+        bPuestosGrabados = True
+
         Call Sacar_Puestos()
 
     End Sub
@@ -275,6 +282,8 @@ Public Class frmCompeticiones_CLASI
         Dim bTodosGrupos As Boolean
         Dim aValores As List(Of Object)
 
+        bPuestosGrabados = False
+
         If cb_CodFase.SelectedIndex < 0 Then
             MsgBox("DEBE DE ELEGIR LA FASE", MsgBoxStyle.Exclamation, "")
             Exit Sub
@@ -285,6 +294,7 @@ Public Class frmCompeticiones_CLASI
             Exit Sub
         End If
 
+        txt_idCompe.Text = ""
         For ii = 0 To dgvCom.RowCount - 1
             If dgvCom("chkCom", ii).Value = True Then
                 ' Only the first ticked competition is used, and here txt_idCompe holds
@@ -292,6 +302,11 @@ Public Class frmCompeticiones_CLASI
                 txt_idCompe.Text = Trim(dgvCom("idCompeUnico", ii).Value) : Exit For
             End If
         Next
+
+        If Trim(txt_idCompe.Text) = "" Then
+            MsgBox("DEBE DE ELEGIR UNA COMPETICIÓN", MsgBoxStyle.Exclamation, "")
+            Exit Sub
+        End If
 
         bTodosGrupos = False
         If cb_Grupo.SelectedItem.indice = "0" Then  '--- TODOS
@@ -394,6 +409,8 @@ Public Class frmCompeticiones_CLASI
             End If
 
         Next
+
+        bPuestosGrabados = True
 
         Call Sacar_Puestos()
 
@@ -607,6 +624,7 @@ Public Class frmCompeticiones_CLASI
         End If
 
         Call Cargar_Competiciones_DataGrid(dgvCom, CodigoDeporte, 0, " AND idTipoCompe = " & Trim(cb_idTipoCompe.SelectedItem.indice))
+        iNroCheckCom = 0 : txtChkCom.Text = Trim(iNroCheckCom)
 
         ' The checkbox column is added only once, so reloading on a type change does not stack
         ' further chkCom columns.
@@ -726,8 +744,9 @@ Public Class frmCompeticiones_CLASI
         If dt.Rows.Count > 0 Then
             ' A phase with no groups leaves the group list as it is.
             If dt.Rows(0).Item("NGrupos") > 0 Then
-                ' The group list is rebuilt only when no group is selected, so picking another
-                ' phase while a group is still selected keeps the old list.
+                ' Any group picked for an earlier phase is cleared first, so the list is rebuilt
+                ' for this phase.
+                cb_Grupo.SelectedIndex = -1 : cb_Grupo.Text = ""
                 If cb_Grupo.SelectedIndex < 0 Then
                     Dim ii, jj, kk As Integer
                     ' Indexes 1 to 110 hold 11 letters, each followed by nine numbered forms: for
