@@ -133,16 +133,18 @@ Public Class frmCompeticiones_FASES
 
     Private Sub cb_TFases_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles cb_TFases.SelectedIndexChanged
 
-        If Me.cb_CodFase.SelectedIndex < 0 Then
+        If Me.cb_TFases.SelectedIndex < 0 Then
             Exit Sub
         End If
-        If Me.cb_TFases.SelectedIndex < 0 Then
+
+        Call Comprobar_Tipo_Fases()
+
+        If Me.cb_CodFase.SelectedIndex < 0 Then
             Exit Sub
         End If
 
         Me.cb_Puesto.Width = Me.cb_TFases.Width
 
-        Call Comprobar_Tipo_Fases()
         Call Rellenar_Puestos_Fases()
 
     End Sub
@@ -412,6 +414,7 @@ Public Class frmCompeticiones_FASES
 
     Private Sub dgvFases_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvFases.CellClick
 
+        If Me.dgvFases.CurrentCell Is Nothing Then Exit Sub
         iRowCompeFas = Me.dgvFases.CurrentCell.RowIndex
 
         ' The order matters. Setting cb_TFases and then cb_CodFase fires Rellenar_Puestos_Fases,
@@ -592,6 +595,15 @@ Public Class frmCompeticiones_FASES
                 End If
             End If
         Next
+        If frmCom_MNTO.cb_idTipoCompe.SelectedItem.indice = 6 Then
+            Me.cb_Grupos.SelectedIndex = 0
+            For x As Int16 = 0 To Me.cb_TFases.Items.Count - 1
+                If Me.cb_TFases.Items.Item(x).indice = 6 Then
+                    Me.cb_TFases.SelectedIndex = x
+                    Exit For
+                End If
+            Next
+        End If
         ' After clearing, the form is back in add mode: Aceptar is on, and Modificar and Eliminar
         ' wait for a row click.
         Me.btnAceptar.Enabled = True
@@ -603,7 +615,7 @@ Public Class frmCompeticiones_FASES
 
         If Chequear_Campos("A") = False Then Exit Sub
 
-        Call Grabar_Competiciones_Fases("A")
+        If Grabar_Competiciones_Fases("A") = False Then Exit Sub
 
         ' Both the grid and the bracket combo are reloaded, since a new phase code can now appear
         ' in cbFases_Cuadro.
@@ -617,7 +629,7 @@ Public Class frmCompeticiones_FASES
 
         If Chequear_Campos("M") = False Then Exit Sub
 
-        Call Grabar_Competiciones_Fases("M")
+        If Grabar_Competiciones_Fases("M") = False Then Exit Sub
 
         ' Only the grid is reloaded here. The bracket combo keeps the phase codes it listed
         ' before.
@@ -643,9 +655,10 @@ Public Class frmCompeticiones_FASES
         ' The phase deleted is the one shown in cb_CodFase, which a click on a grid row sets.
         sqltmp = sqltmp & "   AND codFase = " & Trim(Me.cb_CodFase.SelectedItem.indice)
         Try
-            Dim CmdOdbc1 As New Odbc.OdbcCommand(sqltmp, odbcMysql)
+            Using CmdOdbc1 As New Odbc.OdbcCommand(sqltmp, odbcMysql)
             CmdOdbc1.Parameters.AddWithValue("@idCompe", frmCom_MNTO.txt_idCompe.Text)
             affectedRows = CmdOdbc1.ExecuteNonQuery()
+            End Using
         Catch ex As Exception
             MsgBox("sql = " & Trim(sqltmp) & ", Err: " & ex.ToString)
             Exit Sub
@@ -809,7 +822,7 @@ Public Class frmCompeticiones_FASES
         rsTmp = Nothing
 
         Try
-            Dim CmdOdbc1 As New Odbc.OdbcCommand(sqltmp, odbcMysql)
+            Using CmdOdbc1 As New Odbc.OdbcCommand(sqltmp, odbcMysql)
             ' ODBC binds "?" markers by position and ignores the "@p" names. The list must
             ' therefore follow the order of the "?" in sqltmp: for UPDATE, idCompe in SET and then
             ' idCompe in WHERE; for INSERT, only the first value.
@@ -817,6 +830,8 @@ Public Class frmCompeticiones_FASES
                 CmdOdbc1.Parameters.AddWithValue("@p" & Trim(CmdOdbc1.Parameters.Count), sParametro)
             Next
             affectedRows = CmdOdbc1.ExecuteNonQuery()
+            Grabar_Competiciones_Fases = True
+            End Using
         Catch ex As Exception
             MsgBox("sql = " & Trim(sqltmp) & ", Err: " & ex.ToString)
             Exit Function
