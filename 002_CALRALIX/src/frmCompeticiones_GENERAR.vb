@@ -5,6 +5,7 @@ Imports System.Data.Odbc
 ''' dgvCompe_CellClick, is the competition row every later step reads.
 ''' </summary>
 Public Class frmCompeticiones_GENERAR
+    Private bErrorGenerar As Boolean
     Private Sub frmCompeticiones_GENERAR_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         Me.Top = 0 : Me.Left = 0
@@ -197,12 +198,14 @@ Public Class frmCompeticiones_GENERAR
 
 
             ' For idTipoEquipo 1 players are always generated and the option is hidden; for 2 the
-            ' user chooses, defaulting to off.
+            ' user chooses, defaulting to off; other types generate none and the option is hidden.
             Select Case dgvCompe.Rows(iRowItem).Cells("idTipoEquipo").Value
                 Case 1
                     chkJug.Visible = False : chkJug.Checked = True
                 Case 2
                     chkJug.Visible = True : chkJug.Checked = False
+                Case Else
+                    chkJug.Visible = False : chkJug.Checked = False
             End Select
 
 
@@ -386,7 +389,9 @@ Public Class frmCompeticiones_GENERAR
                     If chkJug.Checked Then
                         If dgvEquCOM.RowCount > 0 Then
                             Generar_Competicion_EquiposPlantillas()
+                            If bErrorGenerar Then Exit Sub
                             Generar_Competicion_JugadoresTemporadas()
+                            If bErrorGenerar Then Exit Sub
                         End If
                     End If
                 End If
@@ -500,6 +505,7 @@ Public Class frmCompeticiones_GENERAR
         Dim sUsr As String = sFechaHoy & "-" & String.Format("{0:00}", My.Computer.Clock.LocalTime.Hour) & String.Format("{0:00}", My.Computer.Clock.LocalTime.Minute) & "-" & Trim(Nid_Usuario) & "-" & Trim(Maquina)
         Dim iTotJug As Short = 0
         Dim sql As String = ""
+        bErrorGenerar = True
 
         For iFila As Int16 = 0 To dgvEquCOM.RowCount - 1
             Call Buscar_Competiciones_Equipos(dgvEquCOM.Item(4, iFila).Value)
@@ -642,6 +648,7 @@ Public Class frmCompeticiones_GENERAR
         Try
             Dim Comando As New OdbcCommand(sql, odbcMysql)
             Comando.ExecuteNonQuery()
+            bErrorGenerar = False
         Catch ex As Exception
             MsgBox("sql = " & Trim(sql) & ", Err: " & ex.ToString)
         End Try
@@ -708,15 +715,22 @@ Public Class frmCompeticiones_GENERAR
 
         Dim sql As String, iJug As Integer
         Dim dr As System.Data.DataTable, DR1 As System.Data.DataTable
+        bErrorGenerar = True
         'Ponerlos de baja
         sql = "UPDATE EquiposPlantillas"
-        ' Marks every squad row of the season, not only those of this competition's teams; rows of
-        ' teams not in dgvEquCOM are then removed by the final delete.
+        ' Marks the season's squad rows, except those of teams that play only other competitions
+        ' of the season; rows of teams not in dgvEquCOM are then removed by the final delete.
         sql = sql & " SET idEstado = 99"
         sql = sql & " WHERE idTemporada = " & Trim(dgvCompe.Rows(iRowItem).Cells("idTemporada").Value)
+        Dim sOtras As String = "   AND idEquipo NOT IN (SELECT TEM.idEquipo FROM EquiposTemporadas TEM INNER JOIN Competiciones COM ON COM.idCompe = TEM.idCompe"
+        sOtras = sOtras & " WHERE COM.idTemporada = ? AND TEM.idCompe <> ? AND TEM.idEquipo NOT IN (SELECT idEquipo FROM EquiposTemporadas WHERE idCompe = ?))"
+        sql = sql & sOtras
 
         Try
             Dim Comando As New OdbcCommand(sql, odbcMysql)
+            Comando.Parameters.AddWithValue("@idTemporada", dgvCompe.Rows(iRowItem).Cells("idTemporada").Value)
+            Comando.Parameters.AddWithValue("@idCompe", dgvCompe.Rows(iRowItem).Cells("idCompe").Value)
+            Comando.Parameters.AddWithValue("@idCompe2", dgvCompe.Rows(iRowItem).Cells("idCompe").Value)
             Comando.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox("sql = " & Trim(sql) & ", Err: " & ex.ToString)
@@ -823,9 +837,14 @@ Public Class frmCompeticiones_GENERAR
         sql = "DELETE FROM EquiposPlantillas"
         sql = sql & " WHERE idTemporada = " & Trim(dgvCompe.Rows(iRowItem).Cells("idTemporada").Value)
         sql = sql & "   AND idEstado = 99"
+        sql = sql & sOtras
         Try
             Dim Comando As New OdbcCommand(sql, odbcMysql)
+            Comando.Parameters.AddWithValue("@idTemporada", dgvCompe.Rows(iRowItem).Cells("idTemporada").Value)
+            Comando.Parameters.AddWithValue("@idCompe", dgvCompe.Rows(iRowItem).Cells("idCompe").Value)
+            Comando.Parameters.AddWithValue("@idCompe2", dgvCompe.Rows(iRowItem).Cells("idCompe").Value)
             Comando.ExecuteNonQuery()
+            bErrorGenerar = False
         Catch ex As Exception
             MsgBox("sql = " & Trim(sql) & ", Err: " & ex.ToString)
         End Try
@@ -845,15 +864,14 @@ Public Class frmCompeticiones_GENERAR
 
             Case -1
 
-                ' The copy writes into row index Fila of dgvDes, so rows line up only when dgvDes
-                ' starts empty.
+                ' Each row is copied into the row just added at the end of dgvDes.
                 For Fila As Int16 = 0 To dgvOri.RowCount - 1
 
                     dgvDes.Rows.Add()
                     For Col As Int16 = 0 To dgvOri.ColumnCount - 1
-                        dgvDes.Item(Col, Fila).Value = dgvOri.Item(Col, Fila).Value
+                        dgvDes.Item(Col, dgvDes.RowCount - 1).Value = dgvOri.Item(Col, Fila).Value
                     Next
-                    dgvDes.Item(2, Fila).Value = sTextoBoton
+                    dgvDes.Item(2, dgvDes.RowCount - 1).Value = sTextoBoton
                 Next
 
                 ' Removes row 0 on each pass until the source grid is empty.
