@@ -74,6 +74,8 @@ Public Class frmCompeticiones_HIS
             Select Case Nivel_Usuario
                 Case 99
                     btnEliminar.Enabled = True
+                Case Else
+                    btnEliminar.Enabled = False
             End Select
 
         End If
@@ -212,6 +214,8 @@ Public Class frmCompeticiones_HIS
             Select Case Nivel_Usuario
                 Case 99
                     btnEliminarCOM.Enabled = True
+                Case Else
+                    btnEliminarCOM.Enabled = False
             End Select
 
         End If
@@ -472,6 +476,13 @@ Public Class frmCompeticiones_HIS
 
         End Select
 
+        If Trim(txt_idCompeUnico.Text) <> "" AndAlso Not IsNumeric(Trim(txt_idCompeUnico.Text)) Then
+
+            MsgBox("EL ID DE LA COMPETICIÓN DEBE DE SER UN VALOR NUMÉRICO", vbExclamation + vbOKOnly, "")
+            Exit Function
+
+        End If
+
 
         ' An empty idCompeGSMUnico is saved as -1. This writes back to the text box as a side
         ' effect of validation.
@@ -545,8 +556,8 @@ Public Class frmCompeticiones_HIS
                     End If
 
                 Else
-                    ' With Option Strict Off this converts the text to Integer. Non-numeric text
-                    ' throws here, before any database call.
+                    ' With Option Strict Off this converts the text to Integer; Chequear_Campos
+                    ' has already refused non-numeric text.
                     k = Trim(txt_idCompeUnico.Text)
 
                 End If
@@ -576,6 +587,12 @@ Public Class frmCompeticiones_HIS
         End Try
 
         Dim bExiste As Boolean = dt_mysql.Rows.Count > 0
+
+        If bExiste And sOpcion = "A" Then
+            MsgBox("YA EXISTE UNA COMPETICIÓN CON ESTE ID", vbExclamation + vbOKOnly, "")
+            dt_mysql = Nothing
+            Exit Sub
+        End If
 
         If bExiste Then
 
