@@ -321,6 +321,8 @@ Partial Public Class frmCompeticiones_MNTO
                         frmCom_FAS.ShowDialog()
                         frmCom_FAS = Nothing
                 End Select
+            Else
+                Exit Sub
             End If
             Cargar_Competiciones_DataGrid(dgvCompe, CodigoDeporte, 0, "")
             MsgBox("COMPETICIÓN DADA DE ALTA", vbInformation, "")
@@ -334,7 +336,7 @@ Partial Public Class frmCompeticiones_MNTO
     Private Sub btnModificar_Click(sender As Object, e As EventArgs) Handles btnModificar.Click
 
         If Chequear_Campos("M") = True Then
-            Grabar_Competiciones("M")
+            If Grabar_Competiciones("M") = False Then Exit Sub
             ' With chkNoRefresh ticked, the grid is not reloaded from the database.
             ' Mover_Datos_Competiciones_al_Grid is called instead.
             If chkNoRefresh.Checked Then
