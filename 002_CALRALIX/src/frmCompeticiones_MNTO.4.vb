@@ -136,7 +136,7 @@ Partial Public Class frmCompeticiones_MNTO
             End If
             If Me.cb_idTipoClasificacion.SelectedIndex <> -1 Then
                 If Me.ChkManual.Checked = True Then
-                    sqltmp1 = sqltmp1 & ",idTipoClasificacion=" & Trim(Rs.Rows(0).Item("idTipoClasificacion") + 1000)
+                    sqltmp1 = sqltmp1 & ",idTipoClasificacion=" & Trim(Me.cb_idTipoClasificacion.SelectedItem.indice + 1000)
                 Else
                     sqltmp1 = sqltmp1 & ",idTipoClasificacion=" & Trim(Me.cb_idTipoClasificacion.SelectedItem.indice)
                 End If
@@ -157,7 +157,7 @@ Partial Public Class frmCompeticiones_MNTO
                 sqltmp1 = sqltmp1 & ",idTipoPrevia=" & Trim(Me.cb_idTipoPrevia.SelectedItem.indice)
             End If
 
-            Select Case Me.cb_idTipoCompe.SelectedItem.indice
+            Select Case If(Me.cb_idTipoCompe.SelectedIndex <> -1, Me.cb_idTipoCompe.SelectedItem.indice, 0)
 
                 Case 2, 11, 6
 
@@ -400,7 +400,7 @@ Partial Public Class frmCompeticiones_MNTO
                 sqltmp1 = sqltmp1 & ",0"
             End If
 
-            Select Case Me.cb_idTipoCompe.SelectedItem.indice
+            Select Case If(Me.cb_idTipoCompe.SelectedIndex <> -1, Me.cb_idTipoCompe.SelectedItem.indice, 0)
 
                 Case 2, 11, 6
 
