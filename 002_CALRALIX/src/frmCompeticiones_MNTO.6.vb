@@ -283,6 +283,7 @@ Partial Public Class frmCompeticiones_MNTO
         ' ShowDialog blocks until the help window closes, and only then is the reference released.
         frmCom_AYU = New frmCompeticiones_AYUDA
         frmCom_AYU.ShowDialog()
+        frmCom_AYU.Dispose()
         frmCom_AYU = Nothing
     End Sub
 
@@ -384,6 +385,10 @@ Partial Public Class frmCompeticiones_MNTO
                 MsgBox("Valor no numérico: idCompeOpta = " & Trim(txt_idCompeOpta.Text))
                 Exit Sub
             End If
+            If cb_idTipoEquipo.SelectedItem Is Nothing Then
+                MsgBox("Falta seleccionar: idTipoEquipo")
+                Exit Sub
+            End If
 
             tmpSql = "INSERT INTO CompeticionesUID ("
             tmpSql = tmpSql & "idDeporte"
@@ -438,6 +443,10 @@ Partial Public Class frmCompeticiones_MNTO
 
         If Not IsNumeric(Trim(txt_idCompe.Text)) Or Not IsNumeric(Trim(txt_idCompeUnico.Text)) Or Not IsNumeric(Trim(txt_Temporada.Text)) Then
             MsgBox("Valor no numérico. sqltmp = " & tmpSql)
+            Exit Sub
+        End If
+        If cb_opcAgencia.SelectedItem Is Nothing Then
+            MsgBox("Falta seleccionar: opcAgencia")
             Exit Sub
         End If
 
