@@ -56,8 +56,8 @@ Partial Public Class frmCompeticiones_MNTO
         Modulos_Funciones_MIRARIX.Cargar_Conceptos_Combo(True, cb_idTipoEquipo, Modulos_Funciones_MIRARIX.Conceptos.TIPO_EQUIPO, "idConcepto", "", "-1")
 
         ' Divisions are filtered by the list "0," plus the current sport code, e.g. sport 3 gives
-        ' "0,3". This list is built once on load, and Cambiar_de_Deporte does not rebuild it, so
-        ' it keeps the sport that was active when the form opened.
+        ' "0,3". This list is built on load and rebuilt by Cambiar_de_Deporte, so it follows the
+        ' active sport.
         Modulos_Funciones_MIRARIX.Cargar_Conceptos_Deportes_Combo(Me.cb_Division, Modulos_Funciones_MIRARIX.Conceptos_Deportes.MNTO_DIVISION, "0," & Trim(CodigoDeporte), "idConcepto", "", "-1")
 
         'CARGA COMBO TIPO ESTADIO
@@ -145,9 +145,14 @@ Partial Public Class frmCompeticiones_MNTO
 
     End Sub
     ''' <summary>
-    ''' Reloads the competitions grid for the current CodigoDeporte; it leaves every combo as it is.
+    ''' Reloads the competitions grid and the division combo for the current CodigoDeporte.
     ''' </summary>
     Public Sub Cambiar_de_Deporte()
+        If cb_idTipoEquipo.SelectedIndex >= 0 Then
+            Cargar_Combo_Division()
+        Else
+            Modulos_Funciones_MIRARIX.Cargar_Conceptos_Deportes_Combo(Me.cb_Division, Modulos_Funciones_MIRARIX.Conceptos_Deportes.MNTO_DIVISION, "0," & Trim(CodigoDeporte), "idConcepto", "", "-1")
+        End If
         ' While bBuscar is True a sport change leaves the grid as it is, so the rows shown may not
         ' match the new sport.
         If bBuscar = False Then
