@@ -92,6 +92,7 @@ Public Class frmCompeticiones_PUNTOS
     sql = sql & ", Jornada as idJornada"
     sql = sql & " FROM Puntos"
     sql = sql & " WHERE idCompeUnico = ?"
+    sql = sql & "   AND HastaTemporada = 0"
     ' SelectedItem must not be Nothing, and callers check SelectedIndex first.
     sql = sql & "   AND idPruebaUnico = " & Trim(cbPru.SelectedItem.indice)
     sql = sql & " ORDER BY Jornada, Puesto"
@@ -145,8 +146,8 @@ Public Class frmCompeticiones_PUNTOS
   End Sub
 
   Public Function Chequear_Datos_Entrada() As Boolean
-    ' Checks fields in this order and focuses the first empty one. Returns True only when all
-    ' three are set.
+    ' Checks fields in this order and focuses the first empty or invalid one. Returns True only
+    ' when all four are set and the points are valid.
     Chequear_Datos_Entrada = False
 
     If Trim(txt_Puesto.Text) = "" Then
@@ -155,9 +156,15 @@ Public Class frmCompeticiones_PUNTOS
     ElseIf Trim(txt_Puntos.Text) = "" Then
       MsgBox("DEBE DE INTRODUCIR LOS PUNTOS", MsgBoxStyle.Exclamation, "")
       txt_Puntos.Focus()
+    ElseIf Not IsNumeric(txt_Puntos.Text) OrElse Not (CDbl(txt_Puntos.Text) * 10 >= Short.MinValue AndAlso CDbl(txt_Puntos.Text) * 10 <= Short.MaxValue) Then
+      MsgBox("LOS PUNTOS NO SON VÁLIDOS", MsgBoxStyle.Exclamation, "")
+      txt_Puntos.Focus()
     ElseIf cbJor.SelectedIndex <= 0 Then
       MsgBox("DEBE DE INTRODUCIR LA JORNADA", MsgBoxStyle.Exclamation, "")
       cbJor.Focus()
+    ElseIf cbPru.SelectedIndex < 0 Then
+      MsgBox("DEBE DE INTRODUCIR LA PRUEBA", MsgBoxStyle.Exclamation, "")
+      cbPru.Focus()
     Else
       Chequear_Datos_Entrada = True
     End If
@@ -236,7 +243,7 @@ Public Class frmCompeticiones_PUNTOS
       lsql = lsql & "," & Trim(cbPru.SelectedItem.indice)
       lsql = lsql & ",?"
       ' Points are stored multiplied by 10, so 12 entered becomes 120. CShort must fit the result,
-      ' so above 3276 points it throws before the Try. Non-numeric text throws as well.
+      ' so Chequear_Datos_Entrada rejects values above 3276 points and non-numeric text.
       lsql = lsql & "," & Trim(CShort(txt_Puntos.Text * 10))
       lsql = lsql & ")"
 
