@@ -20,6 +20,10 @@ Public Class frmConceptos
         ' it must match the real table.
         cbTabla.Items.Add(New addLista("Conceptos", eTabla.Conceptos, 0))
         cbTabla.Items.Add(New addLista("ConceptosDeportes", eTabla.ConceptosDeportes, 0))
+        'oculto los grupos de deportes y tipos
+        GrupoDeportes.Visible = False
+        GrupoTipos.Visible = False
+
         ' Select Case blocks compare cbTabla.SelectedIndex with eTabla values, so the items must
         ' stay in eTabla order. Setting the index here raises cbTabla_SelectedIndexChanged, which
         ' shows GrupoTipos and loads cbTipos.
@@ -27,10 +31,6 @@ Public Class frmConceptos
 
         ' conceptos
         cbTipo.Items.Clear()
-
-        'oculto los grupos de deportes y tipos
-        GrupoDeportes.Visible = False
-        GrupoTipos.Visible = False
 
     End Sub
 
@@ -74,6 +74,10 @@ Public Class frmConceptos
         If Trim(txtIdConcepto.Text) = "" Then
             ' The id is only generated when the field is empty. A typed or grid-selected id is
             ' kept, and the save goes to that concept.
+            If cbTipos.SelectedIndex < 0 Then
+                MsgBox("HAY QUE ELEGIR UN TIPO.", MsgBoxStyle.Critical, "Atención")
+                Exit Sub
+            End If
             txtIdConcepto.Text = Trim(GetNewConceptoId(cbTabla.SelectedItem.indice, cbTipos.SelectedItem.indice))
         End If
 
@@ -166,9 +170,13 @@ Public Class frmConceptos
 
         'saco el nuevo id
         If Trim(txtIdConcepto.Text) = "" Then
-            ' The new id is numbered within the sport chosen in cbDep, while the row is written
-            ' with the sport in txtidDep.
-            txtIdConcepto.Text = Trim(GetNewConceptoId(cbTabla.SelectedItem.indice, cbTipos.SelectedItem.indice, cbDep.SelectedItem.indice))
+            If cbTipos.SelectedIndex < 0 Then
+                MsgBox("HAY QUE ELEGIR UN TIPO.", MsgBoxStyle.Critical, "Atención")
+                Exit Sub
+            End If
+            ' The new id is numbered within the sport in txtidDep, the same sport the row is
+            ' written with.
+            txtIdConcepto.Text = Trim(GetNewConceptoId(cbTabla.SelectedItem.indice, cbTipos.SelectedItem.indice, CInt(Trim(txtidDep.Text))))
         End If
 
         If Not ConceptoIdValido() Then Exit Sub
@@ -523,6 +531,8 @@ Public Class frmConceptos
         Dim dTable As DataTable
         Dim I As Integer
 
+        If cbTipos.SelectedIndex < 0 Then Exit Sub
+
         'segun el tipo de conceptos elegido, saco los conceptos correspondientes
         sqlTmp = "SELECT * FROM " & Trim(cbTabla.SelectedItem.Nombre)
         sqlTmp = sqlTmp & " WHERE idTipo = " & Trim(cbTipos.SelectedItem.indice)
@@ -586,6 +596,9 @@ Public Class frmConceptos
         End If
 
         sqlTmp = sqlTmp & " ORDER BY idDeporte, nbConcepto"
+
+        ' Column 0 holds the sport name, shown for sport concepts.
+        dgvCon.Columns(0).Visible = True
 
         'saco el query
         dgvCon.RowHeadersVisible = False
@@ -878,7 +891,7 @@ Public Class frmConceptos
         End If
 
         'saco el nuevo id
-        txtIdConcepto.Text = CStr(GetNewConceptoId(cbTabla.SelectedIndex, cbTipos.SelectedItem.indice, cbDep.SelectedItem.indice))
+        txtIdConcepto.Text = CStr(GetNewConceptoId(cbTabla.SelectedIndex, cbTipos.SelectedItem.indice, CInt(Trim(txtidDep.Text))))
 
     End Sub
 
