@@ -28,8 +28,9 @@ Public Class frmDocumentadores
     Private Sub btnAceptar_Click(sender As System.Object, e As System.EventArgs) Handles btnAceptar.Click
         ' AÑADIR //
         If Chequear_Campos("A") Then
-            Grabar_Documentador("A")
-            Call Refrescar_Formulario("A", "DOCUMENTADOR")
+            If Grabar_Documentador("A") Then
+                Call Refrescar_Formulario("A", "DOCUMENTADOR")
+            End If
         End If
     End Sub
 
@@ -87,8 +88,9 @@ Public Class frmDocumentadores
     Private Sub btnModificar_Click(sender As System.Object, e As System.EventArgs) Handles btnModificar.Click
         ' MODIFICAR //
         If Chequear_Campos("M") Then
-            Grabar_Documentador("M")
-            Call Refrescar_Formulario("M", "DOCUMENTADOR")
+            If Grabar_Documentador("M") Then
+                Call Refrescar_Formulario("M", "DOCUMENTADOR")
+            End If
         End If
     End Sub
 
@@ -108,8 +110,6 @@ Public Class frmDocumentadores
             MsgBox("sql = " & Trim(sSQL) & ", Err: " & ex.ToString)
             Exit Sub
         End Try
-
-        MsgBox("DOCUMENTADOR ELIMINADO", vbInformation, "")
 
         Call Refrescar_Formulario("B", "DOCUMENTADOR")
     End Sub
@@ -152,7 +152,7 @@ Public Class frmDocumentadores
             chk_Empleado.Checked = Convert.ToBoolean(dgvMnto.Rows(iRowItem).Cells("Empleado").Value)
 
             Call Activar_Desactivar_Botones(False)
-            If Nivel_Usuario = 99 Then btnEliminar.Enabled = True
+            btnEliminar.Enabled = (Nivel_Usuario = 99)
 
             txt_idDoc.ReadOnly = True
 
@@ -272,22 +272,14 @@ Public Class frmDocumentadores
             lParametros.Add(Trim(txt_nbDoc.Text))
             sSQL = sSQL & ",idTipoDoc=?"
             lParametros.Add(Trim(txt_idTipoDoc.Text))
-            If Trim(txt_Direccion.Text) <> "" Then
-                sSQL = sSQL & ",Direccion=?"
-                lParametros.Add(Trim(txt_Direccion.Text))
-            End If
-            If Trim(txt_Movil.Text) <> "" Then
-                sSQL = sSQL & ",Movil=?"
-                lParametros.Add(Trim(txt_Movil.Text))
-            End If
-            If Trim(txt_Telefono.Text) <> "" Then
-                sSQL = sSQL & ",Telefono=?"
-                lParametros.Add(Trim(txt_Telefono.Text))
-            End If
-            If Trim(txt_eMail.Text) <> "" Then
-                sSQL = sSQL & ",eMail=?"
-                lParametros.Add(Trim(txt_eMail.Text))
-            End If
+            sSQL = sSQL & ",Direccion=?"
+            lParametros.Add(Trim(txt_Direccion.Text))
+            sSQL = sSQL & ",Movil=?"
+            lParametros.Add(Trim(txt_Movil.Text))
+            sSQL = sSQL & ",Telefono=?"
+            lParametros.Add(Trim(txt_Telefono.Text))
+            sSQL = sSQL & ",eMail=?"
+            lParametros.Add(Trim(txt_eMail.Text))
             If Trim(txt_NivelAcceso.Text) <> "" Then
                 sSQL = sSQL & ",NivelAcceso=?"
                 lParametros.Add(Trim(txt_NivelAcceso.Text))
@@ -356,6 +348,8 @@ Public Class frmDocumentadores
             MsgBox("sql = " & Trim(sSQL) & ", Err: " & ex.ToString)
             Exit Function
         End Try
+
+        Grabar_Documentador = True
 
     End Function
 
