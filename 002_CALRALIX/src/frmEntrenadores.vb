@@ -45,8 +45,9 @@ Public Class frmEntrenadores
     End Sub
     Private Sub btnAceptar_Click(sender As Object, e As EventArgs) Handles btnAceptar.Click
         If Chequear_Campos("A") Then
-            Call Grabar_Entrenador("A")
-            Call Refrescar_Formulario("A", "ENTRENADOR")
+            If Grabar_Entrenador("A") Then
+                Call Refrescar_Formulario("A", "ENTRENADOR")
+            End If
         End If
     End Sub
     Sub Refrescar_Formulario(ByVal sMovimiento As String, ByVal sTitulo As String)
@@ -130,8 +131,9 @@ Public Class frmEntrenadores
     End Sub
     Private Sub btnModificar_Click(sender As Object, e As EventArgs) Handles btnModificar.Click
         If Chequear_Campos("M") Then
-            Call Grabar_Entrenador("M")
-            Call Refrescar_Formulario("M", "ENTRENADOR")
+            If Grabar_Entrenador("M") Then
+                Call Refrescar_Formulario("M", "ENTRENADOR")
+            End If
         End If
     End Sub
     Private Sub btnEliminar_Click(sender As Object, e As EventArgs) Handles btnEliminar.Click
@@ -150,7 +152,6 @@ Public Class frmEntrenadores
             MsgBox("sql = " & Trim(sSQL) & ", Err: " & ex.ToString)
             Exit Sub
         End Try
-        MsgBox("ENTRENADOR ELIMINADO", MsgBoxStyle.Information, "")
         Call Refrescar_Formulario("B", "ENTRENADOR")
     End Sub
     Sub Limpiar_Campos()
@@ -202,6 +203,8 @@ Public Class frmEntrenadores
             Select Case Nivel_Usuario
                 Case 99
                     btnEliminar.Enabled = True
+                Case Else
+                    btnEliminar.Enabled = False
             End Select
             txt_idEntrenador.ReadOnly = True
         End If
@@ -333,9 +336,13 @@ Public Class frmEntrenadores
             sSQLtmp = sSQLtmp & ",idEntrenadorOpta=" & Trim(CInt(Trim(txt_idEntrenadorOpta.Text)))
             If Trim(txt_Localidad.Text) <> "" Then
                 sSQLtmp = sSQLtmp & ",Localidad='" & FormatMysqlText(Trim(txt_Localidad.Text)) & "'"
+            Else
+                sSQLtmp = sSQLtmp & ",Localidad=''"
             End If
             If Trim(txt_Provincia.Text) <> "" Then
                 sSQLtmp = sSQLtmp & ",Provincia='" & FormatMysqlText(Trim(txt_Provincia.Text)) & "'"
+            Else
+                sSQLtmp = sSQLtmp & ",Provincia=''"
             End If
             Select Case Trim(txt_FechaNac.Text)
                 Case ""
@@ -401,6 +408,7 @@ Public Class frmEntrenadores
             MsgBox("sql = " & Trim(sSQLtmp) & ", Err: " & ex.ToString)
             Exit Function
         End Try
+        Grabar_Entrenador = True
     End Function
     Private Sub cb_Provincia_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cb_Provincia.SelectedIndexChanged
         If cb_Provincia.SelectedIndex >= 0 Then
