@@ -11,6 +11,12 @@ Public Class frmEquipos_COMPE
     ''' </summary>
     Dim bModificacion As Boolean
 
+    ' idEquipo of the team whose season rows are shown in dgvCom.
+    Dim sIdEquipoCargado As String = ""
+
+    ' Becomes True when SalvarDatos stops because of a query error.
+    Dim bErrorSalvar As Boolean
+
     Private Sub frmEquipos_COMPE_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         bBuscar = False
 
@@ -117,6 +123,7 @@ Public Class frmEquipos_COMPE
 
         ' idEquipo.
         txt_idEquipo.Text = dgvEqu.Rows(iRowEquipo).Cells("idEquipo").Value
+        sIdEquipoCargado = Trim(dgvEqu.Rows(iRowEquipo).Cells("idEquipo").Value)
 
         ' Mostramos Equipos en Competiciones
         Mostrar_Competiciones_Equipo(dgvCom)
@@ -228,9 +235,11 @@ Public Class frmEquipos_COMPE
         End If
 
         ' Salvamos los datos
-        SalvarDatos(Trim(dgvEqu.Rows(iRowEquipo).Cells("idEquipo").Value))
+        SalvarDatos(sIdEquipoCargado)
 
-        MsgBox("Datos salvados.", MsgBoxStyle.Information, "Atención")
+        If Not bErrorSalvar Then
+            MsgBox("Datos salvados.", MsgBoxStyle.Information, "Atención")
+        End If
     End Sub
 
     Function CheckDatosDG() As Boolean
@@ -251,7 +260,7 @@ Public Class frmEquipos_COMPE
             If (CodigoDeporte <> 9) And (CodigoDeporte <> 109) Then
                 ' A query error also returns 0, so it is reported as "not in the calendar" and
                 ' blocks the save.
-                If CheckIfEnCalendario(Trim(dgvCom("idCompe", i).Value), dgvEqu.Rows(iRowEquipo).Cells("idEquipo").Value) = 0 Then
+                If CheckIfEnCalendario(Val(Trim(dgvCom("idCompe", i).Value)), sIdEquipoCargado) = 0 Then
                     If sMensaje = "" Then
                         ' Collects every missing pair as compe/season, for example "A/1, B/2", so
                         ' all of them appear in one message.
@@ -277,6 +286,8 @@ Public Class frmEquipos_COMPE
         Dim tMod As DataTable
         Dim sqlMod As String
 
+        bErrorSalvar = False
+
         ' Each row is updated only if its team/competition pair still exists in EquiposTemporadas.
         ' Rows without it are skipped, and nothing is ever inserted.
         For i = 0 To Me.dgvCom.RowCount - 1
@@ -296,6 +307,7 @@ Public Class frmEquipos_COMPE
                 MydataAdapterMy.Dispose()
             Catch ex As Exception
                 MsgBox(", sqltmp = " & sqlMod & ". Err: " & ex.ToString)
+                bErrorSalvar = True
                 ' Leaving here stops the loop, and rows already updated keep their changes.
                 Exit Sub
             End Try
@@ -325,6 +337,7 @@ Public Class frmEquipos_COMPE
                     MyCommanMy.ExecuteNonQuery()
                 Catch ex As Exception
                     MsgBox("sql = " & Trim(sqlMod) & ", Err: " & ex.ToString)
+                    bErrorSalvar = True
                     Exit Sub
                 End Try
             End If
