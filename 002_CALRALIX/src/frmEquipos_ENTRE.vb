@@ -44,6 +44,7 @@ Public Class frmEquipos_ENTRE
     Private Sub dgvEnt_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvEnt.CellClick
 
         ' A click on the column header gives -1 here.
+        If e.RowIndex < 0 Then Exit Sub
         iRowENT = e.RowIndex
 
         Call Rellenar_Campos()
@@ -102,6 +103,11 @@ Public Class frmEquipos_ENTRE
 #Region "Alta_Baja_Modificación De Entrenadores En El Equipo"
 
     Sub Entrenador_Actualizar_Alta(ByVal sTipo As String)
+
+        If Me.cb_idEntrenador.SelectedItem Is Nothing Then
+            MsgBox("DEBE DE ELEGIR AL MENOS AL ENTRENADOR", MsgBoxStyle.Exclamation, "")
+            Exit Sub
+        End If
 
         ' The Alta date is required only when the chosen coach has an indice above 0.
         If Trim(Me.txt_FechaAlta.Text) = "" AndAlso Me.cb_idEntrenador.SelectedItem.indice > 0 Then
