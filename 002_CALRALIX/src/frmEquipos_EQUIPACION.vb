@@ -225,8 +225,12 @@ Public Class frmEquipos_EQUIPACION
             pic_equipacion(indiceGRP, indicePIC).Image = picModelo.Image
             pic_equipacion(indiceGRP, indicePIC).BackColor = picModelo.BackColor
         Else
-            pic_equipacion(indiceGRP, indicePIC).Image = Nothing
-            pic_equipacion(indiceGRP, indicePIC).BackColor = ColorTranslator.FromHtml("#" & txt_equipacion(indiceGRP, indicePIC).Text)
+            Try
+                pic_equipacion(indiceGRP, indicePIC).BackColor = ColorTranslator.FromHtml("#" & txt_equipacion(indiceGRP, indicePIC).Text)
+                pic_equipacion(indiceGRP, indicePIC).Image = Nothing
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
         End If
 
     End Sub
@@ -273,6 +277,8 @@ Public Class frmEquipos_EQUIPACION
                     iRowEquipo = i
                     dgvEqu.Rows(iRowEquipo).Selected = True
                     dgvEqu.FirstDisplayedScrollingRowIndex = iRowEquipo
+                    ' Clearing first makes every garment with no stored row show the template.
+                    Limpiar_Campos()
                     Mostrar_Datos_Equipaciones()
                     Exit For
                 End If
@@ -453,6 +459,15 @@ Public Class frmEquipos_EQUIPACION
 
         Dim sqltmp As String
 
+        For iEqa As Short = 1 To 4
+            For iPre As Integer = 1 To 3
+                If Trim(txt_equipacion(iEqa, iPre).Text) <> "" AndAlso Not Codigo_Color_Valido(txt_equipacion(iEqa, iPre).Text) Then
+                    MsgBox("CÓDIGO DE COLOR NO VÁLIDO: " & txt_equipacion(iEqa, iPre).Text, MsgBoxStyle.Exclamation, "")
+                    Exit Sub
+                End If
+            Next
+        Next
+
         ' Every kit row of the team is deleted and only non-empty boxes are inserted again. A
         ' garment left blank ends up with no row.
         sqltmp = "DELETE FROM Equipaciones"
@@ -514,6 +529,14 @@ Public Class frmEquipos_EQUIPACION
         MsgBox("EQUIPACIONES ACTUALIZADAS", MsgBoxStyle.Information, "")
 
     End Sub
+
+    Private Function Codigo_Color_Valido(codigo As String) As Boolean
+        If Len(codigo) < 6 Then Return False
+        For k As Integer = 0 To 5
+            If Not Uri.IsHexDigit(codigo(k)) Then Return False
+        Next
+        Return True
+    End Function
 
 
 End Class
