@@ -2,6 +2,8 @@ Imports System.Data.Odbc
 
 Public Class frmEstadios_COMPE
 
+    Private sFiltroEstadios As String = ""
+
 
     Private Sub frmEstadios_COMPE_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call Cargar_Paises_Combo(cb_Pais)
@@ -15,6 +17,7 @@ Public Class frmEstadios_COMPE
 
         Dim dc As New DataGridViewButtonColumn
 
+        sFiltroEstadios = sWhere
         Call Cargar_Competiciones_Combo(cbCom, CodigoDeporte, 0, "Temporada", -1, "", False)
         Call Cargar_Estadios_Datagrid_Competiciones(dgvMnto, CodigoDeporte, sWhere, "Añadir")
         ' Runs after dgvMnto is reloaded so it sees the new rows.
@@ -90,6 +93,7 @@ Public Class frmEstadios_COMPE
     Private Sub cbCom_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbCom.SelectedIndexChanged
         If cbCom.SelectedIndex >= 0 Then
             txtCom.Text = Trim(cbCom.SelectedItem.indice)
+            Call Cargar_Estadios_Datagrid_Competiciones(dgvMnto, CodigoDeporte, sFiltroEstadios, "Añadir")
             Call Cargar_Estadios_Datagrid_Competiciones_Compe(cbCom.SelectedItem.indice, dgvMntoCOM, CodigoDeporte, "", "Eliminar")
             Call Borrar_Filas_Iguales_dos_Datagrid(dgvMntoCOM, dgvMnto, 0)
 
@@ -125,6 +129,7 @@ Public Class frmEstadios_COMPE
 
     Private Sub btnAñadirTodos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAñadirTodos.Click
         Call Pasar_Datos_de_Grid_a_Grid(dgvMnto, dgvMntoCOM, -1, 2, "Eliminar")
+        Call Actualizar_Totales()
     End Sub
 
     Sub Actualizar_Totales()
@@ -187,7 +192,7 @@ Public Class frmEstadios_COMPE
             Ssql = Ssql & ",?"
             Ssql = Ssql & ")"
 
-            Dim comando2 As OdbcCommand
+            Dim comando2 As OdbcCommand = Nothing
             Try
                 comando2 = New OdbcCommand(Ssql, odbcMysql)
                 comando2.Parameters.AddWithValue("@idCompe", Trim(cbCom.SelectedItem.indice))
@@ -196,6 +201,8 @@ Public Class frmEstadios_COMPE
             Catch ex As Exception
                 MsgBox("sql = " & Trim(Ssql) & ", Err: " & ex.ToString)
                 Exit Sub
+            Finally
+                If comando2 IsNot Nothing Then comando2.Dispose()
             End Try
         Next
 
