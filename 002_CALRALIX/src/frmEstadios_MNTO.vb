@@ -194,8 +194,7 @@ Public Class frmEstadios_MNTO
     End Function
 
     Private Sub btnAceptar_Click(sender As Object, e As EventArgs) Handles btnAceptar.Click
-        If Chequear_Campos("A") = True Then
-            Grabar_Estadio("A")
+        If Chequear_Campos("A") = True AndAlso Grabar_Estadio("A") = True Then
             Refrescar_Formulario("A", "ESTADIO")
             Select Case iProcedencia
                 Case 4 '       Si es de partidos, se cierran todos           
@@ -205,8 +204,7 @@ Public Class frmEstadios_MNTO
     End Sub
 
     Private Sub btnModificar_Click(sender As Object, e As EventArgs) Handles btnModificar.Click
-        If Chequear_Campos("M") = True Then
-            Grabar_Estadio("M")
+        If Chequear_Campos("M") = True AndAlso Grabar_Estadio("M") = True Then
             Refrescar_Formulario("M", "ESTADIO")
         End If
     End Sub
@@ -265,19 +263,19 @@ Public Class frmEstadios_MNTO
             sqlTmp = sqlTmp & ",idDeporte=" & Trim(CodigoDeporte)
             sqlTmp = sqlTmp & ",Pais='" & FormatMysqlText(Trim(txt_Pais.Text)) & "'"
 
-            If Trim(txt_Localidad.Text) <> "" Then sqlTmp = sqlTmp & ",Localidad='" & FormatMysqlText(Trim(txt_Localidad.Text)) & "'"
-            If Trim(txt_Provincia.Text) <> "" Then sqlTmp = sqlTmp & ",Provincia='" & FormatMysqlText(Trim(txt_Provincia.Text)) & "'"
+            If Trim(txt_Localidad.Text) <> "" Then sqlTmp = sqlTmp & ",Localidad='" & FormatMysqlText(Trim(txt_Localidad.Text)) & "'" Else sqlTmp = sqlTmp & ",Localidad=''"
+            If Trim(txt_Provincia.Text) <> "" Then sqlTmp = sqlTmp & ",Provincia='" & FormatMysqlText(Trim(txt_Provincia.Text)) & "'" Else sqlTmp = sqlTmp & ",Provincia=''"
 
-            If Trim(txt_Direccion.Text) <> "" Then sqlTmp = sqlTmp & ",Direccion='" & FormatMysqlText(Trim(txt_Direccion.Text)) & "'"
-            If Trim(txt_Capacidad.Text) <> "" Then sqlTmp = sqlTmp & ",Capacidad=" & Trim(txt_Capacidad.Text)
-            If Trim(txt_Largo.Text) <> "" Then sqlTmp = sqlTmp & ",Largo=" & Trim(txt_Largo.Text)
-            If Trim(txt_Ancho.Text) <> "" Then sqlTmp = sqlTmp & ",Ancho=" & Trim(txt_Ancho.Text)
+            If Trim(txt_Direccion.Text) <> "" Then sqlTmp = sqlTmp & ",Direccion='" & FormatMysqlText(Trim(txt_Direccion.Text)) & "'" Else sqlTmp = sqlTmp & ",Direccion=''"
+            If Trim(txt_Capacidad.Text) <> "" Then sqlTmp = sqlTmp & ",Capacidad=" & Trim(txt_Capacidad.Text) Else sqlTmp = sqlTmp & ",Capacidad=0"
+            If Trim(txt_Largo.Text) <> "" Then sqlTmp = sqlTmp & ",Largo=" & Replace(Trim(txt_Largo.Text), ",", ".") Else sqlTmp = sqlTmp & ",Largo=0"
+            If Trim(txt_Ancho.Text) <> "" Then sqlTmp = sqlTmp & ",Ancho=" & Replace(Trim(txt_Ancho.Text), ",", ".") Else sqlTmp = sqlTmp & ",Ancho=0"
             If Trim(txt_idZonaHoraria.Text) <> "" Then sqlTmp = sqlTmp & ",idZonaHoraria=" & Trim(txt_idZonaHoraria.Text)
-            If Trim(txt_Coordenadas.Text) <> "" Then sqlTmp = sqlTmp & ",Coordenadas='" & FormatMysqlText(Trim(txt_Coordenadas.Text)) & "'"
+            If Trim(txt_Coordenadas.Text) <> "" Then sqlTmp = sqlTmp & ",Coordenadas='" & FormatMysqlText(Trim(txt_Coordenadas.Text)) & "'" Else sqlTmp = sqlTmp & ",Coordenadas=''"
 
-            If Trim(txt_idEstadioOpta.Text) <> "" Then sqlTmp = sqlTmp & ",idEstadioOpta=" & Trim(txt_idEstadioOpta.Text)
-            If Trim(txt_Fundacion.Text) <> "" Then sqlTmp = sqlTmp & ",Fundacion=" & Trim(txt_Fundacion.Text)
-            If Trim(txt_UltModif.Text) <> "" Then sqlTmp = sqlTmp & ",FechaUltModif='" & FormatMysqlText(Trim(txt_UltModif.Text)) & "'"
+            If Trim(txt_idEstadioOpta.Text) <> "" Then sqlTmp = sqlTmp & ",idEstadioOpta=" & Trim(txt_idEstadioOpta.Text) Else sqlTmp = sqlTmp & ",idEstadioOpta=0"
+            If Trim(txt_Fundacion.Text) <> "" Then sqlTmp = sqlTmp & ",Fundacion=" & Trim(txt_Fundacion.Text) Else sqlTmp = sqlTmp & ",Fundacion=0"
+            If Trim(txt_UltModif.Text) <> "" Then sqlTmp = sqlTmp & ",FechaUltModif='" & FormatMysqlText(Trim(txt_UltModif.Text)) & "'" Else sqlTmp = sqlTmp & ",FechaUltModif=''"
 
             Dim sTmp As String = Mid(sFechaHoy & "-" & String.Format("{0:00}", My.Computer.Clock.LocalTime.Hour) & String.Format("{0:00}", My.Computer.Clock.LocalTime.Minute) _
                                      & "-" & Trim(Nid_Usuario) _
@@ -340,13 +338,13 @@ Public Class frmEstadios_MNTO
             End If
 
             If Trim(txt_Largo.Text) <> "" Then
-                sqlTmp = sqlTmp & "," & Trim(txt_Largo.Text)
+                sqlTmp = sqlTmp & "," & Replace(Trim(txt_Largo.Text), ",", ".")
             Else
                 sqlTmp = sqlTmp & ",0"
             End If
 
             If Trim(txt_Ancho.Text) <> "" Then
-                sqlTmp = sqlTmp & "," & Trim(txt_Ancho.Text)
+                sqlTmp = sqlTmp & "," & Replace(Trim(txt_Ancho.Text), ",", ".")
             Else
                 sqlTmp = sqlTmp & ",0"
             End If
@@ -393,6 +391,7 @@ Public Class frmEstadios_MNTO
         Dim cmdTmp As New Odbc.OdbcCommand(sqlTmp, odbcMysql)
         Try
             cmdTmp.ExecuteNonQuery()
+            Grabar_Estadio = True
         Catch ex As Exception
             MsgBox("sql = " & Trim(sqlTmp) & ", Err: " & ex.ToString)
             Exit Function
@@ -455,10 +454,10 @@ Public Class frmEstadios_MNTO
             strWHERE_Adicional = strWHERE_Adicional & " AND idEstadio = " & txt_idEstadio.Text
         End If
         If Trim(txt_Ancho.Text) <> "" AndAlso IsNumeric(txt_Ancho.Text) Then
-            strWHERE_Adicional = strWHERE_Adicional & " AND Ancho = " & txt_Ancho.Text
+            strWHERE_Adicional = strWHERE_Adicional & " AND Ancho = " & Replace(txt_Ancho.Text, ",", ".")
         End If
         If Trim(txt_Largo.Text) <> "" AndAlso IsNumeric(txt_Largo.Text) Then
-            strWHERE_Adicional = strWHERE_Adicional & " AND Largo = " & txt_Largo.Text
+            strWHERE_Adicional = strWHERE_Adicional & " AND Largo = " & Replace(txt_Largo.Text, ",", ".")
         End If
         If Trim(txt_Direccion.Text) <> "" Then
             strWHERE_Adicional = strWHERE_Adicional & " AND Direccion = '" & FormatMysqlText(txt_Direccion.Text) & "'"
@@ -471,10 +470,10 @@ Public Class frmEstadios_MNTO
             strWHERE_Adicional = strWHERE_Adicional & " AND Pais = '" & FormatMysqlText(txt_Pais.Text) & "'"
         End If
         If Trim(txt_Provincia.Text) <> "" Then
-            strWHERE_Adicional = strWHERE_Adicional & " AND Provincia = '" & FormatMysqlText(txt_Provincia.Text) & "'"
+            strWHERE_Adicional = strWHERE_Adicional & " AND Provincia " & If(InStr(txt_Provincia.Text, "%") > 0, "LIKE", "=") & " '" & FormatMysqlText(txt_Provincia.Text) & "'"
         End If
         If Trim(txt_Localidad.Text) <> "" Then
-            strWHERE_Adicional = strWHERE_Adicional & " AND Localidad = '" & FormatMysqlText(txt_Localidad.Text) & "'"
+            strWHERE_Adicional = strWHERE_Adicional & " AND Localidad " & If(InStr(txt_Localidad.Text, "%") > 0, "LIKE", "=") & " '" & FormatMysqlText(txt_Localidad.Text) & "'"
         End If
         If Trim(txt_Coordenadas.Text) <> "" Then
             strWHERE_Adicional = strWHERE_Adicional & " AND Coordenadas = '" & FormatMysqlText(txt_Coordenadas.Text) & "'"
