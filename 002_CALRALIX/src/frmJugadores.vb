@@ -156,7 +156,7 @@ Public Class frmJugadores
                 frmJug_MDI.Reorganizar_Formularios(frmJug_MNTO, "menuFrmJUG")
                 frmJug_MNTO.Inicializar_Carga_Formulario()
             Case 2
-                frmJug_SEL.Cambiar_de_Equipo(CInt(frmEqu_MNTO.txt_idEquipo.Text))
+                frmJug_SEL.Cambiar_de_Equipo(If(Trim(frmEqu_MNTO.txt_idEquipo.Text) = "", 0, CInt(frmEqu_MNTO.txt_idEquipo.Text)))
         End Select
     End Sub
     Private Sub menuFrmJUG_Buscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuFrmJUG_Buscar.Click
