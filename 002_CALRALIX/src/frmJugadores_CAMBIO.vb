@@ -57,6 +57,13 @@ Public Class frmJugadores_CAMBIO
             Exit Sub
         End If
 
+        ' - el nuevo Equipo del jugador es obligatorio
+        If cb_idEquipoNuevo.SelectedIndex < 0 Then
+            MsgBox("DEBE INDICAR EL NUEVO EQUIPO DEL JUGADOR", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "")
+            cb_idEquipoNuevo.Focus()
+            Exit Sub
+        End If
+
         ' - el Equipo de la Plantilla a la que pertenece no puede ser 'BAJA EN COMPETICIÓN' ni 'DESCONOCIDO'
         Select Case cb_idEquipoPlantilla.SelectedItem.indice
             ' These two roster ids are refused even though they appear in the combo list.
@@ -85,12 +92,14 @@ Public Class frmJugadores_CAMBIO
                 ' uses whatever team was last picked there.
                 sqlSelect = sqlSelect & " WHERE idEquipo = " & Trim(txt_idEquipoNuevo.Text)
                 sqlSelect = sqlSelect & "   AND Dorsal = ?"
+                sqlSelect = sqlSelect & "   AND idJugador <> ?"
                 SqlTable = New DataTable
                 Try
                     Dim da As New OdbcDataAdapter(sqlSelect, odbcMysql)
                     ' ODBC matches the ? marker by position. The "@Dorsal" name does not bind
                     ' anything, and the value is sent as trimmed text.
                     da.SelectCommand.Parameters.AddWithValue("@Dorsal", Trim(txt_DorsalNuevo.Text))
+                    da.SelectCommand.Parameters.AddWithValue("@idJugador", Trim(idJugador))
                     da.Fill(SqlTable)
                     da.Dispose()
                 Catch ex As Exception
@@ -166,12 +175,12 @@ Public Class frmJugadores_CAMBIO
 
             sqlSelect = sqlSelect & " WHERE idJugador = " & Trim(idJugador)
             Try
-                Dim command As OdbcCommand
-                command = New OdbcCommand(sqlSelect, odbcMysql)
-                If cambiaDorsal Then
-                    command.Parameters.AddWithValue("@Dorsal", Trim(txt_DorsalNuevo.Text))
-                End If
-                command.ExecuteNonQuery()
+                Using command As New OdbcCommand(sqlSelect, odbcMysql)
+                    If cambiaDorsal Then
+                        command.Parameters.AddWithValue("@Dorsal", Trim(txt_DorsalNuevo.Text))
+                    End If
+                    command.ExecuteNonQuery()
+                End Using
             Catch ex As Exception
                 MsgBox("sql = " & Trim(sqlSelect) & ", Err: " & ex.ToString)
                 Exit Sub
