@@ -4,7 +4,7 @@ Public Class frmJugadores_DEM
     Private Sub frmJugadores_DEM_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Left = frmJug_MDI.Left + ((frmMenuActivo.Width - Me.Width) \ 2)
         Me.Top = frmJug_MDI.Top + ((frmMenuActivo.Height - Me.Height) \ 2)
-        ' Stays -1 unless Aceptar is clicked with a position chosen.
+        ' Stays -1 unless Aceptar saves a chosen position.
         idDemarcacionNew = -1
         lb_nbJugador.Text = nbJugador
         Cargar_Conceptos_Deportes_Combo(cb_idDemarcacion, 1, "0," & Trim(CodigoDeporte), "idConcepto", "", "-1")
@@ -30,8 +30,6 @@ Public Class frmJugadores_DEM
             Return
         End If
 
-        idDemarcacionNew = cb_idDemarcacion.SelectedItem.indice
-
         sql = "UPDATE  Jugadores  SET "
         sql = sql & "idDemarcacion=?"
         sql = sql & " WHERE idJugador = ?"
@@ -44,9 +42,12 @@ Public Class frmJugadores_DEM
 
         Try
             cmd.ExecuteNonQuery()
+            idDemarcacionNew = cb_idDemarcacion.SelectedItem.indice
         Catch ex As Exception
             MsgBox("sql = " & Trim(sql) & ", Err: " & ex.ToString)
             Exit Sub
+        Finally
+            cmd.Dispose()
         End Try
         Close()
     End Sub
