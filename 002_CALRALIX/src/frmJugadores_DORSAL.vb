@@ -275,6 +275,7 @@ Public Class frmJugadores_DORSAL
                 da.Dispose()
             Catch ex As Exception
                 MsgBox(", sqltmp = " & sSql & ". Err: " & ex.ToString)
+                Me.Cursor = Cursors.Default
                 Exit Sub
             End Try
 
@@ -300,16 +301,16 @@ Public Class frmJugadores_DORSAL
                 ' clause can start with a comma, whichever optional parts are added.
                 sSql = "UPDATE Jugadores SET idJugador = ?"
 
-                ' An unticked box adds no idDemarcacion clause, so the stored value is left as it
-                ' is.
+                ' An unticked box sets idDemarcacion to 0.
                 If dgvJug.Item("chkJug", iReg).Value = True Then
                     sSql = sSql & ",idDemarcacion=1"
+                Else
+                    sSql = sSql & ",idDemarcacion=0"
                 End If
 
                 sSql = sSql & ",Dorsal = ?"
-                ' This test reads the Dorsal stored before this update, not the new value typed in
-                ' the grid.
-                If dtTem.Rows(0).Item("Dorsal") > 0 Then
+                ' This test reads the new Dorsal typed in the grid.
+                If Val(Trim(dgvJug.Item("Dorsal", iReg).Value)) > 0 Then
                     sSql = sSql & ",idDemarcacion=1"
                 End If
 
@@ -327,6 +328,7 @@ Public Class frmJugadores_DORSAL
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
                     MsgBox("sql = " & Trim(sSql) & ", Err: " & ex.ToString)
+                    Me.Cursor = Cursors.Default
                     Exit Sub
                 End Try
 
