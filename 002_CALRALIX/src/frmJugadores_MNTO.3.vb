@@ -33,8 +33,8 @@ Partial Public Class frmJugadores_MNTO
         If Trim(txt_Peso.Text) <> "" Then Texto2 = Texto2 + " AND Peso = '" & FormatMysqlText(Trim(txt_Peso.Text)) & "'"
         If Trim(txt_Altura.Text) <> "" Then Texto2 = Texto2 + " AND Altura = '" & FormatMysqlText(Trim(txt_Altura.Text)) & "'"
         If Trim(txt_PaisNac.Text) <> "" Then Texto2 = Texto2 + " AND JUG.PaisNac = '" & FormatMysqlText(txt_PaisNac.Text) & "'"
-        If Trim(txt_ProvinciaNac.Text) <> "" Then Texto2 = Texto2 + " AND ProvinciaNac = '" & FormatMysqlText(txt_ProvinciaNac.Text) & "'"
-        If Trim(txt_LocalidadNac.Text) <> "" Then Texto2 = Texto2 + " AND LocalidadNac = '" & FormatMysqlText(txt_LocalidadNac.Text) & "'"
+        If Trim(txt_ProvinciaNac.Text) <> "" Then Texto2 = Texto2 + " AND ProvinciaNac LIKE '" & FormatMysqlText(txt_ProvinciaNac.Text) & "'"
+        If Trim(txt_LocalidadNac.Text) <> "" Then Texto2 = Texto2 + " AND LocalidadNac LIKE '" & FormatMysqlText(txt_LocalidadNac.Text) & "'"
         If Trim(txt_FechaNac.Text) <> "" Then Texto2 = Texto2 + " AND FechaNac = '" & Formatear_Fechas(txt_FechaNac.Text, "D-M-A", "AMD") & "'"
 
         If cb_idDemarcacionDet.SelectedIndex <> -1 Then Texto2 = Texto2 & " AND idDemarcacionDet = " & cb_idDemarcacionDet.SelectedItem.indice.ToString
@@ -60,6 +60,7 @@ Partial Public Class frmJugadores_MNTO
         Else
             If Texto2 = "" Then
                 MsgBox("DEBE ELEGIR ALGÚN CRITERIO DE BÚSQUEDA", vbExclamation, "")
+                Exit Sub
             Else
                 Cargar_Jugadores_DataGrid(dgvJug, -1, cbTipoEquipo.SelectedItem.indice, Texto2, True)
             End If
