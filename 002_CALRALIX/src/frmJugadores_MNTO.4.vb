@@ -313,7 +313,7 @@ Partial Public Class frmJugadores_MNTO
                         lParams.Add(Trim(txtidEquipo.Text))
                     End If
                 Case "M"
-                    If Not Trim(Trim(txtidEquipo.Text)) = "" Then
+                    If Not Trim(Trim(txt_idEquipo.Text)) = "" Then
                         sqlJug = sqlJug & " AND idEquipo = ?"
                         lParams.Add(Trim(txt_idEquipo.Text))
                     End If
@@ -405,8 +405,10 @@ Partial Public Class frmJugadores_MNTO
                 ' In sport 10 a shirt number clashes only within the same demarcation. Two players
                 ' may share a number if their demarcations differ.
                 Case 10
-                    sqlJug = sqlJug & " AND idDemarcacion = ?"
-                    lParams.Add(Trim(cb_idDemarcacion.SelectedItem.indice))
+                    If cb_idDemarcacion.SelectedItem IsNot Nothing Then
+                        sqlJug = sqlJug & " AND idDemarcacion = ?"
+                        lParams.Add(Trim(cb_idDemarcacion.SelectedItem.indice))
+                    End If
             End Select
 
             tbJug = New DataTable
@@ -466,8 +468,10 @@ Partial Public Class frmJugadores_MNTO
                         Case 10
                             ' In sport 10 a short code, like a shirt number, clashes only within
                             ' the same demarcation.
-                            sqlJug = sqlJug & " AND idDemarcacion = ?"
-                            lParams.Add(Trim(cb_idDemarcacion.SelectedItem.indice))
+                            If cb_idDemarcacion.SelectedItem IsNot Nothing Then
+                                sqlJug = sqlJug & " AND idDemarcacion = ?"
+                                lParams.Add(Trim(cb_idDemarcacion.SelectedItem.indice))
+                            End If
                     End Select
 
                     tbJug = New DataTable
