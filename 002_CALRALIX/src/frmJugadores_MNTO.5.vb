@@ -25,9 +25,9 @@ Partial Public Class frmJugadores_MNTO
 
         RsTabla = New DataTable
         Try
-            Dim sqlCommand As New Odbc.OdbcDataAdapter(sSQL, odbcMysql)
-            sqlCommand.Fill(RsTabla)
-            sqlCommand.Dispose()
+            Using sqlCommand As New Odbc.OdbcDataAdapter(sSQL, odbcMysql)
+                sqlCommand.Fill(RsTabla)
+            End Using
         Catch ex As Exception
             MsgBox(", sqltmp = " & sSQL & ". Err: " & ex.ToString)
             Exit Sub
@@ -212,7 +212,12 @@ Partial Public Class frmJugadores_MNTO
             Select Case varibles_Publices.CodigoDeporte
                 Case 73, 173
                     If Trim(txt_Dorsal.Text) <> "" Then
-                        sSQL = sSQL + ",DorsalSeleccion=" & Trim(RsTabla.Rows(0)("Dorsal"))
+                        sSQL = sSQL + ",DorsalSeleccion=?"
+                        If sMovimiento = "CE" AndAlso Trim(txt_DorsalNuevo.Text) <> "" Then
+                            sqlExecute.Parameters.AddWithValue("@DorsalSeleccion", Trim(txt_DorsalNuevo.Text))
+                        Else
+                            sqlExecute.Parameters.AddWithValue("@DorsalSeleccion", Trim(txt_Dorsal.Text))
+                        End If
                     End If
             End Select
             sSQL = sSQL + " WHERE idJugador = " & nid.ToString
@@ -473,6 +478,8 @@ Partial Public Class frmJugadores_MNTO
         Catch ex As Exception
             MsgBox("sql = " & Trim(sSQL) & ", Err: " & ex.ToString)
             Exit Sub
+        Finally
+            sqlExecute.Dispose()
         End Try
     End Sub
 
