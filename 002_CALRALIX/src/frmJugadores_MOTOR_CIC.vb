@@ -407,7 +407,7 @@ Public Class frmJugadores_MOTOR_CIC
     Private Sub txtnbEquipo_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtnbEquipo.KeyPress
 
         ' Typing a team name opens the team list if it is closed.
-        If Trim(txtnbEquipo.Text) <> "" AndAlso dgvEqu.Visible = False Then dgvEqu.Visible = True
+        If (Trim(txtnbEquipo.Text) <> "" OrElse (Not Char.IsControl(e.KeyChar) AndAlso Not Char.IsWhiteSpace(e.KeyChar))) AndAlso dgvEqu.Visible = False Then dgvEqu.Visible = True
 
     End Sub
 
