@@ -64,6 +64,11 @@ Public Class frmJugadores_SEL
         Dim sCondicion As String
 
 
+        If Trim(txtidEquipo.Text) = "" Then
+            MsgBox("DEBE DE ELEGIR UNA SELECCIÓN", MsgBoxStyle.Exclamation, "")
+            Exit Sub
+        End If
+
         Me.Cursor = Cursors.AppStarting
 
         sCondicion = ""
@@ -288,6 +293,7 @@ Public Class frmJugadores_SEL
 
     Private Sub btnAñadirTodos_Click(sender As Object, e As EventArgs) Handles btnAñadirTodos.Click
         Pasar_Datos_de_Grid_a_Grid(dgvMnto, dgvMntoCOM, -1, 5, "Eliminar")
+        Actualizar_Totales()
     End Sub
 
     Public Sub Actualizar_Totales()
@@ -544,7 +550,7 @@ Public Class frmJugadores_SEL
     End Sub
 
     Private Sub txtnbEquipo_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtnbEquipo.KeyPress
-        If Trim(txtnbEquipo.Text) <> "" Then
+        If Trim(txtnbEquipo.Text) <> "" OrElse (Not Char.IsControl(e.KeyChar) AndAlso Not Char.IsWhiteSpace(e.KeyChar)) Then
             If Not dgvEqu.Visible Then
                 dgvEqu.Visible = True
             End If
