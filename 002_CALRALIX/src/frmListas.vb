@@ -48,6 +48,8 @@ Public Class frmListas
             Select Case Nivel_Usuario
                 Case 99
                     btnEliminar.Enabled = True
+                Case Else
+                    btnEliminar.Enabled = False
             End Select
 
         End If
@@ -211,10 +213,12 @@ Public Class frmListas
                 comm.Parameters.AddWithValue("@idLista", txt_idLista.Text)
             End If
             comm.ExecuteNonQuery()
+            bResult = True
         Catch ex As Exception
             MsgBox("sql = " & Trim(sql) & ", Err: " & ex.ToString)
         End Try
 
+        Return bResult
     End Function
 
     Private Sub cb_idTipoLista_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cb_idTipoLista.SelectedIndexChanged
@@ -231,8 +235,9 @@ Public Class frmListas
 
     Private Sub btnAceptar_Click(sender As Object, e As EventArgs) Handles btnAceptar.Click
         If Chequear_Campos("A") Then
-            Grabar_Lista("A")
-            Refrescar_Formulario("A", "LISTA")
+            If Grabar_Lista("A") Then
+                Refrescar_Formulario("A", "LISTA")
+            End If
         End If
     End Sub
 
@@ -242,8 +247,9 @@ Public Class frmListas
 
     Private Sub btnModificar_Click(sender As Object, e As EventArgs) Handles btnModificar.Click
         If Chequear_Campos("M") Then
-            Grabar_Lista("M")
-            Refrescar_Formulario("M", "LISTA")
+            If Grabar_Lista("M") Then
+                Refrescar_Formulario("M", "LISTA")
+            End If
         End If
     End Sub
 
@@ -265,8 +271,6 @@ Public Class frmListas
             MsgBox("sql = " & Trim(sql) & ", Err: " & ex.ToString)
             Exit Sub
         End Try
-
-        MsgBox("LISTA ELIMINADA", MsgBoxStyle.Information, "")
 
         Refrescar_Formulario("B", "LISTA")
 
