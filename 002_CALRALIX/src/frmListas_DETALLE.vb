@@ -149,6 +149,10 @@ Public Class frmListas_DETALLE
     End Sub
 
     Private Sub dgvMnto_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvMnto.CellContentClick
+        ' Header cells raise this event with RowIndex -1.
+        If e.RowIndex < 0 Then
+            Exit Sub
+        End If
         If frmLST.cb_idTipoProtagonista.SelectedItem.indice = 1 Then
             Select Case e.ColumnIndex
                 Case 2
@@ -175,12 +179,22 @@ Public Class frmListas_DETALLE
         Next
     End Sub
 
+    Private Sub Deshacer_Transaccion(tr As OdbcTransaction)
+        If tr Is Nothing Then Exit Sub
+        Try
+            tr.Rollback()
+        Catch
+        End Try
+        tr.Dispose()
+    End Sub
+
     Private Sub btnActualizar_Click(sender As Object, e As EventArgs) Handles btnActualizar.Click
         Dim sql As String
         Dim valores As List(Of String)
 
         Dim dTableGrid As DataTable
         Dim iGrid As Short
+        Dim tr As OdbcTransaction = Nothing
 
         ' An empty grid can still be saved after confirmation, which leaves the list with no
         ' items.
@@ -192,17 +206,19 @@ Public Class frmListas_DETALLE
         End If
 
         ' Saving replaces the whole list: all stored items go first, then each grid row is written
-        ' again. Each statement commits on its own, so an error stops the loop after the delete,
-        ' with only the earlier rows written back.
+        ' again. All statements run in one transaction, so an error undoes the whole save.
         sql = "DELETE FROM Listas_Items"
         sql = sql & " WHERE idLista = ?"
         valores = New List(Of String)
         valores.Add(Trim(frmLST.txt_idLista.Text))
         Try
-            Dim cmd As New OdbcCommand(sql, odbcMysql)
-            Agregar_Parametros(cmd, valores)
-            cmd.ExecuteNonQuery()
+            tr = odbcMysql.BeginTransaction()
+            Using cmd As New OdbcCommand(sql, odbcMysql, tr)
+                Agregar_Parametros(cmd, valores)
+                cmd.ExecuteNonQuery()
+            End Using
         Catch ex As Exception
+            Deshacer_Transaccion(tr)
             MsgBox("sql = " & Trim(sql) & ", Err: " & ex.ToString)
             Exit Sub
         End Try
@@ -228,10 +244,12 @@ Public Class frmListas_DETALLE
             dTableGrid = New DataTable
             Try
                 Dim ad As New OdbcDataAdapter(sql, odbcMysql)
+                ad.SelectCommand.Transaction = tr
                 Agregar_Parametros(ad.SelectCommand, valores)
                 ad.Fill(dTableGrid)
                 ad.Dispose()
             Catch ex As Exception
+                Deshacer_Transaccion(tr)
                 MsgBox(", sqltmp = " & sql & ". Err: " & ex.ToString)
                 Exit Sub
             End Try
@@ -283,15 +301,26 @@ Public Class frmListas_DETALLE
             dTableGrid = Nothing
 
             Try
-                Dim cmd As New OdbcCommand(sql, odbcMysql)
-                Agregar_Parametros(cmd, valores)
-                cmd.ExecuteNonQuery()
+                Using cmd As New OdbcCommand(sql, odbcMysql, tr)
+                    Agregar_Parametros(cmd, valores)
+                    cmd.ExecuteNonQuery()
+                End Using
             Catch ex As Exception
+                Deshacer_Transaccion(tr)
                 MsgBox("sql = " & Trim(sql) & ", Err: " & ex.ToString)
                 Exit Sub
             End Try
 
         Next iGrid
+
+        Try
+            tr.Commit()
+        Catch ex As Exception
+            Deshacer_Transaccion(tr)
+            MsgBox("Err: " & ex.ToString)
+            Exit Sub
+        End Try
+        tr.Dispose()
 
 
         MsgBox("LISTA ACTUALIZADA", MsgBoxStyle.Information, "")
