@@ -35,8 +35,12 @@ Public Class frmOtros_Calendario_Ranking
 
         Dim fec As Date
 
-        ' The string is day-first and CDate reads it by the current culture; a non-numeric season
-        ' or a day that doesn't exist in January throws here.
+        ' The string is day-first and CDate reads it by the current culture; the season must be
+        ' four digits and the string a valid date before it is converted.
+        If Not txt_Temporada.Text Like "####" OrElse Not IsDate(Trim(cb_dias.SelectedItem.indice) & "/01/" & txt_Temporada.Text) Then
+            MsgBox("LA TEMPORADA DEBE SER UN AÑO DE CUATRO CIFRAS", vbOKOnly + vbExclamation, "")
+            Exit Sub
+        End If
         fec = CDate(Trim(cb_dias.SelectedItem.indice) & "/01/" & txt_Temporada.Text)
 
         If Not fec.DayOfWeek = DayOfWeek.Monday And Not fec.DayOfWeek = DayOfWeek.Tuesday Then
