@@ -10,7 +10,7 @@ Public Class frmPresidentes
     End Sub
     Private Sub btnAceptar_Click(sender As Object, e As EventArgs) Handles btnAceptar.Click
         If Chequear_Campos("A") Then
-            Call Grabar_Presidente("A")
+            If Not Grabar_Presidente("A") Then Exit Sub
             Refrescar_Formulario("A", "PRESIDENTE")
             Select Case iProcedencia
                 Case 4
@@ -84,7 +84,7 @@ Public Class frmPresidentes
     End Sub
     Private Sub btnModificar_Click(sender As Object, e As EventArgs) Handles btnModificar.Click
         If Chequear_Campos("M") Then
-            Call Grabar_Presidente("M")
+            If Not Grabar_Presidente("M") Then Exit Sub
             Refrescar_Formulario("M", "PRESIDENTE")
             Select Case iProcedencia
                 Case 4 : Me.Close()
@@ -106,7 +106,6 @@ Public Class frmPresidentes
             Exit Sub
         End Try
 
-        MsgBox("PRESIDENTE ELIMINADO", MsgBoxStyle.Information)
         Call Refrescar_Formulario("B", "PRESIDENTE")
     End Sub
 
@@ -322,6 +321,7 @@ Public Class frmPresidentes
             MsgBox("sql = " + Trim(sSql) + ", Err: " + ex.ToString)
             Exit Function
         End Try
+        Grabar_Presidente = True
 
     End Function
 
