@@ -215,12 +215,13 @@ Public Class frmRangos
             Dim resulT As New DataTable
 
             Try
-                Dim comdSel As New OdbcCommand(sql_Tmp, Modulos_Connection_String_odbc.odbcMysql)
-                comdSel.Parameters.AddWithValue("p0", sTabla)
-                comdSel.Parameters.AddWithValue("p1", sDep)
-                Dim adpt As New OdbcDataAdapter(comdSel)
-                adpt.Fill(resulT)
-                adpt.Dispose()
+                Using comdSel As New OdbcCommand(sql_Tmp, Modulos_Connection_String_odbc.odbcMysql)
+                    comdSel.Parameters.AddWithValue("p0", sTabla)
+                    comdSel.Parameters.AddWithValue("p1", sDep)
+                    Dim adpt As New OdbcDataAdapter(comdSel)
+                    adpt.Fill(resulT)
+                    adpt.Dispose()
+                End Using
             Catch ex As Exception
                 MsgBox(", sqltmp = " & sql_Tmp & ". Err: " & ex.ToString)
                 Exit Sub
@@ -262,11 +263,12 @@ Public Class frmRangos
             resulT = Nothing
 
             Try
-                Dim comd As New OdbcCommand(sql_Tmp, Modulos_Connection_String_odbc.odbcMysql)
-                For iPar As Integer = 0 To valores.Length - 1
-                    comd.Parameters.AddWithValue("p" & CStr(iPar), valores(iPar))
-                Next
-                comd.ExecuteNonQuery()
+                Using comd As New OdbcCommand(sql_Tmp, Modulos_Connection_String_odbc.odbcMysql)
+                    For iPar As Integer = 0 To valores.Length - 1
+                        comd.Parameters.AddWithValue("p" & CStr(iPar), valores(iPar))
+                    Next
+                    comd.ExecuteNonQuery()
+                End Using
             Catch ex As Exception
                 MsgBox("sql = " & Trim(sql_Tmp) & ", Err: " & ex.ToString)
                 Exit Sub
@@ -309,6 +311,8 @@ Public Class frmRangos
         End Try
 
         Dim irow As Integer
+
+        dgvMnto.Columns(1).Visible = True
 
         For irow = 0 To resulT.Rows.Count - 1
 
