@@ -79,8 +79,10 @@ Public Class frmServicios
             Me.MdiChildren(i).Show()
         Next i
 
-        Formulario.Top = 0
-        Formulario.Left = 0
+        For i = 0 To Me.MdiChildren.Length - 1
+            Me.MdiChildren(i).Top = 0
+            Me.MdiChildren(i).Left = 0
+        Next i
         Me.Cursor = System.Windows.Forms.Cursors.Default
 
     End Sub
