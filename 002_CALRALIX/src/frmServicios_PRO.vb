@@ -129,9 +129,8 @@ Public Class frmServicios_PRO
         If bSalir = True Then
             Dim bGrabado = Grabar_Producto("A")
 
-            ' The confirmation is shown whenever validation passed, whatever Grabar_Producto
-            ' returned.
-            Call Refrescar_Formulario("A", "PRODUCTO")
+            ' The confirmation is shown only when Grabar_Producto saved the product.
+            If bGrabado Then Call Refrescar_Formulario("A", "PRODUCTO")
         End If
 
 
@@ -146,7 +145,7 @@ Public Class frmServicios_PRO
 
             Dim bGrabado As Boolean = Grabar_Producto("M")
 
-            Call Refrescar_Formulario("M", "PRODUCTO")
+            If bGrabado Then Call Refrescar_Formulario("M", "PRODUCTO")
 
         End If
 
@@ -174,7 +173,7 @@ Public Class frmServicios_PRO
         End Try
 
         '-------------------- elimina la fila del datagrid ----------------------------
-        Me.dgvMnto.Rows.RemoveAt(iRowItem)
+        If iRowItem >= 0 AndAlso iRowItem < Me.dgvMnto.Rows.Count Then Me.dgvMnto.Rows.RemoveAt(iRowItem)
 
         '----------------------------------- Refresca y limpia el formulario ---------------------------------------
         Call Refrescar_Formulario("B", "PRODUCTO")
@@ -400,6 +399,8 @@ Public Class frmServicios_PRO
             Exit Function
 
         End Try
+
+        Return True
     End Function
     Public Sub Refrescar_Formulario(ByVal sMovimiento As String, ByVal sTitulo As String)
 
