@@ -142,10 +142,10 @@ Public Class frmServicios_SER_CON
 
             For iReg = 0 To dtTmp.Rows.Count - 1
                 wClave = Trim(dtTmp.Rows(iReg).Item("idProducto"))
-                wClave = wClave & Trim(dtTmp.Rows(iReg).Item("idCompe"))
-                wClave = wClave & Trim(dtTmp.Rows(iReg).Item("idCliente"))
-                wClave = wClave & Trim(dtTmp.Rows(iReg).Item("TablaXml"))
-                wClave = wClave & Trim(dtTmp.Rows(iReg).Item("idEquipo"))
+                wClave = wClave & "|" & Trim(dtTmp.Rows(iReg).Item("idCompe"))
+                wClave = wClave & "|" & Trim(dtTmp.Rows(iReg).Item("idCliente"))
+                wClave = wClave & "|" & Trim(dtTmp.Rows(iReg).Item("TablaXml"))
+                wClave = wClave & "|" & Trim(dtTmp.Rows(iReg).Item("idEquipo"))
                 ' ************************************
                 ' Si es igual, lo añadimos
                 ' ************************************
@@ -396,11 +396,13 @@ Public Class frmServicios_SER_CON
             sql = sql & " WHERE idServicio = ?"
             sId = Trim(dgvSer.Item("idServicio", iReg).Value)
             Try
-                Dim com As New Odbc.OdbcCommand(sql, odbcMysql)
-                com.Parameters.AddWithValue("@idServicio", sId)
-                com.ExecuteNonQuery()
+                Using com As New Odbc.OdbcCommand(sql, odbcMysql)
+                    com.Parameters.AddWithValue("@idServicio", sId)
+                    com.ExecuteNonQuery()
+                End Using
                 iBor = iBor + 1
             Catch ex As Exception
+                Me.Cursor = Cursors.Default
                 MsgBox("sql = " & Trim(sql) & ", Err: " & ex.ToString)
                 Exit Sub
             End Try
