@@ -10,6 +10,9 @@ Imports CALRALIX.Modulos_Connection_String_odbc
 ''' </summary>
 Public Class frmTelevisiones_PROG
 
+    ' True only when the last Grabar_Datos_Entrada call wrote the row.
+    Private bGrabado As Boolean
+
 
 
     ''' <summary>
@@ -242,6 +245,7 @@ Public Class frmTelevisiones_PROG
     ''' calendar, and the lookups further down then overwrite them with the stored values.
     ''' </summary>
     Private Sub dgvProg_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvProg.CellClick
+        If dgvProg.CurrentCell Is Nothing Then Exit Sub
         iRowProgTV = dgvProg.CurrentCell.RowIndex
         Call Limpiar_Campos_Todos()
 
@@ -530,6 +534,7 @@ Public Class frmTelevisiones_PROG
     Private Sub btnAñadir_Click(sender As Object, e As EventArgs) Handles btnAñadir.Click
         If Chequear_Campos_Entrada("A") = True Then
             Call Grabar_Datos_Entrada("A", 0)
+            If Not bGrabado Then Exit Sub
 
             Sacar_Programacion_Fechas(Modulos_Funciones_MIRARIX.Formatear_Fechas(txtFec.Text, "D-M-A", "AMD"))
             Call Limpiar_Campos()
@@ -551,6 +556,7 @@ Public Class frmTelevisiones_PROG
         Dim dt As DataTable
 
 
+        bGrabado = False
         sqlTmp = "SELECT * FROM TelevisionesProgramacion"
         sqlTmp = sqlTmp & " WHERE idProgramacion = " & Trim(idProgramacion)
         '-------------------------------------------------------
@@ -663,6 +669,7 @@ Public Class frmTelevisiones_PROG
         Try
             Dim cmdInsert As New Odbc.OdbcCommand(sqlTmp, Modulos_Connection_String_odbc.odbcMysql)
             cmdInsert.ExecuteNonQuery()
+            bGrabado = True
         Catch ex As Exception
             MsgBox("sql = " & Trim(sqlTmp) & ", Err: " & ex.ToString)
             Exit Sub
@@ -675,6 +682,7 @@ Public Class frmTelevisiones_PROG
     Private Sub btnModificar_Click(sender As Object, e As EventArgs) Handles btnModificar.Click
         If Chequear_Campos_Entrada("A") = True Then
             Call Grabar_Datos_Entrada("M", Trim(txtIdProgra.Text))
+            If Not bGrabado Then Exit Sub
             MsgBox("EVENTO MODIFICADO", MsgBoxStyle.Information, "")
 
             ' Reloads the day of the edited date, which may differ from the row's old date.
@@ -703,6 +711,7 @@ Public Class frmTelevisiones_PROG
         Finally
         End Try
         MsgBox("EVENTO ELIMINADO", MsgBoxStyle.Information, "")
+        Sacar_Programacion_Fechas(Modulos_Funciones_MIRARIX.Formatear_Fechas(txtFec.Text, "D-M-A", "AMD"))
         Limpiar_Campos_Todos()
 
     End Sub
@@ -732,7 +741,7 @@ Public Class frmTelevisiones_PROG
                     MsgBox("DEBE INTRODUCIR UNA COMPETICIÓN", MsgBoxStyle.Exclamation, "")
                     Exit Function
                 End If
-                If cbCal.SelectedIndex < 0 Then
+                If cbCal.SelectedIndex < 0 OrElse cbCal.SelectedItem.indice = -99 Then
                     MsgBox("DEBE INTRODUCIR UN EVENTO", MsgBoxStyle.Exclamation, "")
                     Exit Function
                 End If
