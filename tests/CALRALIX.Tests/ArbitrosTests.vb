@@ -81,4 +81,25 @@ Public Class ArbitrosTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub A3_modificar_lee_las_observaciones_y_guarda_el_colegio_vaciado()
+        Using mdi = Abrir_Arbitros("INSERT INTO Arbitros (idArbitro, nbArbitro, ncArbitro, idDeporte, Pais, Division, FechaNac, Colegio, Observaciones) VALUES (997001, 'TESTCJB UNO', 'TESTCJB UNO COMPLETO', 997, 'ESP', 1, '19851010', 'GALLEGO', 'FIFA')"), m As New EquiposTests.Mensajes
+            Try
+                Caja_Visible(mdi.txtDep, 200)
+                Dim frm As frmArbitros_MNTO = frmArb_MNTO
+                frm.txt_nbArbitro.Text = "TESTCJB UNO"
+                frm.btnBuscar.PerformClick()
+                EquiposTests.Clic(frm.dgvMnto, EquiposTests.Fila(frm.dgvMnto, "idArbitro", 997001))
+                Assert.Equal("FIFA", frm.txt_Observaciones.Text)
+                ' The college is emptied: the update stores it empty and keeps the observations.
+                frm.txt_Colegio.Text = ""
+                frm.btnModificar.PerformClick()
+                Assert.Equal("FIFA:", Valor("SELECT CONCAT(Observaciones, ':', Colegio) FROM Arbitros WHERE idArbitro = 997001"))
+                Assert.Equal({"ÁRBITRO MODIFICADO"}, m.Textos)
+            Finally
+                Borrar_Arbitros()
+            End Try
+        End Using
+    End Sub
+
 End Class

@@ -79,6 +79,24 @@ Public Class CompeticionesGenerarTests
     End Sub
 
     <Fact>
+    Public Sub C8_la_liga_no_borra_la_plantilla_de_un_equipo_que_solo_juega_la_copa()
+        Using mdi = Abrir_Generar(1), msg As New EquiposTests.Mensajes
+            Try
+                Dim gen As frmCompeticiones_GENERAR = frmCom_GEN
+                ' TRES plays only the cup of the same season (992) and already has its squad there.
+                Ejecutar("INSERT INTO EquiposTemporadas (idCompe, idEquipo, nbEquipoTem, Division, Temporada) VALUES (992602, 992603, 'TESTCJD TRES', 1, 2099)")
+                Ejecutar("INSERT INTO EquiposPlantillas (idTemporada, idEquipo, idJugador, idEquipoPlantilla, Dorsal, idEstado) VALUES (992, 992603, 992603, 992603, 5, 0)")
+                Pasar_Equipo(gen.dgvEqu, 992601)
+                gen.btnAceptar.PerformClick()
+                Assert.Contains("COMPETICIÓN GENERADA", msg.Textos)
+                Assert.Equal("992601:7 992603:5", Leer("SELECT GROUP_CONCAT(idEquipo, ':', Dorsal ORDER BY idEquipo SEPARATOR ' ') FROM EquiposPlantillas WHERE idTemporada = 992"))
+            Finally
+                Borrar_Filas()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub C8_selecciones_sin_jugadores_salvo_con_la_casilla_y_con_el_dorsal_de_seleccion()
         Using mdi = Abrir_Generar(2), msg As New EquiposTests.Mensajes
             Try

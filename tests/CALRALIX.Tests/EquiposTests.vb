@@ -236,6 +236,35 @@ Public Class EquiposTests
     End Sub
 
     <Fact>
+    Public Sub E8_lo_editado_se_graba_en_el_equipo_cargado_aunque_se_pulse_otro_en_equipaciones()
+        Crear_Filas()
+        Ejecutar("INSERT INTO Equipos (idEquipo, nbEquipo, abrEquipo, idDeporte, Division, idTipoEquipo, Pais) VALUES (997001, 'TESTCJB OTRO', 'TCO', 997, 1, 1, 'ESP')")
+        Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoCompe, idTipoEquipo, Temporada) VALUES (997001, 997, 'TESTCJB LIGA', 0, 1, 1, 2030)")
+        Ejecutar("INSERT INTO EquiposTemporadas (idCompe, idEquipo, nbEquipoTem, Division) VALUES (997001, 997000, 'TESTCJB', 1), (997001, 997001, 'TESTCJB OTRO', 1)")
+        Ejecutar("INSERT INTO Calendario (idCompe, idCal, idLoc, idVis) VALUES (997001, 1, 997000, 997001)")
+        Using mdi = Abrir_Equipos(), m As New Mensajes
+            Try
+                mdi.menufrmEqu_COMPE.PerformClick()
+                Dim frm As frmEquipos_COMPE = frmEqu_COMPE
+                Clic(frm.dgvEqu, Fila(frm.dgvEqu, "idEquipo", 997000), 1, "OnCellContentClick")
+                frm.dgvCom.CurrentCell = frm.dgvCom("Division", 0)
+                frm.dgvCom.BeginEdit(False)
+                frm.dgvCom("nbEquipoTem", 0).Value = "TESTCJB 2030"
+                ' A look at the other team's kits before saving.
+                mdi.menufrmEqu_EQUIPACION.PerformClick()
+                Clic(frmEqu_EQUIPACION.dgvEqu, Fila(frmEqu_EQUIPACION.dgvEqu, "idEquipo", 997001))
+                mdi.menufrmEqu_COMPE.PerformClick()
+                frm.Btn_Salvar.PerformClick()
+                Assert.Equal("Datos salvados.", m.Textos.Last())
+                Assert.Equal("TESTCJB 2030", Valor("SELECT nbEquipoTem FROM EquiposTemporadas WHERE idCompe = 997001 AND idEquipo = 997000"))
+                Assert.Equal("TESTCJB OTRO", Valor("SELECT nbEquipoTem FROM EquiposTemporadas WHERE idCompe = 997001 AND idEquipo = 997001"))
+            Finally
+                Borrar_Filas()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Rangos_sin_rango_o_con_el_rango_lleno_no_graban_el_equipo()
         Crear_Filas()
         Using mdi = Abrir_Equipos(), m As New Mensajes

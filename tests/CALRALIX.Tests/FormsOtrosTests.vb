@@ -217,4 +217,20 @@ Public Class FormsOtrosTests
         Assert.Equal({"frmConceptos", "frmRangos", "frmAlias=frmALI", "frmOtros_Calendario_Ranking"}, abiertos.ToArray())
     End Sub
 
+    <Fact>
+    Public Sub Conceptos_aceptar_sin_tipo_pide_el_tipo()
+        Conectar()
+        Using msg As New EquiposTests.Mensajes, frm As New frmConceptos
+            frm.Show()
+            Assert.True(frm.GrupoTipos.Visible)
+            frm.txtDescri.Text = "TEST10 SIN TIPO"
+            frm.btnAceptar.PerformClick()
+            frm.cbTabla.SelectedIndex = eTabla.ConceptosDeportes
+            frm.cbDep.SelectedIndex = 0
+            frm.txtDescri.Text = "TEST10 SIN TIPO"
+            frm.btnAceptar.PerformClick()
+            Assert.Equal({"HAY QUE ELEGIR UN TIPO.", "HAY QUE ELEGIR UN TIPO."}, msg.Textos)
+        End Using
+    End Sub
+
 End Class

@@ -109,9 +109,33 @@ Public Class JugadoresMotorTests
                 Assert.True(bBotones)
                 Assert.Contains("ACTUALIZACIÓN REALIZADA", msg.Textos)
                 Assert.Equal(21, iDorsal)
-                Assert.Equal("993802 993803", sCorren)
+                ' ANA's new dorsal 21 flags her to run as well: the flag follows the dorsal typed.
+                Assert.Equal("993801 993802 993803", sCorren)
                 ' Dorsal 21 and the tick were saved, then "Inicializar" set every dorsal of the sport to 0.
-                Assert.Equal("993801:0:0 993802:0:1 993803:0:1", Leer("SELECT GROUP_CONCAT(idJugador, ':', Dorsal, ':', idDemarcacion ORDER BY idJugador SEPARATOR ' ') FROM Jugadores WHERE idJugador BETWEEN 993801 AND 993803"))
+                Assert.Equal("993801:0:1 993802:0:1 993803:0:1", Leer("SELECT GROUP_CONCAT(idJugador, ':', Dorsal, ':', idDemarcacion ORDER BY idJugador SEPARATOR ' ') FROM Jugadores WHERE idJugador BETWEEN 993801 AND 993803"))
+            Finally
+                Borrar_Filas()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J9_no_corren_quita_el_corredor_con_dorsal_de_la_proxima_carrera()
+        Using mdi = Abrir_Ciclismo(), msg As New EquiposTests.Mensajes
+            Try
+                mdi.menuFrmJUG_Motor.PerformClick()
+                ' CARLA (dorsal 31, running) is taken off the next race with "No corren" and saved.
+                Using JugadoresCambioTests.Al_Abrir(Of frmJugadores_DORSAL)(
+                    Sub(dlg)
+                        Elegir(dlg.cbTipoEquipo, 1)
+                        EquiposTests.Clic(dlg.dgvEqu, EquiposTests.Fila(dlg.dgvEqu, "idEquipo", 993802))
+                        dlg.btnNoCorren.PerformClick()
+                        dlg.btnActualizar.PerformClick()
+                    End Sub)
+                    GetType(frmJugadores_MOTOR_CIC).GetMethod("btnCambioDorsales_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmJug_MOTOR, {Nothing, EventArgs.Empty})
+                End Using
+                Assert.Contains("ACTUALIZACIÓN REALIZADA", msg.Textos)
+                Assert.Equal("993803:0:0", Leer("SELECT CONCAT(idJugador, ':', Dorsal, ':', idDemarcacion) FROM Jugadores WHERE idJugador = 993803"))
             Finally
                 Borrar_Filas()
             End Try

@@ -311,6 +311,30 @@ Public Class ServiciosTests
         End Try
     End Sub
 
+    ''' <summary>S6: two services whose competition and client ids run together the same way (996001 + 99601 and 99600 + 199601) are not duplicates, and "Borrar" leaves both.</summary>
+    <Fact>
+    Public Sub S6_duplicados_no_confunde_ids_que_se_leen_igual_juntos()
+        Crear_Filas()
+        Servicio(9960001, 996001, 99601)
+        Servicio(9960005, 99600, 199601)
+        Try
+            Using msg As New EquiposTests.Mensajes, mdi = Abrir_Servicios()
+                En_Dialogo(Sub() mdi.Util_Servicios_Duplicados.PerformClick(),
+                           Sub(f)
+                               Dim con = DirectCast(f, frmServicios_SER_CON)
+                               Dim lista = Ids(con.dgvSer, "idServicio")
+                               Assert.DoesNotContain("9960001", lista)
+                               Assert.DoesNotContain("9960005", lista)
+                               con.btnBorrar.PerformClick()
+                           End Sub)
+                Assert.Equal(1, Contar("idServicio = 9960001"))
+                Assert.Equal(1, Contar("idServicio = 9960005"))
+            End Using
+        Finally
+            Borrar_Filas()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub S7_S10_clientes_y_competiciones_sin_servicios()
         Crear_Filas()

@@ -74,6 +74,24 @@ Public Class ExcluirTests
         Assert.Equal(0, Leer("SELECT * FROM Agencia_PartidosExcluidos WHERE idCliente = 99081 AND idCal = 1").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub Cambiar_de_deporte_olvida_el_equipo_elegido_y_los_excluidos_no_se_editan()
+        Assert.True(frm.dgvEXC.ReadOnly)
+        Clic_Celda(frm.dgvSER, 0)
+        Clic_Celda(frm.dgvCAL, Fila_Cal(1))
+        For i As Integer = 0 To frm.cbDep.Items.Count - 1
+            If frm.cbDep.Items(i).indice = 2 Then frm.cbDep.SelectedIndex = i   ' BALONCESTO: the client has no service there
+        Next
+        Assert.Equal(0, frm.dgvSER.RowCount)
+        Assert.Equal(0, frm.dgvCAL.RowCount)
+        frm.chkLoc.Checked = False   ' refilters the fixtures of the chosen team
+        Using c As New Contestador
+            frm.btn_Excluir.PerformClick()
+            Assert.Equal({"DEBES DE ELEGIR UN PARTIDO"}, c.Textos)
+        End Using
+        Assert.Equal(0, Leer("SELECT * FROM Agencia_PartidosExcluidos WHERE idCliente = 99081").Rows.Count)
+    End Sub
+
     Private Function Fila_Cal(idCal As Integer) As Integer
         For i As Integer = 0 To frm.dgvCAL.RowCount - 1
             If CInt(frm.dgvCAL("idCal", i).Value) = idCal Then Return i

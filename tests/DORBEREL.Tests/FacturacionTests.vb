@@ -148,6 +148,32 @@ Public Class FacturacionTests
     End Sub
 
     <Fact>
+    Public Sub J33_Modelo190_con_NIE_nombre_largo_y_sin_CP_mantiene_las_posiciones()
+        Dim sFichero = "c:\Drasara\Doc\Hacienda_Modelo_190_2032.txt"
+        File.Delete(sFichero)
+        Ejecutar("INSERT INTO Agencia_Colaboradores (idColaborador, Nombre, Apellido1, Apellido2, NIF, Cuenta, Direccion, Localidad, CP, Provincia, Tipo) VALUES " &
+                 "(29704, 'Maximiliano', 'Fernandez-Villaverde', 'Castellanos de la Torre', 'X1234567L', '2100-0418-45-0200051332', 'Calle Luna 4', 'Madrid', '', '', 1)")
+        Ejecutar("INSERT INTO Agencia_Planificacion (idCompe, idCal, idCliente, nbLoc, nbVis, Fecha, FechaPago, idEstado, SiglasProducto, idTipoProducto, idColaborador, idColaboradorPago, PrecioColab, chkPagar, PorIRPF, PrecioCli, chkCobrar) VALUES " &
+                 "(9971, 4, 9971, 'Local D', 'Visit D', '20320724', '203207', 7, 'T7C', 1, 29704, 29704, 20, 1, 15, 70, 1)")
+        Using c As New Contestador With {.Paso = Sub(f)
+                                                     If f.Text = "MODELO 190" Then
+                                                         f.Controls.OfType(Of TextBox)().First().Text = "2032"
+                                                         f.DialogResult = DialogResult.OK
+                                                     End If
+                                                 End Sub}
+            Dim frm = Buscar(1, 190)
+            frm.btn_modelo190.PerformClick()
+            Assert.StartsWith("FICHERO GENERADO", c.Textos.Last())
+        End Using
+        Dim lineas = File.ReadAllLines(sFichero)
+        Assert.Equal(4, lineas.Length)
+        Assert.All(lineas, Sub(l) Assert.Equal(500, l.Length))
+        Dim sMax = lineas.Single(Function(l) l.Substring(17, 9) = "X1234567L")
+        ' the name is cut to its 40 positions and the empty province is zero-filled: G01 and the amounts keep their place
+        Assert.Equal("X1234567L" & Space(9) & "FERNANDEZ-VILLAVERDE CASTELLANOS DE LA T" & "00G01 00000000020000000000000300 ", sMax.Substring(17, 91))
+    End Sub
+
+    <Fact>
     Public Sub J34_Cartas_rellena_la_plantilla_IRPF_para_cada_colaborador_del_190()
         Dim sAna = "C:\Drasara\Doc\cartas\NIF\12345678Z_Cronista Siete, Ana.rtf"
         Dim sLuis = "C:\Drasara\Doc\cartas\NIF\87654321X_Fotógrafo Siete, Luis.rtf"
@@ -183,6 +209,23 @@ Public Class FacturacionTests
     End Sub
 
     <Fact>
+    Public Sub Barra_de_estado_no_cuenta_las_filas_de_totales()
+        Assert.Equal("Servicios: 5", Buscar(1, 202).StatusStrip_BASE.Text)
+        Assert.Equal("Colaboradores: 3", Buscar(1, 201).StatusStrip_COL.Text)
+    End Sub
+
+    <Fact>
+    Public Sub J30_Clientes_con_nombre_prefijo_de_otro_quedan_juntos()
+        Ejecutar("UPDATE Agencia_Clientes SET PrecioFijo = 100 WHERE idCliente = 9971")
+        Ejecutar("INSERT INTO Agencia_Clientes (idCliente, nbCliente, PrecioFijo) VALUES (9973, 'Cliente Siete A B', 50)")
+        Dim frm = Buscar(0, 1)
+        Assert.Equal(1, frm.dgvFac.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells(0).Value) = "Cliente Siete A"))
+        Dim a = Fila(frm, "Cliente Siete A")
+        ' the fixed fee, 90 and 50, 90, 70, then the subtotal
+        Assert.Equal({"Crónicas Deportivas del Mes", "400,00"}, {CStr(frm.dgvFac(3, a).Value), CStr(frm.dgvFac(4, a + 5).Value)})
+    End Sub
+
+    <Fact>
     Public Sub Meses_al_reves_no_busca()
         Using c As New Contestador()
             Dim frm = Buscar(1, 201, "08-2032", "07-2032")
@@ -194,8 +237,8 @@ Public Class FacturacionTests
 
     Private Shared Sub Borrar_Filas()
         Ejecutar("DELETE FROM Agencia_Planificacion WHERE idCompe = 9971")
-        Ejecutar("DELETE FROM Agencia_Colaboradores WHERE idColaborador IN(29701, 29702, 29703)")
-        Ejecutar("DELETE FROM Agencia_Clientes WHERE idCliente IN(9971, 9972)")
+        Ejecutar("DELETE FROM Agencia_Colaboradores WHERE idColaborador IN(29701, 29702, 29703, 29704)")
+        Ejecutar("DELETE FROM Agencia_Clientes WHERE idCliente IN(9971, 9972, 9973)")
         Ejecutar("DELETE FROM Agencia_Productos WHERE idProducto IN(9971, 9972)")
     End Sub
 

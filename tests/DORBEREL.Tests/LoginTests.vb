@@ -59,6 +59,22 @@ Public Class LoginTests
         Assert.False(frm.GroupBox3.Visible)
     End Sub
 
+    <Fact>
+    Public Sub Clave_nueva_que_no_se_guarda_no_deja_entrar()
+        Using sel As New FrmSelUser()
+            sel.Show()
+            Elegir(sel, "TEST LOGIN NUEVO")
+            ' The user is removed after being picked, so the password cannot be stored.
+            Borrar_Filas()
+            sel.txtNueva.Text = "nueva1" : sel.txtConfirmar.Text = "nueva1"
+            Using c As New Contestador
+                sel.btnAceptar.PerformClick()
+                Assert.Equal({"ERROR AL LEER LA TABLA DE DOCUMENTADORES"}, c.Textos)
+            End Using
+            Assert.True(sel.Visible)
+        End Using
+    End Sub
+
     Private Shared Sub Elegir(sel As FrmSelUser, sNombre As String)
         For i As Integer = 0 To sel.cbDocumentadores.Items.Count - 1
             If sel.cbDocumentadores.Items(i).nombre = sNombre Then sel.cbDocumentadores.SelectedIndex = i
