@@ -1,4 +1,0 @@
-Partial Class frmCompeticiones_MNTO
-    Inherits System.Windows.Forms.Form
-
-End Class

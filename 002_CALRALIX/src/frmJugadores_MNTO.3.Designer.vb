@@ -1,4 +1,0 @@
-Partial Class frmJugadores_MNTO
-    Inherits System.Windows.Forms.Form
-
-End Class
