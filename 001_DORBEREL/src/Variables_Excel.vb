@@ -50,7 +50,7 @@ Module Variables_Excel
 
     '   Bordes
     Public Const xlDiagonalDown = 5
-    Public Const xlDiagonalUp = 5
+    Public Const xlDiagonalUp = 6
     '   Estilo linea bordes
     Public Const xlNone = -4142
     Public Const xlEdgeLeft = 7
