@@ -3,7 +3,7 @@ Public Class FrmPlanificar_Colaboradores
     ' 1 = COLABORADOR, 2 = FOTÓGRAFO
     ' (lo pone frmPlanificar_Opciones según el botón)
     '-----------------------------------------
-    Public iTipoColaborador As Short = 1
+    Public iTipoColaborador As Short = TIPO_COL_CRO
 
     Dim iRowCol As Integer = -1
 
@@ -23,7 +23,7 @@ Public Class FrmPlanificar_Colaboradores
         ' (3 = Corresponsal y Fotógrafo vale para los dos)
         '-----------------------------------------
         Select Case iTipoColaborador
-            Case 2
+            Case TIPO_COL_FOT
                 Me.Text = "P L A N I F I C A R     F O T Ó G R A F O"
                 Cargar_Colaboradores_Datagrid(dgvCol, " AND Historico = 0 AND Tipo IN(2, 3)")
             Case Else

@@ -42,9 +42,9 @@ Module Modulos_Excel
         End If
 
         xlsExcel.ActiveWorkbook.CheckCompatibility = False
-        ' FileFormat 56 is the Excel 97-2003 .xls format. CheckCompatibility is off so saving in
+        ' xlExcel8 is the Excel 97-2003 .xls format. CheckCompatibility is off so saving in
         ' it does not raise the compatibility dialog.
-        xlsExcel.ActiveWorkbook.SaveAs(FileName:=Trim(FicheroXls), FileFormat:=56, Password:="", WriteResPassword:="", ReadOnlyRecommended:=False, CreateBackup:=False)
+        xlsExcel.ActiveWorkbook.SaveAs(FileName:=Trim(FicheroXls), FileFormat:=xlExcel8, Password:="", WriteResPassword:="", ReadOnlyRecommended:=False, CreateBackup:=False)
 
         xlsExcel.Quit()
 
@@ -77,8 +77,7 @@ Module Modulos_Excel
         Try
         Excel_Comenzar()
 
-        ' 2 is landscape.
-        xlsExcel.ActiveSheet.PageSetup.Orientation = 2
+        xlsExcel.ActiveSheet.PageSetup.Orientation = xlLandscape
 
         iLinea_Excel = 1
 
@@ -121,7 +120,7 @@ Module Modulos_Excel
         ' iLinea_Excel is one past the last data row. For example, 10 rows put headers on row 3,
         ' data on rows 4-13, and the range ends at row 14.
         sRango = "A1:" + T_LETRAS(iMaxColum) + Trim(iLinea_Excel)
-        Excel_Tipo_Letra_Celdas(sRango, 8, False, -4105)
+        Excel_Tipo_Letra_Celdas(sRango, 8, False, xlAutomatic)
 
         ' Autofit runs before the titles are written, so the long title text does not widen column
         ' A.
@@ -141,7 +140,7 @@ Module Modulos_Excel
         ' Row 3 is reformatted after the whole-range pass, so the headers keep size 9 bold over
         ' the size 8 just applied.
         sRango = "A3:" + T_LETRAS(iMaxColum) + "3"
-        Excel_Tipo_Letra_Celdas(sRango, 9, True, -4105)
+        Excel_Tipo_Letra_Celdas(sRango, 9, True, xlAutomatic)
         Excel_Terminar(FicheroExcel)
         Catch
             Excel_Abortar()
@@ -160,7 +159,7 @@ Module Modulos_Excel
         Try
         Excel_Comenzar()
 
-        xlsExcel.ActiveSheet.PageSetup.Orientation = 2
+        xlsExcel.ActiveSheet.PageSetup.Orientation = xlLandscape
 
         iLinea_Excel = 0
 
@@ -224,7 +223,7 @@ Module Modulos_Excel
 
         ' Detail and headers always use seven columns, so the range is fixed at A:G.
         sRango = "A1:G" & Trim(iLinea_Excel)
-        Excel_Tipo_Letra_Celdas(sRango, 8, False, -4105)
+        Excel_Tipo_Letra_Celdas(sRango, 8, False, xlAutomatic)
 
         ' Autofit runs before the titles are written, so the long title text does not widen column
         ' A.
@@ -310,7 +309,7 @@ Module Modulos_Excel
         ' iNroLinea is now start+3, so this frames the record's two rows. For example, a start of
         ' 7 frames A7:G8.
         sRango = "A" & Trim(iNroLinea - 3) & ":G" & Trim(iNroLinea - 2)
-        Excel_Poner_Marcos_Celdas(sRango, 47, 47)
+        Excel_Poner_Marcos_Celdas(sRango, COLOR_MORADO, COLOR_MORADO)
 
     End Sub
 
@@ -323,7 +322,7 @@ Module Modulos_Excel
         xlsExcel.Cells(iNroLin, 1) = "ELVITRA - LISTA GENERAL DE SERVICIOS A CLIENTES"
 
         sRango = "A" & Trim(iNroLin)
-        Excel_Tipo_Letra_Celdas(sRango, 10, True, -4105)
+        Excel_Tipo_Letra_Celdas(sRango, 10, True, xlAutomatic)
 
         sRango = "A" & Trim(iNroLin + 1)
 
@@ -332,12 +331,12 @@ Module Modulos_Excel
             'Redactores
             Case 1
 
-                Excel_Tipo_Letra_Celdas(sRango, 10, True, -4105)
+                Excel_Tipo_Letra_Celdas(sRango, 10, True, xlAutomatic)
 
             'Clientes
             Case 2
 
-                Excel_Tipo_Letra_Celdas(sRango, 10, True, -4105)
+                Excel_Tipo_Letra_Celdas(sRango, 10, True, xlAutomatic)
 
             Case Else
 
@@ -397,7 +396,7 @@ Module Modulos_Excel
         iNroLin = iNroLin + 2
 
         sRango = "A" & Trim(iNroLin - 3) & ":G" & Trim(iNroLin - 2)
-        Excel_Poner_Marcos_Celdas(sRango, 3, 3)
+        Excel_Poner_Marcos_Celdas(sRango, COLOR_ROJO, COLOR_ROJO)
 
     End Sub
 
@@ -405,46 +404,44 @@ Module Modulos_Excel
 
         xlsExcel.Range(sRango).Select()
 
-        xlsExcel.Selection.Borders(5).LineStyle = -4142
+        xlsExcel.Selection.Borders(xlDiagonalDown).LineStyle = xlNone
 
-        xlsExcel.Selection.Borders(6).LineStyle = -4142
+        xlsExcel.Selection.Borders(xlDiagonalUp).LineStyle = xlNone
 
-        ' Borders 7-10 are the left, top, bottom and right edges at medium weight. Borders 11-12
-        ' are the inside vertical and horizontal lines at hairline weight.
-        With xlsExcel.Selection.Borders(7)
-            .LineStyle = 1
-            .Weight = -4138
+        With xlsExcel.Selection.Borders(xlEdgeLeft)
+            .LineStyle = xlContinuous
+            .Weight = xlMedium
             .ColorIndex = iColor_Exterior
         End With
 
-        With xlsExcel.Selection.Borders(8)
-            .LineStyle = 1
-            .Weight = -4138
+        With xlsExcel.Selection.Borders(xlEdgeTop)
+            .LineStyle = xlContinuous
+            .Weight = xlMedium
             .ColorIndex = iColor_Exterior
         End With
 
-        With xlsExcel.Selection.Borders(9)
-            .LineStyle = 1
-            .Weight = -4138
+        With xlsExcel.Selection.Borders(xlEdgeBottom)
+            .LineStyle = xlContinuous
+            .Weight = xlMedium
             .ColorIndex = iColor_Exterior
         End With
 
-        With xlsExcel.Selection.Borders(10)
-            .LineStyle = 1
-            .Weight = -4138
+        With xlsExcel.Selection.Borders(xlEdgeRight)
+            .LineStyle = xlContinuous
+            .Weight = xlMedium
             .ColorIndex = iColor_Exterior
         End With
 
         'Pone marco a las celdas
-        With xlsExcel.Selection.Borders(11)
-            .LineStyle = 1
-            .Weight = 1
+        With xlsExcel.Selection.Borders(xlInsideVertical)
+            .LineStyle = xlContinuous
+            .Weight = xlHairline
             .ColorIndex = iColor_Exterior
         End With
 
-        With xlsExcel.Selection.Borders(12)
-            .LineStyle = 1
-            .Weight = 1
+        With xlsExcel.Selection.Borders(xlInsideHorizontal)
+            .LineStyle = xlContinuous
+            .Weight = xlHairline
             .ColorIndex = iColor_Exterior
         End With
 
@@ -454,34 +451,33 @@ Module Modulos_Excel
 
         xlsExcel.Range(sRango).Select()
 
-        xlsExcel.Selection.Borders(5).LineStyle = -4142
+        xlsExcel.Selection.Borders(xlDiagonalDown).LineStyle = xlNone
 
-        xlsExcel.Selection.Borders(6).LineStyle = -4142
+        xlsExcel.Selection.Borders(xlDiagonalUp).LineStyle = xlNone
 
-        ' The outer edges are medium weight in theme color 4. Inside lines are added only when
-        ' bInterior is True.
-        With xlsExcel.Selection.Borders(7)
-            .LineStyle = 1
-            .Weight = -4138
-            .ThemeColor = 4
+        ' Inside lines are added only when bInterior is True.
+        With xlsExcel.Selection.Borders(xlEdgeLeft)
+            .LineStyle = xlContinuous
+            .Weight = xlMedium
+            .ThemeColor = xlThemeColorLight2
         End With
 
-        With xlsExcel.Selection.Borders(8)
-            .LineStyle = 1
-            .Weight = -4138
-            .ThemeColor = 4
+        With xlsExcel.Selection.Borders(xlEdgeTop)
+            .LineStyle = xlContinuous
+            .Weight = xlMedium
+            .ThemeColor = xlThemeColorLight2
         End With
 
-        With xlsExcel.Selection.Borders(9)
-            .LineStyle = 1
-            .Weight = -4138
-            .ThemeColor = 4
+        With xlsExcel.Selection.Borders(xlEdgeBottom)
+            .LineStyle = xlContinuous
+            .Weight = xlMedium
+            .ThemeColor = xlThemeColorLight2
         End With
 
-        With xlsExcel.Selection.Borders(10)
-            .LineStyle = 1
-            .Weight = -4138
-            .ThemeColor = 4
+        With xlsExcel.Selection.Borders(xlEdgeRight)
+            .LineStyle = xlContinuous
+            .Weight = xlMedium
+            .ThemeColor = xlThemeColorLight2
         End With
 
         Select Case bInterior
@@ -489,16 +485,16 @@ Module Modulos_Excel
             Case False
             Case True
 
-                With xlsExcel.Selection.Borders(11)
-                    .LineStyle = 1
-                    .Weight = 2
-                    .ThemeColor = 4
+                With xlsExcel.Selection.Borders(xlInsideVertical)
+                    .LineStyle = xlContinuous
+                    .Weight = xlThin
+                    .ThemeColor = xlThemeColorLight2
                 End With
 
-                With xlsExcel.Selection.Borders(12)
-                    .LineStyle = 1
-                    .Weight = 2
-                    .ThemeColor = 4
+                With xlsExcel.Selection.Borders(xlInsideHorizontal)
+                    .LineStyle = xlContinuous
+                    .Weight = xlThin
+                    .ThemeColor = xlThemeColorLight2
                 End With
             Case Else
         End Select
@@ -523,7 +519,7 @@ Module Modulos_Excel
             .Subscript = False
             .OutlineFont = False
             .Shadow = False
-            .Underline = -4142
+            .Underline = xlUnderlineStyleNone
             .ColorIndex = iColor 'Color
         End With
 
@@ -534,16 +530,15 @@ Module Modulos_Excel
         xlsExcel.Range(sRango).Select()
 
         With xlsExcel.Selection
-            ' The values mean center horizontally, bottom vertically, and context reading order.
             ' MergeCells is cleared and then Merge is called on the selection.
-            .HorizontalAlignment = -4108
-            .VerticalAlignment = -4107
+            .HorizontalAlignment = xlCenter
+            .VerticalAlignment = xlBottom
             .WrapText = False
             .Orientation = 0
             .AddIndent = False
             .IndentLevel = 0
             .ShrinkToFit = False
-            .ReadingOrder = -5002
+            .ReadingOrder = xlContext
             .MergeCells = False
         End With
 
@@ -556,14 +551,14 @@ Module Modulos_Excel
         xlsExcel.Range(sRango).Select()
 
         With xlsExcel.Selection
-            .HorizontalAlignment = -4108
-            .VerticalAlignment = -4107
+            .HorizontalAlignment = xlCenter
+            .VerticalAlignment = xlBottom
             .WrapText = False
             .Orientation = 0
             .AddIndent = False
             .IndentLevel = 0
             .ShrinkToFit = False
-            .ReadingOrder = -5002
+            .ReadingOrder = xlContext
             .MergeCells = False
         End With
 
@@ -575,8 +570,8 @@ Module Modulos_Excel
 
         With xlsExcel.Selection.Interior
             .ColorIndex = iColor
-            .Pattern = 1
-            .PatternColorIndex = -4105
+            .Pattern = xlSolid
+            .PatternColorIndex = xlAutomatic
         End With
 
     End Sub

@@ -40,11 +40,11 @@ Partial Public Class frmFacturacion
                 Fila_Meses_TOTAL = 0 'fila donde van los meses
                 fila_inicio = 3      'Fila donde comienzan los datos
                 Col_Firstline = 2    'Primera columna para comenzar a poner datos/sumarizar
-            Case 201, 206, 190 '****** NORMAL ******
+            Case OPC_FAC_COLAB_RESUMEN, OPC_FAC_COLAB_RESUMEN_BANKINTER, OPC_FAC_COLAB_MODELO190 '****** NORMAL ******
                 Fila_Meses_TOTAL = 2
                 fila_inicio = 3      'Fila donde comienzan los datos
                 Col_Firstline = 2    'Primera columna para comenzar a poner datos/sumarizar
-            Case 205 '****** MIXTO ******
+            Case OPC_FAC_COLAB_RESUMEN_MESES '****** MIXTO ******
                 Fila_Meses_TOTAL = 3
                 fila_inicio = 4      'Fila donde comienzan los datos
                 Col_Firstline = 1    'Primera columna para comenzar a poner datos/sumarizar
@@ -53,7 +53,7 @@ Partial Public Class frmFacturacion
         'CABECERA
         '--------
         Select Case cbTiposFAC.SelectedItem.indice
-            Case 201, 206, 190 '****** NORMAL ******
+            Case OPC_FAC_COLAB_RESUMEN, OPC_FAC_COLAB_RESUMEN_BANKINTER, OPC_FAC_COLAB_MODELO190 '****** NORMAL ******
 
                 'Las primeras 5 columnas son datos Iniciales
                 For columna = 0 To 4
@@ -84,7 +84,7 @@ Partial Public Class frmFacturacion
                     Variables_Excel.xlsExcel.ActiveCell.FormulaR1C1 = Trim(dgvFac.Columns(columna).HeaderText)
                 Next
 
-            Case 205 '****** MIXTO ******
+            Case OPC_FAC_COLAB_RESUMEN_MESES '****** MIXTO ******
 
                 'Las primeras 11 columnas son datos Iniciales
                 For columna = 0 To 10
@@ -122,7 +122,7 @@ Partial Public Class frmFacturacion
             '----------------------------------------------------------------
             Select Case cbTiposFAC.SelectedItem.indice
                 ' Normal types drop every row whose grid column 4 reads NO PAGAR.
-                Case 201, 206, 190
+                Case OPC_FAC_COLAB_RESUMEN, OPC_FAC_COLAB_RESUMEN_BANKINTER, OPC_FAC_COLAB_MODELO190
                     If Trim(dgvFac.Item(4, fila).Value) = "NO PAGAR" Then
                         a = False
                     End If
@@ -131,7 +131,7 @@ Partial Public Class frmFacturacion
             If a = True Then
 
                 Select Case cbTiposFAC.SelectedItem.indice
-                    Case 201, 206, 190 '****** NORMAL ******
+                    Case OPC_FAC_COLAB_RESUMEN, OPC_FAC_COLAB_RESUMEN_BANKINTER, OPC_FAC_COLAB_MODELO190 '****** NORMAL ******
 
                         'Cogemos el codigo y lo ponemos con 6 digitos
                         Variables_Excel.xlsExcel.Range("A" & Trim(fila_inicio)).Select()
@@ -174,7 +174,7 @@ Partial Public Class frmFacturacion
                             Variables_Excel.xlsExcel.ActiveCell.FormulaR1C1 = "'" & Trim(dgvFac.Item(columna, fila).Value)
                         Next
 
-                    Case 205 '****** MIXTO ******
+                    Case OPC_FAC_COLAB_RESUMEN_MESES '****** MIXTO ******
                         'Las primeras 7 columnas son datos Iniciales
                         For columna = 0 To 6
                             Variables_Excel.xlsExcel.Range(Variables_Comunes.T_LETRAS(columna + Col_Firstline) + Trim(fila_inicio)).Select()
@@ -225,7 +225,7 @@ Partial Public Class frmFacturacion
         'AJUSTE DEL TAMAÑO DE LAS COLUMNAS
         '---------------------------------
         Select Case cbTiposFAC.SelectedItem.indice
-            Case 201, 206, 190 '****** NORMAL ******
+            Case OPC_FAC_COLAB_RESUMEN, OPC_FAC_COLAB_RESUMEN_BANKINTER, OPC_FAC_COLAB_MODELO190 '****** NORMAL ******
                 Excel_Ajustar_Tamaño_Celdas("A:" + Variables_Comunes.T_LETRAS(15 + Col_Firstline))
 
                 'Centramos los datos
@@ -236,12 +236,12 @@ Partial Public Class frmFacturacion
                 'Sombreamos las lineas de titulos 
                 rango = "A" + Trim(Fila_Meses_TOTAL + 1) + ":" + Variables_Comunes.T_LETRAS(15 + Col_Firstline) + Trim(Fila_Meses_TOTAL + 1)
                 ' Fila_Meses_TOTAL + 1 is the header row: 3 for normal types, 4 for mixto.
-                Excel_Poner_Marcos_Celdas(rango, 23, 34)
+                Excel_Poner_Marcos_Celdas(rango, COLOR_23, COLOR_34)
                 '... y las del nombre del colaborador-mes
                 rango = "A" + Trim(Fila_Meses_TOTAL + 2) + ":" + Variables_Comunes.T_LETRAS(15 + Col_Firstline) + Trim(fila_inicio - 1)
-                Excel_Poner_Marcos_Celdas(rango, 23, 34)
+                Excel_Poner_Marcos_Celdas(rango, COLOR_23, COLOR_34)
 
-            Case 205 '****** MIXTO ******
+            Case OPC_FAC_COLAB_RESUMEN_MESES '****** MIXTO ******
                 'Ajustamos las columnas 
                 rango = "A:" + Variables_Comunes.T_LETRAS(11 + Col_Firstline + (Total_años * 4))
                 Excel_Ajustar_Tamaño_Celdas(rango)
@@ -253,10 +253,10 @@ Partial Public Class frmFacturacion
                 'FONDOS SOMBREADOS PARA LOS TITULOS
                 'Sombreamos las lineas de titulos 
                 rango = "A" + Trim(Fila_Meses_TOTAL + 1) + ":" + Variables_Comunes.T_LETRAS(10 + Col_Firstline + (Total_años * 4)) + Trim(Fila_Meses_TOTAL + 1)
-                Excel_Poner_Marcos_Celdas(rango, 23, 34)
+                Excel_Poner_Marcos_Celdas(rango, COLOR_23, COLOR_34)
                 '... y las del nombre del colaborador-mes
                 rango = "A" + Trim(Fila_Meses_TOTAL + 2) + ":" + Variables_Comunes.T_LETRAS(10 + Col_Firstline + (Total_años * 4)) + Trim(fila_inicio - 1)
-                Excel_Poner_Marcos_Celdas(rango, 23, 34)
+                Excel_Poner_Marcos_Celdas(rango, COLOR_23, COLOR_34)
 
 
                 ' This gives 7 + 1 = 8 for mixto, the letter of grid column 7, where the TOTAL
@@ -280,13 +280,13 @@ Partial Public Class frmFacturacion
                     rango = Variables_Comunes.T_LETRAS(Letra_Desplazamiento) + Trim(Fila_Meses_TOTAL) + ":" + Variables_Comunes.T_LETRAS(Letra_Desplazamiento + 3) + Trim(Fila_Meses_TOTAL)
                     ' Each month label is merged across its four columns.
                     Excel_Combinar_Celdas(rango)
-                    Excel_Poner_Marcos_Celdas(rango, 23, 34)
+                    Excel_Poner_Marcos_Celdas(rango, COLOR_23, COLOR_34)
                     'Sombreamos las lineas de titulos 
                     rango = Variables_Comunes.T_LETRAS(Letra_Desplazamiento) + Trim(Fila_Meses_TOTAL + 1) + ":" + Variables_Comunes.T_LETRAS(Letra_Desplazamiento + 3) + Trim(Fila_Meses_TOTAL + 1)
-                    Excel_Poner_Marcos_Celdas(rango, 23, 34)
+                    Excel_Poner_Marcos_Celdas(rango, COLOR_23, COLOR_34)
                     'Sombreamos aquellas columnas de facturacion que haya que sumar
                     rango = Variables_Comunes.T_LETRAS(Letra_Desplazamiento) + Trim(Fila_Meses_TOTAL + 2) + ":" + Variables_Comunes.T_LETRAS(Letra_Desplazamiento + 3) + Trim(fila_inicio - 1)
-                    Excel_Poner_Marcos_Celdas(rango, 23, 34)
+                    Excel_Poner_Marcos_Celdas(rango, COLOR_23, COLOR_34)
 
                     ' This steps by four to match the four grid columns per block.
                     Letra_Desplazamiento = Letra_Desplazamiento + 4
@@ -299,11 +299,11 @@ Partial Public Class frmFacturacion
         Select Case cbTiposFAC.SelectedItem.indice
             ' This runs after all sizing and borders, whose ranges count grid columns 5 and 6 as
             ' present. Deleting them earlier would leave those ranges two columns too wide. Type
-            ' 201 keeps the columns. -4159 is xlShiftToLeft.
-            Case 206, 190
+            ' 201 keeps the columns.
+            Case OPC_FAC_COLAB_RESUMEN_BANKINTER, OPC_FAC_COLAB_MODELO190
                 rango = Variables_Comunes.T_LETRAS(5 + Col_Firstline) + ":" + Variables_Comunes.T_LETRAS(6 + Col_Firstline)
                 Variables_Excel.xlsExcel.Columns(rango).Select()
-                Variables_Excel.xlsExcel.Selection.Delete(Shift:=-4159)
+                Variables_Excel.xlsExcel.Selection.Delete(Shift:=xlToLeft)
         End Select
 
         'TITULO DE HOJA
@@ -313,7 +313,7 @@ Partial Public Class frmFacturacion
         ' No normal or mixto header or data cell is above row 3, so the title in A1 overwrites
         ' nothing.
         Variables_Excel.xlsExcel.ActiveCell.FormulaR1C1 = "Elvitra - FACTURACIÓN DE SERVICIOS DE COLABORADORES"
-        Excel_Tipo_Letra_Celdas("A1", 12, True, -4105, "")
+        Excel_Tipo_Letra_Celdas("A1", 12, True, xlAutomatic, "")
 
         'Terminamos: mostramos y guardamos
         Call Excel_Terminar(FicheroExcel)

@@ -31,7 +31,7 @@ Partial Public Class frmFacturacion
         ' their columns aligned.
         Select Case cbTiposFAC.SelectedItem.indice
 
-            Case 205
+            Case OPC_FAC_COLAB_RESUMEN_MESES
                 dgvFacCAB.HorizontalScrollingOffset = e.NewValue
 
         End Select
@@ -80,17 +80,17 @@ Partial Public Class frmFacturacion
             If Trim(dgvFac(3, i).Value) = "" Then
 
                 LETRAS_FIN = T_LETRAS(4 + a) + Trim(linea_inicio)
-                Excel_Tipo_Letra_Celdas(LETRAS_FIN, -1, True, 2, "")
-                Excel_Color_Fondo(LETRAS_FIN, 23)
+                Excel_Tipo_Letra_Celdas(LETRAS_FIN, -1, True, COLOR_2, "")
+                Excel_Color_Fondo(LETRAS_FIN, COLOR_23)
                 LETRAS_FIN = "A" & Trim(LETRAS_N) & ":" + T_LETRAS(4 + a) + Trim(linea_inicio)
-                Excel_Poner_Marcos_Celdas(LETRAS_FIN, 23, 34)
+                Excel_Poner_Marcos_Celdas(LETRAS_FIN, COLOR_23, COLOR_34)
                 linea_inicio = linea_inicio + 1
                 LETRAS_N = linea_inicio + 1
             ElseIf Trim(dgvFac(15, i).Value) = "" Then
 
                 LETRAS_FIN = T_LETRAS(4 + a) + Trim(linea_inicio)
                 xlsExcel.Range(T_LETRAS(4 + a) + Trim(linea_inicio)).Select()
-                Excel_Tipo_Letra_Celdas(LETRAS_FIN, -1, True, 15, "")
+                Excel_Tipo_Letra_Celdas(LETRAS_FIN, -1, True, COLOR_15, "")
 
 
             End If
@@ -102,10 +102,10 @@ Partial Public Class frmFacturacion
 
         Select Case iOpcion_Facturacion
 
-            Case 4
+            Case OPC_FAC_COLABORADOR
 
 
-            Case 5
+            Case OPC_FAC_CLIENTE
 
                 Select Case cbTiposFAC.SelectedItem.indice
 
@@ -113,12 +113,11 @@ Partial Public Class frmFacturacion
                     Case 2
 
                         LETRAS_FIN = "A3:" + T_LETRAS(4 + a) + "3"
-                        Excel_Poner_Marcos_Celdas(LETRAS_FIN, 23, 34)
+                        Excel_Poner_Marcos_Celdas(LETRAS_FIN, COLOR_23, COLOR_34)
                         LETRAS_FIN = "A4:" + T_LETRAS(4 + a) + Trim(linea_inicio - 1)
-                        Excel_Poner_Marcos_Celdas(LETRAS_FIN, 23, 34)
+                        Excel_Poner_Marcos_Celdas(LETRAS_FIN, COLOR_23, COLOR_34)
                         xlsExcel.Columns("B:C").Select()
-                        ' -4159 shifts the remaining columns left after B:C are removed.
-                        xlsExcel.Selection.Delete(Shift:=-4159)
+                        xlsExcel.Selection.Delete(Shift:=xlToLeft)
                 End Select
 
 
@@ -128,13 +127,13 @@ Partial Public Class frmFacturacion
 
         Select Case iOpcion_Facturacion
 
-            Case 4
+            Case OPC_FAC_COLABORADOR
                 xlsExcel.Cells(1, 1) = "Elvitra" & " - " & "FACTURACIÓN DE SERVICIOS DE COLABORADORES"
-            Case 5
+            Case OPC_FAC_CLIENTE
                 xlsExcel.Cells(1, 1) = "Elvitra" & " - " & "FACTURACIÓN DE SERVICIOS DE CLIENTES"
         End Select
 
-        Excel_Tipo_Letra_Celdas("A1", 12, True, -4105, "")
+        Excel_Tipo_Letra_Celdas("A1", 12, True, xlAutomatic, "")
         Excel_Terminar(FicheroExcel)
 
 

@@ -79,7 +79,7 @@ Public Class frmPlanificar_Opciones
         '-----------------------------------------
         'MDI FORM
         frmPlan_COL = New FrmPlanificar_Colaboradores()
-        frmPlan_COL.iTipoColaborador = 1
+        frmPlan_COL.iTipoColaborador = TIPO_COL_CRO
         frmPlan_COL.ShowDialog()
         ' ShowDialog blocks, so the reference is cleared only after the planning form closes, and
         ' this dialog closes right after.
@@ -95,7 +95,7 @@ Public Class frmPlanificar_Opciones
         'MDI FORM
         frmPlan_COL = New FrmPlanificar_Colaboradores()
         ' Opens the same planning form as the contributor button.
-        frmPlan_COL.iTipoColaborador = 2
+        frmPlan_COL.iTipoColaborador = TIPO_COL_FOT
         frmPlan_COL.ShowDialog()
         frmPlan_COL = Nothing
         Me.Close()

@@ -32,8 +32,7 @@ Module Modulos_Excel
         xlsExcel.ActiveWorkbook.CheckCompatibility = False
         xlsHoja = xlsLibro.Worksheets(1)
         xlsExcel.Visible = True
-        ' 2 is landscape orientation.
-        xlsExcel.ActiveSheet.PageSetup.Orientation = 2
+        xlsExcel.ActiveSheet.PageSetup.Orientation = xlLandscape
     End Sub
 
     ''' <summary>
@@ -47,9 +46,9 @@ Module Modulos_Excel
         End If
 
         xlsExcel.ActiveWorkbook.CheckCompatibility = False
-        ' Format 56 is the Excel 97-2003 workbook (.xls).
+        ' xlExcel8 is the Excel 97-2003 workbook (.xls).
         Try
-            xlsExcel.ActiveWorkbook.SaveAs(FileName:=Trim(FicheroXls), FileFormat:=56,
+            xlsExcel.ActiveWorkbook.SaveAs(FileName:=Trim(FicheroXls), FileFormat:=xlExcel8,
                                            Password:="", WriteResPassword:="",
                                            ReadOnlyRecommended:=False, CreateBackup:=False)
         Finally
@@ -70,37 +69,36 @@ Module Modulos_Excel
     ''' </summary>
     Public Sub Excel_Poner_Marcos_Celdas(ByVal sRango As String, ByVal iColor_Exterior As Integer, ByVal iColor_Interior As Integer)
         xlsExcel.Range(sRango).Select()
-        ' -4142 removes the line.
-        xlsExcel.Selection.Borders(5).LineStyle = -4142
-        xlsExcel.Selection.Borders(6).LineStyle = -4142
-        With xlsExcel.Selection.Borders(7)
-            .LineStyle = 1
-            .Weight = -4138
+        xlsExcel.Selection.Borders(xlDiagonalDown).LineStyle = xlNone
+        xlsExcel.Selection.Borders(xlDiagonalUp).LineStyle = xlNone
+        With xlsExcel.Selection.Borders(xlEdgeLeft)
+            .LineStyle = xlContinuous
+            .Weight = xlMedium
             .ColorIndex = iColor_Exterior
         End With
-        With xlsExcel.Selection.Borders(8)
-            .LineStyle = 1
-            .Weight = -4138
+        With xlsExcel.Selection.Borders(xlEdgeTop)
+            .LineStyle = xlContinuous
+            .Weight = xlMedium
             .ColorIndex = iColor_Exterior
         End With
-        With xlsExcel.Selection.Borders(9)
-            .LineStyle = 1
-            .Weight = -4138
+        With xlsExcel.Selection.Borders(xlEdgeBottom)
+            .LineStyle = xlContinuous
+            .Weight = xlMedium
             .ColorIndex = iColor_Exterior
         End With
-        With xlsExcel.Selection.Borders(10)
-            .LineStyle = 1
-            .Weight = -4138
+        With xlsExcel.Selection.Borders(xlEdgeRight)
+            .LineStyle = xlContinuous
+            .Weight = xlMedium
             .ColorIndex = iColor_Exterior
         End With
-        With xlsExcel.Selection.Borders(11)
-            .LineStyle = 1
-            .Weight = 1
+        With xlsExcel.Selection.Borders(xlInsideVertical)
+            .LineStyle = xlContinuous
+            .Weight = xlHairline
             .ColorIndex = iColor_Exterior
         End With
-        With xlsExcel.Selection.Borders(12)
-            .LineStyle = 1
-            .Weight = 1
+        With xlsExcel.Selection.Borders(xlInsideHorizontal)
+            .LineStyle = xlContinuous
+            .Weight = xlHairline
             .ColorIndex = iColor_Exterior
         End With
     End Sub
@@ -111,39 +109,39 @@ Module Modulos_Excel
     ''' </summary>
     Public Sub Excel_Poner_Marcos_Celdas_Facturacion(ByVal sRango As String, ByVal iColor_Exterior As Integer, ByVal iColor_Interior As Integer, ByVal bInterior As Boolean)
         xlsExcel.Range(sRango).Select()
-        xlsExcel.Selection.Borders(5).LineStyle = -4142
-        xlsExcel.Selection.Borders(6).LineStyle = -4142
-        With xlsExcel.Selection.Borders(7)
-            .LineStyle = 1
-            .Weight = -4138
-            .ThemeColor = 4
+        xlsExcel.Selection.Borders(xlDiagonalDown).LineStyle = xlNone
+        xlsExcel.Selection.Borders(xlDiagonalUp).LineStyle = xlNone
+        With xlsExcel.Selection.Borders(xlEdgeLeft)
+            .LineStyle = xlContinuous
+            .Weight = xlMedium
+            .ThemeColor = xlThemeColorLight2
         End With
-        With xlsExcel.Selection.Borders(8)
-            .LineStyle = 1
-            .Weight = -4138
-            .ThemeColor = 4
+        With xlsExcel.Selection.Borders(xlEdgeTop)
+            .LineStyle = xlContinuous
+            .Weight = xlMedium
+            .ThemeColor = xlThemeColorLight2
         End With
-        With xlsExcel.Selection.Borders(9)
-            .LineStyle = 1
-            .Weight = -4138
-            .ThemeColor = 4
+        With xlsExcel.Selection.Borders(xlEdgeBottom)
+            .LineStyle = xlContinuous
+            .Weight = xlMedium
+            .ThemeColor = xlThemeColorLight2
         End With
-        With xlsExcel.Selection.Borders(10)
-            .LineStyle = 1
-            .Weight = -4138
-            .ThemeColor = 4
+        With xlsExcel.Selection.Borders(xlEdgeRight)
+            .LineStyle = xlContinuous
+            .Weight = xlMedium
+            .ThemeColor = xlThemeColorLight2
         End With
         Select Case bInterior
             Case True
-                With xlsExcel.Selection.Borders(11)
-                    .LineStyle = 1
-                    .Weight = 2
-                    .ThemeColor = 4
+                With xlsExcel.Selection.Borders(xlInsideVertical)
+                    .LineStyle = xlContinuous
+                    .Weight = xlThin
+                    .ThemeColor = xlThemeColorLight2
                 End With
-                With xlsExcel.Selection.Borders(12)
-                    .LineStyle = 1
-                    .Weight = 2
-                    .ThemeColor = 4
+                With xlsExcel.Selection.Borders(xlInsideHorizontal)
+                    .LineStyle = xlContinuous
+                    .Weight = xlThin
+                    .ThemeColor = xlThemeColorLight2
                 End With
         End Select
     End Sub
@@ -169,7 +167,7 @@ Module Modulos_Excel
             .Subscript = False
             .OutlineFont = False
             .Shadow = False
-            .Underline = -4142
+            .Underline = xlUnderlineStyleNone
             .ColorIndex = iColor
         End With
     End Sub
@@ -180,14 +178,14 @@ Module Modulos_Excel
     Public Sub Excel_Combinar_Celdas(ByVal sRango As String)
         xlsExcel.Range(sRango).Select()
         With xlsExcel.Selection
-            .HorizontalAlignment = -4108
-            .VerticalAlignment = -4107
+            .HorizontalAlignment = xlCenter
+            .VerticalAlignment = xlBottom
             .WrapText = False
             .Orientation = 0
             .AddIndent = False
             .IndentLevel = 0
             .ShrinkToFit = False
-            .ReadingOrder = -5002
+            .ReadingOrder = xlContext
             .MergeCells = False
         End With
         xlsExcel.Selection.Merge
@@ -196,14 +194,14 @@ Module Modulos_Excel
     Public Sub Excel_Centrar_Celdas(ByVal sRango As String)
         xlsExcel.Range(sRango).Select()
         With xlsExcel.Selection
-            .HorizontalAlignment = -4108
-            .VerticalAlignment = -4107
+            .HorizontalAlignment = xlCenter
+            .VerticalAlignment = xlBottom
             .WrapText = False
             .Orientation = 0
             .AddIndent = False
             .IndentLevel = 0
             .ShrinkToFit = False
-            .ReadingOrder = -5002
+            .ReadingOrder = xlContext
             .MergeCells = False
         End With
     End Sub
@@ -212,8 +210,8 @@ Module Modulos_Excel
         xlsExcel.Range(sRango).Select()
         With xlsExcel.Selection.Interior
             .ColorIndex = iColor
-            .Pattern = 1
-            .PatternColorIndex = -4105
+            .Pattern = xlSolid
+            .PatternColorIndex = xlAutomatic
         End With
     End Sub
 

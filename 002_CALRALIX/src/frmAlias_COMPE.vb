@@ -192,7 +192,7 @@ Public Class frmAlias_COMPE
                 Select Case dgvCom.Item("idDeporte", i).Value
                     ' Sports 11, 10 and 111 export venues from Calendario; every other sport
                     ' exports teams.
-                    Case 11, 10, 111
+                    Case DEP_AUT, DEP_MOT, DEP_RALLY
                         Sacar_Excel_CSV_Detalle_Motor(i)
                     Case Else
                         Sacar_Excel_CSV_Detalle_Equipos(i)
@@ -237,7 +237,7 @@ Public Class frmAlias_COMPE
         If oDataTableE.Rows.Count > 0 Then
             xlsLin = xlsLin + 1
             xlsExcel.cells(xlsLin, 1) = Trim(dgvCom.Item("nbCompe", iRowdg).Value)
-            Excel_Tipo_Letra_Celdas("A" & Trim(CStr(xlsLin)), 11, True, -4105, "")
+            Excel_Tipo_Letra_Celdas("A" & Trim(CStr(xlsLin)), 11, True, xlAutomatic, "")
             '------------ CSV ----------------- 
             xLinea = Trim(dgvCom.Item("nbCompe", iRowdg).Value)
             PrintLine(10, xLinea)
@@ -254,7 +254,7 @@ Public Class frmAlias_COMPE
                 '------------ ***************** ------------ 
                 sSql = "SELECT * FROM Alias"
                 ' Teams are looked up with item type 2; venues in the motor export use type 3.
-                sSql = sSql & " WHERE idTipoItem = " & Trim(2)
+                sSql = sSql & " WHERE idTipoItem = " & Trim(ALIAS_EQU)
                 sSql = sSql & "   AND idItem = ?"
                 sSql = sSql & "   AND idAlias = ?"
                 sSql = sSql & " ORDER BY idAlias"
@@ -328,7 +328,7 @@ Public Class frmAlias_COMPE
         If oDataTableE.Rows.Count > 0 Then
             xlsLin = xlsLin + 1
             xlsExcel.cells(xlsLin, 1) = Trim(dgvCom.Item("nbCompe", iRowdg).Value)
-            Excel_Tipo_Letra_Celdas("A" & Trim(CStr(xlsLin)), 11, True, -4105, "")
+            Excel_Tipo_Letra_Celdas("A" & Trim(CStr(xlsLin)), 11, True, xlAutomatic, "")
             '------------ CSV ----------------- 
             xLinea = Trim(dgvCom.Item("nbCompe", iRowdg).Value)
             PrintLine(10, xLinea)

@@ -6,7 +6,7 @@ Public Class ConexionTests
 
     <Fact>
     Public Sub Leer_String_ConexionOdbc_XML_da_la_cadena_del_fichero()
-        Variables_Comunes.iModoTrabajo = 2
+        Variables_Comunes.iModoTrabajo = MODO_TRABAJO_EN_SERVIDOR
         Dim sCadena As String = Leer_String_ConexionOdbc_XML("W", Environment.Is64BitProcess)
         Assert.StartsWith("DRIVER={MariaDB Unicode};", sCadena)
         Assert.Contains("DATABASE=rallalin_allsports;", sCadena)
@@ -14,7 +14,7 @@ Public Class ConexionTests
 
     <Fact>
     Public Sub Abrir_BBDD_MySQL_ODBC_abre_el_esquema()
-        Variables_Comunes.iModoTrabajo = 2
+        Variables_Comunes.iModoTrabajo = MODO_TRABAJO_EN_SERVIDOR
         Assert.True(Abrir_BBDD_MySQL_ODBC("W", Environment.Is64BitProcess))
         Dim cmd As New Odbc.OdbcCommand("SELECT COUNT(*) FROM Documentadores WHERE NivelAcceso = 99", odbcMysql)
         Assert.True(CInt(cmd.ExecuteScalar()) > 0)

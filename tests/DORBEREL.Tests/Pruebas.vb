@@ -8,7 +8,7 @@ Imports System.Reflection
 Module Pruebas
 
     Public Sub Abrir_Base()
-        Variables_Comunes.iModoTrabajo = 2
+        Variables_Comunes.iModoTrabajo = MODO_TRABAJO_EN_SERVIDOR
         Assert.True(Abrir_BBDD_MySQL_ODBC("W", Environment.Is64BitProcess))
         sFechaHoy = "20300101" : Nid_Usuario = "0001" : Maquina = "TEST"
     End Sub
