@@ -934,7 +934,7 @@ Module Modulos_sql_Compe
         Dim daDataAdapter As Odbc.OdbcDataAdapter
         Dim dtTable As DataTable
         Dim dtTable2 As DataTable
-        Dim soNe As String
+        Dim sUsr As String
 
         If idTipoEquipo <> 1 And idTipoEquipo <> 2 Then
             Exit Sub
@@ -942,7 +942,7 @@ Module Modulos_sql_Compe
 
         ' Stamp for usrCrea: sFechaHoy, then hour and minute as two digits each (9:05 gives 0905),
         ' the user id and the machine, joined by hyphens.
-        soNe = sFechaHoy & "-" & String.Format("{0:00}", My.Computer.Clock.LocalTime.Hour) & String.Format("{0:00}", My.Computer.Clock.LocalTime.Minute) & "-" & Trim(Nid_Usuario) & "-" & Trim(Maquina)
+        sUsr = sFechaHoy & "-" & String.Format("{0:00}", My.Computer.Clock.LocalTime.Hour) & String.Format("{0:00}", My.Computer.Clock.LocalTime.Minute) & "-" & Trim(Nid_Usuario) & "-" & Trim(Maquina)
 
         'Ponemos los JugadoresTemporadas en idEstado = 99 pero que conserven el valor de los campos aunque estén repetidos
         sqlTmp = "UPDATE JugadoresTemporadas"
@@ -956,7 +956,7 @@ Module Modulos_sql_Compe
         sqlTmp = sqlTmp & "   AND idEquipo = " & Trim(idEquipo)
         Try
             Dim command As New Odbc.OdbcCommand(sqlTmp, odbcMysql)
-            command.Parameters.AddWithValue("usrCrea", soNe)
+            command.Parameters.AddWithValue("usrCrea", sUsr)
             command.ExecuteNonQuery()
         Catch excepcion As Exception
             MsgBox("sql = " & Trim(sqlTmp) & ", Err: " & excepcion.ToString)
@@ -1048,7 +1048,7 @@ Module Modulos_sql_Compe
 
             Try
                 Dim command As New Odbc.OdbcCommand(sqlTmp, odbcMysql)
-                command.Parameters.AddWithValue("usrCrea", soNe)
+                command.Parameters.AddWithValue("usrCrea", sUsr)
                 command.ExecuteNonQuery()
             Catch exc As Exception
                 MsgBox("sql = " & Trim(sqlTmp) & ", Err: " & exc.ToString)

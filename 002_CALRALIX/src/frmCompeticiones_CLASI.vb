@@ -52,7 +52,7 @@ Public Class frmCompeticiones_CLASI
 
         Dim iFila, iColumna As Integer
         Dim sNombreCol As String
-        Dim idDeporte As Object
+        Dim bMarcado As Object
 
         iFila = e.RowIndex
         iColumna = e.ColumnIndex
@@ -64,12 +64,12 @@ Public Class frmCompeticiones_CLASI
 
         sNombreCol = dgvCom.Columns(iColumna).Name
         If sNombreCol = "chkCom" Then
-            idDeporte = dgvCom(iColumna, iFila).Value
+            bMarcado = dgvCom(iColumna, iFila).Value
             ' The value is read before the toggle below. A never-ticked cell holds Nothing, which
             ' compares equal to False, so its first click counts as a tick.
-            If idDeporte = True Then
+            If bMarcado = True Then
                 iNroCheckCom -= 1
-            ElseIf idDeporte = False Then
+            ElseIf bMarcado = False Then
                 iNroCheckCom += 1
             End If
             dgvCom(iColumna, iFila).Value = Not CBool(dgvCom(iColumna, iFila).Value)

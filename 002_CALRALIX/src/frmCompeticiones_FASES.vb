@@ -970,16 +970,16 @@ Public Class frmCompeticiones_FASES
             Exit Sub
         End If
 
-        Dim llf As Boolean = False
+        Dim bHayFinal As Boolean = False
         For x As Int16 = 0 To Me.cbFases_Cuadro.Items.Count - 1
             ' A phase code of 1 is treated as the final, as the message below shows. Without it,
             ' the user has to confirm twice.
             If Me.cbFases_Cuadro.Items.Item(x).indice = 1 Then
-                llf = True
+                bHayFinal = True
                 Exit For
             End If
         Next
-        If llf = False Then
+        If bHayFinal = False Then
             SiNo = MsgBox("LA FASE FINAL NO ESTÁ DEFINIDA" & vbCr & vbCr & "¿ DESEAS GENERAR EL CUADRO SIN LA FINAL ?", vbQuestion + vbYesNo)
             If SiNo = vbNo Then
                 Exit Sub

@@ -149,10 +149,10 @@ Partial Public Class frmCompeticiones_MNTO
             ' Int drops any fraction of the idTipoClasificacion value. 1000 to 9999 and
             ' anything above 10000 tick ChkManual. For example, 1500 and 10001 tick it, while
             ' 500 and exactly 10000 leave it unticked.
-            Dim Proxima_Match As Object = Int(dgvCompe.Rows(iRowItem).Cells("idTipoClasificacion").Value)
-            If Proxima_Match >= 1000 AndAlso Proxima_Match <= 9999 Then
+            Dim idTipoClasificacion As Object = Int(dgvCompe.Rows(iRowItem).Cells("idTipoClasificacion").Value)
+            If idTipoClasificacion >= 1000 AndAlso idTipoClasificacion <= 9999 Then
                 ChkManual.Checked = True
-            ElseIf Proxima_Match > 10000 Then
+            ElseIf idTipoClasificacion > 10000 Then
                 ChkManual.Checked = True
             End If
             'txt_NJornadas

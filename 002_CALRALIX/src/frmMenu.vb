@@ -1,7 +1,7 @@
 Public Class frmMenu
     Private Sub frmMenu_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
-        Dim Miramas() As String
-        Dim Miramas1() As String
+        Dim sParametros() As String
+        Dim sParametro() As String
         Dim j As Integer
         Dim NomCampoLC As String
         If bActivateMain = True Then
@@ -10,23 +10,23 @@ Public Class frmMenu
             bMySqlConnection = False
             Nivel_Usuario = -1
             If Trim(LineaComandos) <> "" Then
-                Miramas = Split(LineaComandos, "&")
-                For j = 0 To UBound(Miramas)
-                    Miramas1 = Split(Miramas(j), "=")
-                    NomCampoLC = UCase(Miramas1(0))
+                sParametros = Split(LineaComandos, "&")
+                For j = 0 To UBound(sParametros)
+                    sParametro = Split(sParametros(j), "=")
+                    NomCampoLC = UCase(sParametro(0))
                     Select Case NomCampoLC
                         Case "SERVIDOR"
-                            Unidad_Servidor = Trim(Miramas1(1))
+                            Unidad_Servidor = Trim(sParametro(1))
                         Case "MODOTRABAJO"
-                            iModoTrabajo = Trim(Miramas1(1))
+                            iModoTrabajo = Trim(sParametro(1))
                         Case "USER"
-                            Nom_Usuario = Trim(Miramas1(1))
+                            Nom_Usuario = Trim(sParametro(1))
                         Case "IDUSER"
-                            Nid_Usuario = Trim(Miramas1(1))
+                            Nid_Usuario = Trim(sParametro(1))
                         Case "NIVELUSER"
-                            Nivel_Usuario = Trim(Miramas1(1))
+                            Nivel_Usuario = Trim(sParametro(1))
                         Case "OPCION"
-                            Trim(Miramas1(1))
+                            Trim(sParametro(1))
                     End Select
                 Next
                 bMySqlConnection = Abrir_BBDD_MySQL_ODBC("W", bX64)
@@ -146,8 +146,8 @@ Public Class frmMenu
     End Sub
 
     Private Sub btnOtros_Click(sender As Object, e As EventArgs) Handles btnOtros.Click
-        Dim frmNew101 As New frmMenuOtros
-        frmNew101.ShowDialog()
+        Dim frmMnuOtros As New frmMenuOtros
+        frmMnuOtros.ShowDialog()
     End Sub
 
     Private Sub btnEntrenadores_Click(sender As Object, e As EventArgs) Handles btnEntrenadores.Click
@@ -182,8 +182,8 @@ Public Class frmMenu
     End Sub
 
     Private Sub btnSanciones_Click(sender As Object, e As EventArgs) Handles btnSanciones.Click
-        Dim frmNew100 As New frmSanciones
-        frmNew100.ShowDialog()
+        Dim frmSanc As New frmSanciones
+        frmSanc.ShowDialog()
     End Sub
 
     Private Sub btnListas_Click(sender As Object, e As EventArgs) Handles btnListas.Click
@@ -199,8 +199,8 @@ Public Class frmMenu
     End Sub
 
     Private Sub btnArreglos_Click(sender As Object, e As EventArgs) Handles btnArreglos.Click
-        Dim frmNew102 As New frmMenuArreglos
-        frmNew102.ShowDialog()
+        Dim frmMnuArreglos As New frmMenuArreglos
+        frmMnuArreglos.ShowDialog()
     End Sub
 
 End Class
