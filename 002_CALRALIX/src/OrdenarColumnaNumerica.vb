@@ -17,8 +17,8 @@ Public Class OrdenarColumnaNumerica
         Dim dX As Double = 0
         Dim dY As Double = 0
 
-        Double.TryParse(Trim(CStr(CType(x, DataGridViewRow).Cells(iColumna).Value & "")), dX)
-        Double.TryParse(Trim(CStr(CType(y, DataGridViewRow).Cells(iColumna).Value & "")), dY)
+        Double.TryParse(Trim(CType(x, DataGridViewRow).Cells(iColumna).Value & ""), dX)
+        Double.TryParse(Trim(CType(y, DataGridViewRow).Cells(iColumna).Value & ""), dY)
         Return iOrden * dX.CompareTo(dY)
     End Function
 
