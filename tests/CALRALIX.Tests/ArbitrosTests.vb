@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 12: the ÁRBITROS window (frmArbitros with _MNTO and _COMPE). Own rows: those of
+''' The ÁRBITROS window (frmArbitros with _MNTO and _COMPE). Own rows: those of
 ''' EquiposTests (sport 997), referees of sport 997, competition 997001.
 ''' </summary>
 Public Class ArbitrosTests
@@ -24,7 +24,7 @@ Public Class ArbitrosTests
     End Sub
 
     <Fact>
-    Public Sub A1_alta_busqueda_modificacion_y_baja_de_un_arbitro()
+    Public Sub Alta_busqueda_modificacion_y_baja_de_un_arbitro()
         Using mdi = Abrir_Arbitros(), m As New EquiposTests.Mensajes
             Try
                 Caja_Visible(mdi.txtDep, 200)
@@ -57,7 +57,7 @@ Public Class ArbitrosTests
     End Sub
 
     <Fact>
-    Public Sub A2_arbitros_de_la_competicion_por_observaciones_y_calendario()
+    Public Sub Arbitros_de_la_competicion_por_observaciones_y_calendario()
         Using mdi = Abrir_Arbitros("INSERT INTO Arbitros (idArbitro, nbArbitro, idDeporte, Pais, Division, Observaciones) VALUES (997001, 'TESTCJB UNO', 997, 'ESP', 1, 'FIFA'), (997002, 'TESTCJB DOS', 997, 'ESP', 1, 'NACIONAL')",
                                    "INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoCompe, Temporada) VALUES (997001, 997, 'TESTCJB LIGA', 0, 1, 2030)",
                                    "INSERT INTO CalendarioArbitros (idCompe, idCal, idArbitro, idOrden) VALUES (997001, 1, 997002, 1)"), m As New EquiposTests.Mensajes
@@ -82,7 +82,7 @@ Public Class ArbitrosTests
     End Sub
 
     <Fact>
-    Public Sub A3_modificar_lee_las_observaciones_y_guarda_el_colegio_vaciado()
+    Public Sub Modificar_lee_las_observaciones_y_guarda_el_colegio_vaciado()
         Using mdi = Abrir_Arbitros("INSERT INTO Arbitros (idArbitro, nbArbitro, ncArbitro, idDeporte, Pais, Division, FechaNac, Colegio, Observaciones) VALUES (997001, 'TESTCJB UNO', 'TESTCJB UNO COMPLETO', 997, 'ESP', 1, '19851010', 'GALLEGO', 'FIFA')"), m As New EquiposTests.Mensajes
             Try
                 Caja_Visible(mdi.txtDep, 200)

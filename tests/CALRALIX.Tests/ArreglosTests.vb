@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Issue 6: frmMenuArreglos' one-off data fixes, run through the screen's own button handlers on
+''' frmMenuArreglos' one-off data fixes, run through the screen's own button handlers on
 ''' the ADODB connections that Abrir_BBDD_MySQL_ODBC opens (stubs/ADODB). Own rows: the
 ''' competition ids the screen names (73016/73028), teams 99070-99073, items 99074-99076.
 ''' </summary>

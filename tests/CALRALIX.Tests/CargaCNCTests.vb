@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>
-''' Issue 12: the CNC calendar import (FrmCargaCNC → Mdl_CalendariosGarbeto.CargarCalendarioGarbeto,
+''' The CNC calendar import (FrmCargaCNC → Mdl_CalendariosGarbeto.CargarCalendarioGarbeto,
 ''' once per chosen file). Own rows: competition 992301 of sport 992, teams 992311-992313, stadium
 ''' 992321; files CNC_992301*.xml in the run folder.
 ''' </summary>

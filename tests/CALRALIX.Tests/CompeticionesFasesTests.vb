@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 12, job C5: a phase of a cup is picked in the phases dialog (frmCompeticiones_FASES, opened
+''' A phase of a cup is picked in the phases dialog (frmCompeticiones_FASES, opened
 ''' for the competition clicked in the maintenance grid), modified and deleted. Adding phases and the
 ''' draw are in CompeticionesTests. Own rows: those of CompeticionesTests (sport 992), cup 992111.
 ''' </summary>
@@ -17,7 +17,7 @@ Public Class CompeticionesFasesTests
     End Sub
 
     <Fact>
-    Public Sub C5_modifica_y_elimina_la_fase_pulsada()
+    Public Sub Modifica_y_elimina_la_fase_pulsada()
         Using mdi = CompeticionesTests.Abrir_Competiciones(), reloj As New EquiposTests.Mensajes
             Try
                 CompeticionesTests.Crear_Competicion(992111, 2)

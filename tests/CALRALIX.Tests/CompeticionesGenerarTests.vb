@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 12, job C8: "Generar" of the COMPETICIONES window (frmCompeticiones_GENERAR) writes a
+''' "Generar" of the COMPETICIONES window (frmCompeticiones_GENERAR) writes a
 ''' competition's teams, squads, player registrations and coaches. Own rows: those of
 ''' CompeticionesTests (sport 992, season 992) plus competitions 992601-992602, teams, players and
 ''' coaches 992601-992602, the national-team division (ConceptosDeportes 12) 992.
@@ -47,7 +47,7 @@ Public Class CompeticionesGenerarTests
     End Function
 
     <Fact>
-    Public Sub C8_genera_equipos_plantillas_jugadores_y_entrenadores_de_la_liga()
+    Public Sub Genera_equipos_plantillas_jugadores_y_entrenadores_de_la_liga()
         Using mdi = Abrir_Generar(1), msg As New EquiposTests.Mensajes
             Try
                 Dim gen As frmCompeticiones_GENERAR = frmCom_GEN
@@ -79,7 +79,7 @@ Public Class CompeticionesGenerarTests
     End Sub
 
     <Fact>
-    Public Sub C8_la_liga_no_borra_la_plantilla_de_un_equipo_que_solo_juega_la_copa()
+    Public Sub La_liga_no_borra_la_plantilla_de_un_equipo_que_solo_juega_la_copa()
         Using mdi = Abrir_Generar(1), msg As New EquiposTests.Mensajes
             Try
                 Dim gen As frmCompeticiones_GENERAR = frmCom_GEN
@@ -97,7 +97,7 @@ Public Class CompeticionesGenerarTests
     End Sub
 
     <Fact>
-    Public Sub C8_selecciones_sin_jugadores_salvo_con_la_casilla_y_con_el_dorsal_de_seleccion()
+    Public Sub Selecciones_sin_jugadores_salvo_con_la_casilla_y_con_el_dorsal_de_seleccion()
         Using mdi = Abrir_Generar(2), msg As New EquiposTests.Mensajes
             Try
                 Dim gen As frmCompeticiones_GENERAR = frmCom_GEN

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 12: the COMPETICIONES window as the menu opens it (frmCompeticiones and its children).
+''' The COMPETICIONES window as the menu opens it (frmCompeticiones and its children).
 ''' Own rows: sport 992 (Conceptos 4, range 992000-992999 in Rangos), competitions 992xxx,
 ''' season 992, the code rows (20,2), (20,11) and (22,2) it needs for cups.
 ''' </summary>
@@ -63,7 +63,7 @@ Public Class CompeticionesTests
             Try
                 Caja_Visible(mdi.txtDep, 200)
                 Dim frm As frmCompeticiones_MNTO = frmCom_MNTO
-                ' C2: every combo on its first item, a league (idTipoCompe 1).
+                ' Every combo on its first item, a league (idTipoCompe 1).
                 For Each cb As ComboBox In {frm.cb_idTemporada, frm.cb_idCategoria, frm.cb_chkNacional, frm.cb_opcAgencia, frm.cb_idCategoriaAgenda,
                                             frm.cb_idTipoCompe, frm.cb_idTipoEquipo, frm.cb_Division, frm.cb_idTipoEstadio, frm.cb_idTipoFicha, frm.cb_idTipoPrevia,
                                             frm.cb_idTipoClasificacion, frm.cb_Cambios, frm.cb_opcClasificacion, frm.cb_opcCarrusel, frm.cb_opcResultados, frm.cb_chkPF5}
@@ -80,7 +80,7 @@ Public Class CompeticionesTests
                 Assert.Equal("TESTCJA LIGA", Leer("SELECT nbCompe FROM CompeticionesUID WHERE idCompeUnico = 992000 AND idDeporte = ?", DEP))
                 Assert.Equal("2099", Leer("SELECT Temporada FROM CompeticionesUID_Detalle WHERE idCompe = 992000 AND idCompeUnico = 992000"))
 
-                ' C1 then C3: found by name, clicked, renamed.
+                ' Found by name, clicked, renamed.
                 frm.txt_nbCompe.Text = "TESTCJA*"
                 frm.btnBuscar.PerformClick()
                 Assert.Equal(1, frm.dgvCompe.RowCount)
@@ -90,7 +90,6 @@ Public Class CompeticionesTests
                 frm.btnModificar.PerformClick()
                 Assert.Equal("TESTCJA LIGA BIS", Leer("SELECT nbCompe FROM Competiciones WHERE idCompe = 992000"))
 
-                ' C4
                 Elegir_Fila(frm, frm.dgvCompe, "idCompe", 992000)
                 frm.btnEliminar.PerformClick()
                 Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Competiciones WHERE idCompe = 992000")))
@@ -123,11 +122,11 @@ Public Class CompeticionesTests
                 Crear_Competicion(992101, 2)
                 frmCom_MNTO.Cambiar_de_Deporte()
                 Using fas = Abrir_Fases(992101)
-                    ' C5: semi-finals (two legs, 2 ties) and the final.
+                    ' Semi-finals (two legs, 2 ties) and the final.
                     Alta_Fase(fas, 2, 2, 2)
                     Alta_Fase(fas, 1, 1, 1)
                     Assert.Equal("1:1:1 2:2:2", Leer("SELECT GROUP_CONCAT(CodFase, ':', NJornadas, ':', Puesto ORDER BY CodFase SEPARATOR ' ') FROM CompeticionesFases WHERE idCompe = 992101"))
-                    ' C6: the draw from the semi-finals on.
+                    ' The draw from the semi-finals on.
                     Elegir(fas.cbFases_Cuadro, 2)
                     fas.btnGenerar_Cuadro.PerformClick()
                 End Using

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 12, job C10: "Titulos, Ascensos y Descensos" of the COMPETICIONES window
+''' "Titulos, Ascensos y Descensos" of the COMPETICIONES window
 ''' (frmCompeticiones_CLASI) keeps the places that give titles, promotions and relegations.
 ''' Own rows: those of CompeticionesTests (sport 992) plus league 992701, cups 992702-992703 and the
 ''' classification 992 (Conceptos 29).
@@ -33,7 +33,7 @@ Public Class CompeticionesTitulosTests
     End Sub
 
     <Fact>
-    Public Sub C10_alta_modificacion_y_baja_de_los_puestos_de_una_liga()
+    Public Sub Alta_modificacion_y_baja_de_los_puestos_de_una_liga()
         Using mdi = Abrir_Titulos(), msg As New EquiposTests.Mensajes
             Try
                 Dim cla As frmCompeticiones_CLASI = frmCom_CLF
@@ -63,7 +63,7 @@ Public Class CompeticionesTitulosTests
     End Sub
 
     <Fact>
-    Public Sub C10_copas_solo_con_fase_de_grupos_y_puestos_por_grupo()
+    Public Sub Copas_solo_con_fase_de_grupos_y_puestos_por_grupo()
         Using mdi = Abrir_Titulos(), msg As New EquiposTests.Mensajes
             Try
                 Dim cla As frmCompeticiones_CLASI = frmCom_CLF

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 12: the COMPETICIONES window's other screens: unique competitions (HIS), the mass
+''' The COMPETICIONES window's other screens: unique competitions (HIS), the mass
 ''' changes of dates and Opta ids (UTIL) and the classification-type help (AYUDA). Own rows as in
 ''' CompeticionesTests (sport 992, ids 992xxx).
 ''' </summary>
@@ -51,7 +51,6 @@ Public Class CompeticionesUtilTests
         Using mdi = CompeticionesTests.Abrir_Competiciones(), reloj As New EquiposTests.Mensajes
             Try
                 Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, FechaInicio, FechaFin, idCompeOpta, idSeasonOpta) VALUES (992401, 992, 'TESTCJA UTIL', 0, '20990101', '20990601', -1, -1)")
-                ' C12
                 Dim fila = Abrir_Util(10)
                 fila.Cells("FechaInicioDMA").Value = "01-02-2099"
                 fila.Cells("FechaFinDMA").Value = "30-06-2099"
@@ -59,7 +58,6 @@ Public Class CompeticionesUtilTests
                 frmCom_UTL.Close()
                 Assert.Equal("20990201-20990630", Leer("SELECT CONCAT(FechaInicio, '-', FechaFin) FROM Competiciones WHERE idCompe = 992401"))
 
-                ' C13
                 fila = Abrir_Util(11)
                 fila.Cells("idSeasonOpta").Value = "2099"
                 fila.Cells("idCompeOpta").Value = "77"
@@ -80,7 +78,7 @@ Public Class CompeticionesUtilTests
                 Unidad_Servidor = "c:"
                 frmCom_AYU = New frmCompeticiones_AYUDA
                 frmCom_AYU.Show()
-                ' C7: the whole document, loaded from the Config folder and saved to Documentacion.
+                ' The whole document, loaded from the Config folder and saved to Documentacion.
                 Elegir(frmCom_AYU.cb_idTipoClasificacion, -1)
                 Assert.Contains("TIPOS DE CLASIFICACIONES", frmCom_AYU.RichTextBox.Text)
                 IO.File.Delete("c:\Documentacion\Clasificaciones\TiposClasificaciones.rtf")
@@ -106,7 +104,7 @@ Public Class CompeticionesUtilTests
             Try
                 Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idCompeUnico, idEstado, NJornadas) VALUES (992601, 992, 'TESTCJA GP', 992601, 0, 3)")
                 Ejecutar("INSERT INTO PuntosTipos (idCompeUnico, idPruebaUnico, nbPruebaPuntos) VALUES (992601, 1, 'Carrera')")
-                ' C11, as for the motor sports (frmCompeticiones.Cambiar_Deporte).
+                ' As for the motor sports (frmCompeticiones.Cambiar_Deporte).
                 frmCom_PUN.Cambiar_de_Deporte()
                 mdi.Reorganizar_Formularios(frmCom_PUN, "menuFrmPuntos")
                 Dim frm As frmCompeticiones_PUNTOS = frmCom_PUN

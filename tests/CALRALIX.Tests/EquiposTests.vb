@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Issue 12: the EQUIPOS window (frmEquipos with _MNTO, _EQUIPACION, _COMPE and the coaches dialog
+''' The EQUIPOS window (frmEquipos with _MNTO, _EQUIPACION, _COMPE and the coaches dialog
 ''' _ENTRE) as the menu opens it. Own rows: sport 997 (Conceptos 4, range 997000-997999 in Rangos),
 ''' stadium/president/coaches 997001.., competition 997001, coach roles 97/98 (Conceptos 25).
 ''' </summary>
@@ -79,7 +79,7 @@ Public Class EquiposTests
     End Function
 
     <Fact>
-    Public Sub E2_alta_de_un_equipo_toma_el_primer_id_de_su_rango()
+    Public Sub Alta_de_un_equipo_toma_el_primer_id_de_su_rango()
         Crear_Filas(False)
         Using mdi = Abrir_Equipos(), m As New Mensajes
             Try
@@ -102,24 +102,24 @@ Public Class EquiposTests
     End Sub
 
     <Fact>
-    Public Sub E1_E3_E4_busca_modifica_y_elimina_el_equipo_del_grid()
+    Public Sub Busca_modifica_y_elimina_el_equipo_del_grid()
         Crear_Filas()
         Using mdi = Abrir_Equipos(), m As New Mensajes
             Try
                 Caja_Visible(mdi.txtDep, 160)
                 Dim frm As frmEquipos_MNTO = frmEqu_MNTO
-                ' E1: search by a name pattern.
+                ' Search by a name pattern.
                 frm.txt_nbEquipo.Text = "TESTCJB*"
                 frm.btnBuscar.PerformClick()
                 Assert.Equal(1, frm.dgvEqu.RowCount)
                 Assert.Equal("TESTCJB PRESIDENTE", frm.dgvEqu("nbPresidente", 0).Value)
-                ' E3: pick it, change the name, save.
+                ' Pick it, change the name, save.
                 Clic(frm.dgvEqu, 0)
                 Assert.Equal("997000", frm.txt_idEquipo.Text)
                 frm.txt_nbEquipo.Text = "TESTCJB CAMBIADO"
                 frm.btnModificar.PerformClick()
                 Assert.Equal("TESTCJB CAMBIADO", Valor("SELECT nbEquipo FROM Equipos WHERE idEquipo = 997000 AND usrModif LIKE '20300101-%-930-TEST'"))
-                ' E4: pick it again and delete it.
+                ' Pick it again and delete it.
                 Clic(frm.dgvEqu, Fila(frm.dgvEqu, "idEquipo", 997000))
                 frm.btnEliminar.PerformClick()
                 Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Equipos WHERE idEquipo = 997000")))
@@ -131,7 +131,7 @@ Public Class EquiposTests
     End Sub
 
     <Fact>
-    Public Sub E5_alta_y_baja_del_delegado_desde_la_fila_pulsada()
+    Public Sub Alta_y_baja_del_delegado_desde_la_fila_pulsada()
         Crear_Filas()
         Using mdi = Abrir_Equipos(), m As New Mensajes
             Try
@@ -172,7 +172,7 @@ Public Class EquiposTests
     End Sub
 
     <Fact>
-    Public Sub E6_equipaciones_del_equipo_se_graban_y_se_vuelven_a_leer()
+    Public Sub Equipaciones_del_equipo_se_graban_y_se_vuelven_a_leer()
         Crear_Filas()
         Using mdi = Abrir_Equipos(), m As New Mensajes
             Try
@@ -208,7 +208,7 @@ Public Class EquiposTests
     End Sub
 
     <Fact>
-    Public Sub E7_nombre_y_division_del_equipo_en_la_competicion()
+    Public Sub Nombre_y_division_del_equipo_en_la_competicion()
         Crear_Filas()
         Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoCompe, idTipoEquipo, Temporada) VALUES (997001, 997, 'TESTCJB LIGA', 0, 1, 1, 2030)")
         Ejecutar("INSERT INTO EquiposTemporadas (idCompe, idEquipo, nbEquipoTem, Division) VALUES (997001, 997000, 'TESTCJB', 1)")
@@ -236,7 +236,7 @@ Public Class EquiposTests
     End Sub
 
     <Fact>
-    Public Sub E8_lo_editado_se_graba_en_el_equipo_cargado_aunque_se_pulse_otro_en_equipaciones()
+    Public Sub Lo_editado_se_graba_en_el_equipo_cargado_aunque_se_pulse_otro_en_equipaciones()
         Crear_Filas()
         Ejecutar("INSERT INTO Equipos (idEquipo, nbEquipo, abrEquipo, idDeporte, Division, idTipoEquipo, Pais) VALUES (997001, 'TESTCJB OTRO', 'TCO', 997, 1, 1, 'ESP')")
         Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoCompe, idTipoEquipo, Temporada) VALUES (997001, 997, 'TESTCJB LIGA', 0, 1, 1, 2030)")

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 12: the ESTADIOS window (frmEstadios with _MNTO and _COMPE) as the menu opens it, and as
+''' The ESTADIOS window (frmEstadios with _MNTO and _COMPE) as the menu opens it, and as
 ''' the team screen opens it for a new stadium. Own rows: those of EquiposTests (sport 997),
 ''' competition 997001.
 ''' </summary>
@@ -14,13 +14,13 @@ Public Class EstadiosTests
     End Function
 
     <Fact>
-    Public Sub ES1_a_ES4_alta_busqueda_modificacion_y_baja_de_un_estadio()
+    Public Sub Alta_busqueda_modificacion_y_baja_de_un_estadio()
         Using mdi = Abrir_Estadios(), m As New EquiposTests.Mensajes
             Try
                 Dim frm As frmEstadios_MNTO = frmEST_MNTO
                 Assert.Equal(1, frm.dgvMnto.RowCount)
                 Caja_Visible(mdi.txtDep, 210)
-                ' ES2: a new stadium takes MAX(idEstadio)+1.
+                ' A new stadium takes MAX(idEstadio)+1.
                 Dim idNuevo As Integer = CInt(Valor("SELECT MAX(idEstadio) + 1 FROM Estadios"))
                 frm.txt_nbEstadio.Text = "TESTCJB CAMPO NUEVO"
                 frm.txt_Capacidad.Text = "D"
@@ -30,11 +30,10 @@ Public Class EstadiosTests
                 frm.btnAceptar.PerformClick()
                 Assert.Equal("0:LUGO:(43.0,-7.5)", Valor("SELECT CONCAT(Capacidad, ':', Localidad, ':', Coordenadas) FROM Estadios WHERE idEstadio = ? AND idDeporte = 997 AND nbEstadio = 'TESTCJB CAMPO NUEVO'", idNuevo))
                 Assert.Equal(2, frm.dgvMnto.RowCount)
-                ' ES1: capacity "D" finds the unknown ones.
+                ' Capacity "D" finds the unknown ones.
                 frm.txt_Capacidad.Text = "D"
                 frm.btnBuscar.PerformClick()
                 Assert.Equal(idNuevo, CInt(frm.dgvMnto("idEstadio", 0).Value))
-                ' ES3 / ES4.
                 EquiposTests.Clic(frm.dgvMnto, 0)
                 frm.txt_Capacidad.Text = "12000"
                 frm.btnModificar.PerformClick()
@@ -50,7 +49,7 @@ Public Class EstadiosTests
     End Sub
 
     <Fact>
-    Public Sub ES2_desde_equipos_el_alta_cierra_la_ventana_de_estadios()
+    Public Sub Desde_equipos_el_alta_cierra_la_ventana_de_estadios()
         EquiposTests.Crear_Filas(False)
         frmEqu_MDI = New frmEquipos
         Using mdi = frmEqu_MDI, m As New EquiposTests.Mensajes
@@ -81,7 +80,7 @@ Public Class EstadiosTests
     End Sub
 
     <Fact>
-    Public Sub ES5_estadios_de_la_competicion_por_pais_observaciones_y_calendario()
+    Public Sub Estadios_de_la_competicion_por_pais_observaciones_y_calendario()
         Using mdi = Abrir_Estadios(), m As New EquiposTests.Mensajes
             Try
                 Ejecutar("INSERT INTO Estadios (idEstadio, nbEstadio, idDeporte, Pais, Observaciones) VALUES (997002, 'TESTCJB OTRO', 997, 'ESP', 'CUBIERTO')")

@@ -5,7 +5,7 @@ Imports NPOI.HSSF.UserModel
 Imports Xunit
 
 ''' <summary>
-''' Issue 7: the translations export (frmAlias_COMPE, "Generar EXCEL") writes its .xls through the
+''' The translations export (frmAlias_COMPE, "Generar EXCEL") writes its .xls through the
 ''' Excel stand-in (stubs/Excel) and its .csv. Rows of its own: sport 994, competition 994701, teams
 ''' 994701-994702, alias client 994 with aliases 9941 and 9942.
 ''' </summary>

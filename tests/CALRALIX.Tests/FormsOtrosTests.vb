@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 10: the six forms that CALRALIX's menus open. Each test drives the form's own routines
+''' The six forms that CALRALIX's menus open. Each test drives the form's own routines
 ''' on rows of its own (ids 99xxxx) and checks them in the database.
 ''' </summary>
 Public Class FormsOtrosTests

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 4: the presidents and products screens list their rows in their grids; the numeric sort of
+''' The presidents and products screens list their rows in their grids; the numeric sort of
 ''' the player selection grid; the selection grid's number column. Rows of their own (ids 998xxx).
 ''' </summary>
 Public Class GridsTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 12, job J5: in the players window (frmJugadores, opened as the menu's JUGADORES button does,
+''' In the players window (frmJugadores, opened as the menu's JUGADORES button does,
 ''' on "Búsqueda") a player found and clicked is moved to another team through the dialog
 ''' frmJugadores_CAMBIO, or dropped from his team ("Baja Competición"). Own rows: sport 993
 ''' (Conceptos 4), teams 993001-993002, players 993001-993003.
@@ -67,7 +67,7 @@ Public Class JugadoresCambioTests
     End Sub
 
     <Fact>
-    Public Sub J5_cambio_de_equipo_desde_la_busqueda_y_dorsal_repetido()
+    Public Sub Cambio_de_equipo_desde_la_busqueda_y_dorsal_repetido()
         Crear_Filas()
         Using mdi = Abrir_Jugadores(), msg As New EquiposTests.Mensajes
             Try
@@ -110,7 +110,7 @@ Public Class JugadoresCambioTests
     End Sub
 
     <Fact>
-    Public Sub J5_baja_del_equipo()
+    Public Sub Baja_del_equipo()
         Crear_Filas()
         Using mdi = Abrir_Jugadores(), msg As New EquiposTests.Mensajes
             Try

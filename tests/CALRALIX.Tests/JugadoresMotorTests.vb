@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Issue 12, jobs J8 and J9 on a cycling sport (9): "Jugadores Motor-Ciclismo" of the players window
+''' On a cycling sport (9): "Jugadores Motor-Ciclismo" of the players window
 ''' (frmJugadores_MOTOR_CIC) registers riders in a competition, and its "Cambio de Dorsales" opens
 ''' the mass dorsal change (frmJugadores_DORSAL). Own rows: competition 993801, teams 993801-993802
 ''' and riders 993801-993803 of sport 9, with JugadoresCambioTests' sport 993 window rows.
@@ -39,7 +39,7 @@ Public Class JugadoresMotorTests
     End Function
 
     <Fact>
-    Public Sub J8_inscripcion_de_corredores_dorsales_repetidos_y_cambio_de_equipo()
+    Public Sub Inscripcion_de_corredores_dorsales_repetidos_y_cambio_de_equipo()
         Using mdi = Abrir_Ciclismo(), msg As New EquiposTests.Mensajes
             Try
                 mdi.menuFrmJUG_Motor.PerformClick()
@@ -84,7 +84,7 @@ Public Class JugadoresMotorTests
     End Sub
 
     <Fact>
-    Public Sub J9_cambio_masivo_de_dorsales_y_corredores_de_la_proxima_carrera()
+    Public Sub Cambio_masivo_de_dorsales_y_corredores_de_la_proxima_carrera()
         Using mdi = Abrir_Ciclismo(), msg As New EquiposTests.Mensajes
             Try
                 mdi.menuFrmJUG_Motor.PerformClick()
@@ -120,7 +120,7 @@ Public Class JugadoresMotorTests
     End Sub
 
     <Fact>
-    Public Sub J9_no_corren_quita_el_corredor_con_dorsal_de_la_proxima_carrera()
+    Public Sub No_corren_quita_el_corredor_con_dorsal_de_la_proxima_carrera()
         Using mdi = Abrir_Ciclismo(), msg As New EquiposTests.Mensajes
             Try
                 mdi.menuFrmJUG_Motor.PerformClick()

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 12, job J7: "Jugadores Selección" of the players window (frmJugadores_SEL) keeps a national
+''' "Jugadores Selección" of the players window (frmJugadores_SEL) keeps a national
 ''' team's squad, in the players and in the squad of a national-team competition; the position is
 ''' changed through frmJugadores_DEM. Own rows: those of JugadoresCambioTests (sport 993) plus the
 ''' national team 993101, competition 993701 and positions 1-2 of the sport.
@@ -27,7 +27,7 @@ Public Class JugadoresSeleccionTests
     End Function
 
     <Fact>
-    Public Sub J7_convocatoria_de_la_seleccion_en_jugadores_y_en_la_competicion()
+    Public Sub Convocatoria_de_la_seleccion_en_jugadores_y_en_la_competicion()
         Using mdi = Abrir_Seleccion().MdiParent, msg As New EquiposTests.Mensajes
             Try
                 Dim sel As frmJugadores_SEL = frmJug_SEL
@@ -70,7 +70,7 @@ Public Class JugadoresSeleccionTests
     End Sub
 
     <Fact>
-    Public Sub J7_demarcacion_del_convocado_y_orden_numerico_de_dorsales()
+    Public Sub Demarcacion_del_convocado_y_orden_numerico_de_dorsales()
         Using mdi = Abrir_Seleccion().MdiParent, msg As New EquiposTests.Mensajes
             Try
                 Dim sel As frmJugadores_SEL = frmJug_SEL

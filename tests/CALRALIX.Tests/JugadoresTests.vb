@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 4: the players screen (frmJugadores_MNTO, team mode) adds, modifies, deletes and searches
+''' The players screen (frmJugadores_MNTO, team mode) adds, modifies, deletes and searches
 ''' a player through its own routines, its grid filled by Modulos_sql_Jugadores. Rows of its own:
 ''' sport 998 (own id range 998000-998999 in Rangos), team 998001.
 ''' </summary>

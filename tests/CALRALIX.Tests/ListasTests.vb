@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 12: the LISTAS screen (frmListas and its detail frmListas_DETALLE) as frmMenu.btnListas
+''' The LISTAS screen (frmListas and its detail frmListas_DETALLE) as frmMenu.btnListas
 ''' opens it. Own rows: competitions 996001-996002 (ServiciosTests), list 99601 and the lists the
 ''' screen adds, named 'TESTCJC ...'.
 ''' </summary>
@@ -23,7 +23,7 @@ Public Class ListasTests
     End Function
 
     <Fact>
-    Public Sub L1_listas_alta_modificacion_y_baja()
+    Public Sub Listas_alta_modificacion_y_baja()
         Try
             Using msg As New EquiposTests.Mensajes, frm = Abrir_Listas()
                 Elegir(frm.cb_idTipoLista, 1)
@@ -55,7 +55,7 @@ Public Class ListasTests
     End Sub
 
     <Fact>
-    Public Sub L2_competiciones_de_una_lista()
+    Public Sub Competiciones_de_una_lista()
         Try
             Using msg As New EquiposTests.Mensajes, frm = Abrir_Listas()
                 Ejecutar("INSERT INTO Listas (idLista, nbLista, idTipoLista, idTipoProtagonista) VALUES (99601, 'TESTCJC LISTA COMPES', 1, 1)")

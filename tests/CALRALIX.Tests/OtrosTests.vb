@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 12: the screens of the OTROS menu (frmMenuOtros): aliases (frmAlias), concepts
+''' The screens of the OTROS menu (frmMenuOtros): aliases (frmAlias), concepts
 ''' (frmConceptos), id ranges (frmRangos) and the weekly ranking calendar
 ''' (frmOtros_Calendario_Ranking). Own rows: sport 996 (Conceptos 4), concept types 996 (Conceptos
 ''' -1 and -2), alias client 99601 (aliases 96 and 97), competition 996003 (ranking, type 8) and
@@ -30,7 +30,7 @@ Public Class OtrosTests
     End Sub
 
     <Fact>
-    Public Sub O1_alias_de_las_competiciones_de_un_cliente()
+    Public Sub Alias_de_las_competiciones_de_un_cliente()
         Crear_Filas()
         Ejecutar("INSERT INTO AliasClientes (idCliente, nbCliente, lstIdAlias, lstNbAlias) VALUES (99601, 'TESTCJC ALIAS', '96,97', 'ES,EN')")
         Ejecutar("INSERT INTO Alias (idTipoItem, idAlias, idItem, nbAlias) VALUES (1, 97, 996001, 'TESTCJC VIEJO')")
@@ -74,7 +74,7 @@ Public Class OtrosTests
     End Function
 
     <Fact>
-    Public Sub O5_conceptos_y_conceptos_por_deporte()
+    Public Sub Conceptos_y_conceptos_por_deporte()
         Crear_Filas()
         Try
             Using msg As New EquiposTests.Mensajes, frm As New frmConceptos
@@ -111,7 +111,7 @@ Public Class OtrosTests
     End Sub
 
     <Fact>
-    Public Sub O6_rangos_de_un_deporte_nuevo_y_su_cambio()
+    Public Sub Rangos_de_un_deporte_nuevo_y_su_cambio()
         Crear_Filas()
         Try
             Using msg As New EquiposTests.Mensajes, frm As New frmRangos
@@ -139,7 +139,7 @@ Public Class OtrosTests
     End Sub
 
     <Fact>
-    Public Sub O7_calendario_semanal_de_un_ranking()
+    Public Sub Calendario_semanal_de_un_ranking()
         Crear_Filas()
         Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idTipoCompe) VALUES (996003, 1, 'TESTCJC RANKING', 0, 8)")
         Ejecutar("INSERT INTO Calendario (idCompe, idCal, Jornada, Fecha, nbLoc) VALUES (996003, 1, 1, '20980105', 'Ranking'), (996003, 5, 5, '20990101', 'Ranking')")

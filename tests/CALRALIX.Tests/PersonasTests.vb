@@ -1,11 +1,11 @@
 ''' <summary>
-''' Issue 12: the PRESIDENTES, ENTRENADORES and ANALISTAS / REDACTORES screens as the menu opens
+''' The PRESIDENTES, ENTRENADORES and ANALISTAS / REDACTORES screens as the menu opens
 ''' them. Own rows: those of EquiposTests (sport 997) and names starting with TESTCJB.
 ''' </summary>
 Public Class PersonasTests
 
     <Fact>
-    Public Sub P1_alta_busqueda_modificacion_y_baja_de_un_presidente()
+    Public Sub Alta_busqueda_modificacion_y_baja_de_un_presidente()
         EquiposTests.Crear_Filas(False)
         iProcedencia = 0
         Using frm As New frmPresidentes, m As New EquiposTests.Mensajes
@@ -35,7 +35,7 @@ Public Class PersonasTests
     End Sub
 
     <Fact>
-    Public Sub EN1_alta_busqueda_modificacion_y_baja_de_un_entrenador()
+    Public Sub Alta_busqueda_modificacion_y_baja_de_un_entrenador()
         EquiposTests.Crear_Filas(False)
         Using frm As New frmEntrenadores, m As New EquiposTests.Mensajes
             Try
@@ -69,7 +69,7 @@ Public Class PersonasTests
     End Sub
 
     <Fact>
-    Public Sub D1_alta_busqueda_modificacion_y_baja_de_un_redactor()
+    Public Sub Alta_busqueda_modificacion_y_baja_de_un_redactor()
         Conectar()
         Ejecutar("DELETE FROM Documentadores WHERE nbDoc LIKE 'TESTCJB%'")
         Nivel_Usuario = 99

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 4: rules the player, president and product jobs rest on: the Conceptos combos with extra
+''' Rules the player, president and product jobs rest on: the Conceptos combos with extra
 ''' items, the date formats, the ids taken from a sport's range.
 ''' </summary>
 Public Class ReglasTests

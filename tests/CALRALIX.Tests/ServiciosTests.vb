@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 12: the PRODUCTOS, CLIENTES Y SERVICIOS window (frmServicios with _CLI, _PRO, _SER, the
+''' The PRODUCTOS, CLIENTES Y SERVICIOS window (frmServicios with _CLI, _PRO, _SER, the
 ''' consultations _SER_CON and the utility _UTIL_SER) as the menu opens it. Own rows: competitions
 ''' 996001-996002 (sport 1), product 99601 'TC6', master 99601, delivery clients 99601-99602
 ''' (99602 in quarantine), services 9960001..; rows the screens add are named 'TESTCJC ...'.
@@ -75,7 +75,7 @@ Public Class ServiciosTests
     End Function
 
     <Fact>
-    Public Sub S1_clientes_master_alta_busqueda_modificacion_y_baja()
+    Public Sub Clientes_master_alta_busqueda_modificacion_y_baja()
         Crear_Filas()
         Try
             Using msg As New EquiposTests.Mensajes, mdi = Abrir_Servicios()
@@ -121,7 +121,7 @@ Public Class ServiciosTests
     End Sub
 
     <Fact>
-    Public Sub S2_clientes_de_envio_alta_cuarentena_busqueda_y_baja()
+    Public Sub Clientes_de_envio_alta_cuarentena_busqueda_y_baja()
         Crear_Filas()
         Try
             Using msg As New EquiposTests.Mensajes, mdi = Abrir_Servicios()
@@ -167,7 +167,7 @@ Public Class ServiciosTests
     End Sub
 
     <Fact>
-    Public Sub S3_productos_alta_modificacion_y_baja()
+    Public Sub Productos_alta_modificacion_y_baja()
         Crear_Filas()
         Try
             Using msg As New EquiposTests.Mensajes, mdi = Abrir_Servicios()
@@ -204,7 +204,7 @@ Public Class ServiciosTests
     End Sub
 
     <Fact>
-    Public Sub S4_servicios_alta_para_los_clientes_del_master()
+    Public Sub Servicios_alta_para_los_clientes_del_master()
         Crear_Filas()
         Try
             Using msg As New EquiposTests.Mensajes, mdi = Abrir_Servicios()
@@ -255,7 +255,7 @@ Public Class ServiciosTests
     End Sub
 
     <Fact>
-    Public Sub S5_consulta_de_los_servicios_marcados_y_baja_de_uno()
+    Public Sub Consulta_de_los_servicios_marcados_y_baja_de_uno()
         Crear_Filas()
         Servicio(9960001, 996001, 99601)
         Servicio(9960002, 996002, 99601)
@@ -281,12 +281,12 @@ Public Class ServiciosTests
         End Try
     End Sub
 
-    ''' <summary>S6, S8, S9: the check lists the faulty services and "Borrar" deletes every one listed.</summary>
+    ''' <summary>The check lists the faulty services and "Borrar" deletes every one listed.</summary>
     <Theory>
     <InlineData(3, 9960002)>
     <InlineData(5, 9960003)>
     <InlineData(6, 9960004)>
-    Public Sub S6_S8_S9_utilidades_listan_y_borran_servicios(ByVal iModo As Short, ByVal idMalo As Integer)
+    Public Sub Utilidades_listan_y_borran_servicios(ByVal iModo As Short, ByVal idMalo As Integer)
         Crear_Filas()
         Servicio(9960001, 996001, 99601)
         Servicio(9960002, 996001, 99601)         ' duplicate of 9960001
@@ -311,9 +311,9 @@ Public Class ServiciosTests
         End Try
     End Sub
 
-    ''' <summary>S6: two services whose competition and client ids run together the same way (996001 + 99601 and 99600 + 199601) are not duplicates, and "Borrar" leaves both.</summary>
+    ''' <summary>Two services whose competition and client ids run together the same way (996001 + 99601 and 99600 + 199601) are not duplicates, and "Borrar" leaves both.</summary>
     <Fact>
-    Public Sub S6_duplicados_no_confunde_ids_que_se_leen_igual_juntos()
+    Public Sub Duplicados_no_confunde_ids_que_se_leen_igual_juntos()
         Crear_Filas()
         Servicio(9960001, 996001, 99601)
         Servicio(9960005, 99600, 199601)
@@ -336,7 +336,7 @@ Public Class ServiciosTests
     End Sub
 
     <Fact>
-    Public Sub S7_S10_clientes_y_competiciones_sin_servicios()
+    Public Sub Clientes_y_competiciones_sin_servicios()
         Crear_Filas()
         Servicio(9960001, 996001, 99601)
         Try
@@ -361,7 +361,7 @@ Public Class ServiciosTests
     End Sub
 
     <Fact>
-    Public Sub S11_borra_los_servicios_de_futbol_Opta_de_un_cliente()
+    Public Sub Borra_los_servicios_de_futbol_Opta_de_un_cliente()
         Crear_Filas()
         Servicio(9960001, 996001, 99602, "POP")  ' another client's POP marks competition 996001
         Servicio(9960002, 996001, 99601, "PRF")
@@ -383,15 +383,15 @@ Public Class ServiciosTests
         End Try
     End Sub
 
-    ''' <summary>S12 lists the client's services outside quarantine (its copy button is empty in the first commit).</summary>
+    ''' <summary>Lists the client's services outside quarantine (its copy button is empty in the first commit).</summary>
     <Fact>
-    Public Sub S12_lista_los_servicios_de_un_cliente_y_rechaza_uno_en_cuarentena()
+    Public Sub Lista_los_servicios_de_un_cliente_y_rechaza_uno_en_cuarentena()
         Crear_Filas()
         Servicio(9960001, 996001, 99601)
         Servicio(9960002, 996002, 99601)
         Try
             Using msg As New EquiposTests.Mensajes, mdi = Abrir_Servicios()
-                ' After the S11 dialog (delete mode) it opens in its own mode.
+                ' After the dialog in delete mode it opens in its own mode.
                 En_Dialogo(Sub() mdi.BorrarServiciosFutbolQueSeharaDesdeOptaToolStripMenuItem.PerformClick(), Sub(f) Exit Sub)
                 En_Dialogo(Sub() mdi.Util_Servicios_Copiar_Servicios.PerformClick(), Sub(f) Assert.True(DirectCast(f, frmServicios_UTIL_SER).cbCom.Visible))
                 En_Dialogo(Sub() mdi.Util_Servicios_Copiar_Servicios.PerformClick(),

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 12: the TELEVISIONES window (frmTelevisiones and its children _PROG and _SERV) as the
+''' The TELEVISIONES window (frmTelevisiones and its children _PROG and _SERV) as the
 ''' menu opens it. Own rows: channels 992001 (simple) and 992002 (composite), competition 992001,
 ''' product 99201 'TJA', schedule rows of 2099-03-15.
 ''' </summary>

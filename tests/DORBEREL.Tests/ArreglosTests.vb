@@ -1,14 +1,14 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Issue 6: frmArreglos' one-off data fixes, run through the screen's own button handlers on the
+''' frmArreglos' one-off data fixes, run through the screen's own button handlers on the
 ''' ADODB connections that Abrir_BBDD_MySQL_ODBC opens (stubs/ADODB). Own rows: idCompe 99060 and
 ''' 1278 (the id Button2 names), collaborators 99061-99062, idCompe 99063.
 ''' </summary>
 Public Class ArreglosTests
 
     Public Sub New()
-        Variables_Comunes.iModoTrabajo = 2
+        Variables_Comunes.iModoTrabajo = MODO_TRABAJO_EN_SERVIDOR
         sFechaHoy = "20240102"
         Assert.True(Abrir_BBDD_MySQL_ODBC("W", Environment.Is64BitProcess))
     End Sub
@@ -35,7 +35,7 @@ Public Class ArreglosTests
 
         ' idCal 10 has no planning row: it is skipped, none is added.
         Assert.Equal("9:5:11:12", Leer("SELECT GROUP_CONCAT(idCal, ':', Jornada, ':', idLoc, ':', idVis) FROM Agencia_Planificacion WHERE idCompe = ?", 1278))
-        Assert.Equal(2S, Variables_Comunes.iModoTrabajo)
+        Assert.Equal(MODO_TRABAJO_EN_SERVIDOR, Variables_Comunes.iModoTrabajo)
         Ejecutar("DELETE FROM optaesp_allsports.Calendario WHERE idCompe = ?", 1278)
         Ejecutar("DELETE FROM Agencia_Planificacion WHERE idCompe = ?", 1278)
     End Sub

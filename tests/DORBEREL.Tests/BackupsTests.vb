@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' Issue 9, J38-J39 (FrmCopiaSegurida): Mld_Backups.BackupBase dumps the database named in the
+''' FrmCopiaSegurida: Mld_Backups.BackupBase dumps the database named in the
 ''' settings file into c:\drasara\MySql_backups with a date-time suffix; after a change,
 ''' RestoreBase of that dump brings the rows back. Own row: collaborator 99010.
 ''' </summary>
@@ -9,7 +9,7 @@ Public Class BackupsTests
 
     <Fact>
     Public Sub Copia_y_restauracion_devuelven_las_filas()
-        Variables_Comunes.iModoTrabajo = 2
+        Variables_Comunes.iModoTrabajo = MODO_TRABAJO_EN_SERVIDOR
         Assert.True(Abrir_BBDD_MySQL_ODBC("W", Environment.Is64BitProcess))
         Ejecutar("DELETE FROM Agencia_Colaboradores WHERE idColaborador = 99010")
         Ejecutar("INSERT INTO Agencia_Colaboradores (idColaborador, Nombre, Apellido1) VALUES (99010, 'Copia', 'Seguridad')")

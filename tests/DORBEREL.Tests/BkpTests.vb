@@ -1,5 +1,5 @@
 ''' <summary>
-''' Mover planificación a histórico (FrmBkp, J40): the season list and moving the chosen season
+''' Mover planificación a histórico (FrmBkp): the season list and moving the chosen season
 ''' and earlier ones out of Agencia_Planificacion. Own rows: planning of competition 99095.
 ''' </summary>
 Public Class BkpTests

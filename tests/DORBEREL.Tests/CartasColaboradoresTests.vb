@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' frmColaboradores J8: CARTAS writes the IRPF letter (frmCartas, files named "NIF - Apellidos,
+''' frmColaboradores: CARTAS writes the IRPF letter (frmCartas, files named "NIF - Apellidos,
 ''' Nombre") to the clicked collaborator, or, with no row selected and answered Yes, to every
 ''' listed one, from the first row on; one lacking data goes to the error list. Own rows: Apellido2
 ''' 'DorCartas' (99641-99643) and their letters.

@@ -1,5 +1,5 @@
 ''' <summary>
-''' frmColaboradores (J1-J6, J9): the list shows the active collaborators; BUSCAR filters by any field; ACEPTAR registers one
+''' frmColaboradores: the list shows the active collaborators; BUSCAR filters by any field; ACEPTAR registers one
 ''' (quotes and backslashes escaped for the literal SQL), MODIFICAR rewrites the clicked one and
 ''' keeps its previous row in Historico_Cambios, ELIMINAR (answered Yes) retires it (Historico = 1)
 ''' and takes it off the list; CALCULAR gives IBAN and BIC from the account; the Maxi button widens and
@@ -86,7 +86,7 @@ Public Class ColaboradoresTests
         Assert.Equal(99052, CInt(frm.dgvCOL("idColaborador", 0).Value))
     End Sub
 
-    ''' <summary>J1: typing a name brings its row into view (40 rows above it).</summary>
+    ''' <summary>Typing a name brings its row into view (40 rows above it).</summary>
     <Fact>
     Public Sub Buscar_mientras_se_escribe_lleva_la_lista_a_la_fila()
         For i As Integer = 99053 To 99092

@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' J24-J26: the send / confirm screen (frmPlanificar_Confirmar). A service is confirmed without
+''' The send / confirm screen (frmPlanificar_Confirmar). A service is confirmed without
 ''' sending and put back; the finished crónica (Cronicas\Finalizadas) or the photos are mailed to the
 ''' client through frmEnvios (iOpcion_Servicios 2), archived in Cronicas\Enviadas and the service is
 ''' confirmed (Confirmar_Servicio_Planificado). Rows of DatosPlanificar, crónica and photos planned;
@@ -32,7 +32,7 @@ Public Class EnviosTests
         Return Leer("SELECT idEstado, usrEnvio FROM Agencia_Planificacion WHERE idCompe = 9941 AND SiglasProducto = ?", sSiglas).Rows(0)
     End Function
 
-    ''' <summary>J24: the planned services with the name of their crónica file; the Finalizadas watch marks the finished one FIN.</summary>
+    ''' <summary>The planned services with the name of their crónica file; the Finalizadas watch marks the finished one FIN.</summary>
     <Fact>
     Public Sub Lista_servicios_con_el_fichero_de_su_cronica()
         Dim dgv As DataGridView = frmPlan_FIN.dgvPla
@@ -43,7 +43,7 @@ Public Class EnviosTests
         Assert.Equal({"FIN", ""}, {dgv("CronicaRefresh", Fila(dgv, 9941, "C")).Value, dgv("CronicaRefresh", Fila(dgv, 9941, "F")).Value})
     End Sub
 
-    ''' <summary>J25: confirmed without sending (idEstado 7), then back to planned; the criteria follow the state.</summary>
+    ''' <summary>Confirmed without sending (idEstado 7), then back to planned; the criteria follow the state.</summary>
     <Fact>
     Public Sub Confirmar_sin_enviar_y_volver_a_planificado()
         Dim dgv As DataGridView = frmPlan_FIN.dgvPla
@@ -79,7 +79,7 @@ Public Class EnviosTests
         End Using
     End Function
 
-    ''' <summary>J26: the finished crónica is mailed as the body, archived in Enviadas and the service confirmed as sent.</summary>
+    ''' <summary>The finished crónica is mailed as the body, archived in Enviadas and the service confirmed as sent.</summary>
     <Fact>
     Public Sub Enviar_cronica_confirma_el_servicio()
         Dim lInicio As Long = New FileInfo(CorreoTests.BUZON).Length
@@ -100,7 +100,7 @@ Public Class EnviosTests
         Assert.Equal("@", frmPlan_FIN.dgvPla("Enviado", Fila(frmPlan_FIN.dgvPla, 9941, "C")).Value)
     End Sub
 
-    ''' <summary>J26 with photos: one mail per photo, each with its file attached, copies numbered in Enviadas\Fotos_yyyy_mm.</summary>
+    ''' <summary>With photos: one mail per photo, each with its file attached, copies numbered in Enviadas\Fotos_yyyy_mm.</summary>
     <Fact>
     Public Sub Enviar_fotos_confirma_el_servicio()
         Dim lInicio As Long = New FileInfo(CorreoTests.BUZON).Length

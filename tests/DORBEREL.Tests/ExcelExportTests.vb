@@ -7,7 +7,7 @@ Imports NPOI.SS.Util
 Imports Xunit
 
 ''' <summary>
-''' Issue 7: the export jobs write their .xls through the Excel stand-in (stubs/Excel). Each test fills
+''' The export jobs write their .xls through the Excel stand-in (stubs/Excel). Each test fills
 ''' the screen's grid as its search leaves it, presses the screen's Excel button and reads the written
 ''' workbook back with NPOI. Run from the run folder (./test.sh), which holds the template.
 ''' </summary>
@@ -120,11 +120,11 @@ Public Class ExcelExportTests
     <Fact>
     Public Sub Facturacion_Excel_escribe_los_servicios_con_sus_subtotales()
         Dim sFichero = "c:\Drasara\Doc\AGE_Fac_Colaboradores_DET_01-2025.xls"
-        iOpcion_Facturacion = 4
+        iOpcion_Facturacion = OPC_FAC_COLABORADOR
         Using frm As New frmFacturacion()
             frm.txt_FechaDesde.Text = "01-2025"
             frm.txt_FechaHasta.Text = "01-2025"
-            frm.cbTiposFAC.Items.Add(New addLista("Facturación Servicios", 202, 0))
+            frm.cbTiposFAC.Items.Add(New addLista("Facturación Servicios", OPC_FAC_COLAB_SERVICIOS, 0))
             frm.cbTiposFAC.SelectedIndex = 0
             frm.dgvFac.ColumnCount = 16
             For Each c In {0, 1, 2, 3, 4}

@@ -1,5 +1,5 @@
 ''' <summary>
-''' EXCLUIR PARTIDOS (frmExcluir, J15): a client's service (competition + team), its fixtures
+''' EXCLUIR PARTIDOS (frmExcluir): a client's service (competition + team), its fixtures
 ''' (home/away filter), excluding a fixture for chronicles and photos and undoing one of them.
 ''' Own rows: client, competition and teams 99081-99082.
 ''' </summary>

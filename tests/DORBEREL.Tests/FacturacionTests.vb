@@ -2,7 +2,7 @@ Imports System.IO
 Imports Xunit
 
 ''' <summary>
-''' Issue 11, J28-J34: the invoicing screen (frmFacturacion) opened as the menu opens it, searched
+''' The invoicing screen (frmFacturacion) opened as the menu opens it, searched
 ''' for July 2032 over planning rows of our own, and the Modelo 190 file and IRPF letters made from
 ''' its grid. Own rows: competition 9971, collaborators 29701 (Ana, crónicas), 29702 (Luis, fotos),
 ''' 29703 (Eva, not paid, no personal data), clients 9971 and 9972 (fixed fee 300), products T7C/T7F.
@@ -55,7 +55,7 @@ Public Class FacturacionTests
     End Function
 
     <Fact>
-    Public Sub J28_Servicios_lista_cada_servicio_y_suma_los_marcados()
+    Public Sub Servicios_lista_cada_servicio_y_suma_los_marcados()
         Dim frm = Buscar(1, 202)
         Dim a = Fila(frm, "Cronista Siete, Ana")
         ' the second client of the same match is listed but paid once (the "*")
@@ -71,7 +71,7 @@ Public Class FacturacionTests
     End Sub
 
     <Fact>
-    Public Sub J29_Resumida_da_base_IRPF_gastos_y_neto_por_colaborador()
+    Public Sub Resumida_da_base_IRPF_gastos_y_neto_por_colaborador()
         Dim frm = Buscar(1, 201)
         ' Ana: 40 at 7 % + 60 at 15 % (PorIRPF 0), km 10 once; Luis: 25 at 15 %, km 5.
         Dim a = Fila(frm, "Cronista Siete, Ana")
@@ -88,7 +88,7 @@ Public Class FacturacionTests
     End Sub
 
     <Fact>
-    Public Sub J29_por_Meses_pone_cada_importe_en_el_mes_de_su_FechaPago()
+    Public Sub Por_Meses_pone_cada_importe_en_el_mes_de_su_FechaPago()
         Dim frm = Buscar(1, 205, "06-2032", "07-2032")
         Dim a = Fila(frm, "Cronista Siete, Ana")
         ' four columns per month from 11: June (11-14) empty, July (15-18)
@@ -97,7 +97,7 @@ Public Class FacturacionTests
     End Sub
 
     <Fact>
-    Public Sub J30_Clientes_Facturacion_suma_cuota_fija_y_servicios_cobrables()
+    Public Sub Clientes_Facturacion_suma_cuota_fija_y_servicios_cobrables()
         Buscar(1, 202)   ' an earlier search leaves none of its columns or rows
         Dim frm = Buscar(0, 1)
         frm.dgvFac.Refresh()
@@ -111,7 +111,7 @@ Public Class FacturacionTests
     End Sub
 
     <Fact>
-    Public Sub J31_Clientes_Productos_cuenta_servicios_por_cliente_y_producto()
+    Public Sub Clientes_Productos_cuenta_servicios_por_cliente_y_producto()
         Buscar(0, 1)
         Dim frm = Buscar(0, 2)
         Assert.Equal(1, frm.dgvFac.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells(0).Value) = "Cliente Siete A"))
@@ -122,7 +122,7 @@ Public Class FacturacionTests
     End Sub
 
     <Fact>
-    Public Sub J33_Modelo190_escribe_los_registros_de_500_caracteres()
+    Public Sub Modelo190_escribe_los_registros_de_500_caracteres()
         Dim sFichero = "c:\Drasara\Doc\Hacienda_Modelo_190_2032.txt"
         File.Delete(sFichero)
         Dim frm = Buscar(1, 190)
@@ -148,7 +148,7 @@ Public Class FacturacionTests
     End Sub
 
     <Fact>
-    Public Sub J33_Modelo190_con_NIE_nombre_largo_y_sin_CP_mantiene_las_posiciones()
+    Public Sub Modelo190_con_NIE_nombre_largo_y_sin_CP_mantiene_las_posiciones()
         Dim sFichero = "c:\Drasara\Doc\Hacienda_Modelo_190_2032.txt"
         File.Delete(sFichero)
         Ejecutar("INSERT INTO Agencia_Colaboradores (idColaborador, Nombre, Apellido1, Apellido2, NIF, Cuenta, Direccion, Localidad, CP, Provincia, Tipo) VALUES " &
@@ -174,7 +174,7 @@ Public Class FacturacionTests
     End Sub
 
     <Fact>
-    Public Sub J34_Cartas_rellena_la_plantilla_IRPF_para_cada_colaborador_del_190()
+    Public Sub Cartas_rellena_la_plantilla_IRPF_para_cada_colaborador_del_190()
         Dim sAna = "C:\Drasara\Doc\cartas\NIF\12345678Z_Cronista Siete, Ana.rtf"
         Dim sLuis = "C:\Drasara\Doc\cartas\NIF\87654321X_Fotógrafo Siete, Luis.rtf"
         File.Delete(sAna) : File.Delete(sLuis)
@@ -215,7 +215,7 @@ Public Class FacturacionTests
     End Sub
 
     <Fact>
-    Public Sub J30_Clientes_con_nombre_prefijo_de_otro_quedan_juntos()
+    Public Sub Clientes_con_nombre_prefijo_de_otro_quedan_juntos()
         Ejecutar("UPDATE Agencia_Clientes SET PrecioFijo = 100 WHERE idCliente = 9971")
         Ejecutar("INSERT INTO Agencia_Clientes (idCliente, nbCliente, PrecioFijo) VALUES (9973, 'Cliente Siete A B', 50)")
         Dim frm = Buscar(0, 1)

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 5: every form of DORBEREL that has a .resx is created (New runs InitializeComponent, which reads
+''' Every form of DORBEREL that has a .resx is created (New runs InitializeComponent, which reads
 ''' all of its resources). Forms are not shown: their Load handlers need the database and the run folder.
 ''' </summary>
 Public Class FormResourcesTests

@@ -1,6 +1,6 @@
 ''' <summary>
-''' INCIDENCIAS PAGOS Y COBROS (frmPagosCobros): J35 client charges, J36 client telephone prices,
-''' J37 collaborator payments, on a confirmed service (idEstado 7) of January 2030 (the month the
+''' INCIDENCIAS PAGOS Y COBROS (frmPagosCobros): client charges, client telephone prices,
+''' collaborator payments, on a confirmed service (idEstado 7) of January 2030 (the month the
 ''' form opens on, as sFechaHoy is 20300101). Own rows: client and collaborator 99091.
 ''' </summary>
 Public Class PagosCobrosTests

@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Issue 9, J17a: from the planning board (frmPlanificar) a match is opened, frmPlanificar_Opciones
+''' From the planning board (frmPlanificar) a match is opened, frmPlanificar_Opciones
 ''' offers COLABORADOR / FOTÓGRAFO, FrmPlanificar_Colaboradores lists the active collaborators of
 ''' that kind, one is chosen and saved: the Agencia_Planificacion row is written and the reloaded
 ''' board shows the match as planned. The modal dialogs are answered by a timer, as a user would.
@@ -14,7 +14,7 @@ Public Class PlanificarColaboradoresTests
     Const FECHA As String = "20300105"
 
     Public Sub New()
-        Variables_Comunes.iModoTrabajo = 2
+        Variables_Comunes.iModoTrabajo = MODO_TRABAJO_EN_SERVIDOR
         Assert.True(Abrir_BBDD_MySQL_ODBC("W", Environment.Is64BitProcess))
         sFechaHoy = "20300101" : Nid_Usuario = "0001" : Maquina = "TEST" : Nivel_Usuario = 99
         Borrar_Filas()

@@ -62,7 +62,7 @@ Module DatosPlanificar
 End Module
 
 ''' <summary>
-''' J16-J18 and J20: the weekly planning board (frmPlanificar) with its options dialog
+''' The weekly planning board (frmPlanificar) with its options dialog
 ''' (frmPlanificar_Opciones), the special services (frmEspeciales) and the mail of planned
 ''' services to each client (frmEnvios, iOpcion_Servicios 0).
 ''' </summary>
@@ -106,7 +106,7 @@ Public Class PlanificarTests
         Assert.Equal(0, dgv.Rows.GetRowCount(DataGridViewElementStates.Visible))
     End Sub
 
-    ''' <summary>J17b: an unplanned match is excluded and included again; a planned one cannot be excluded.</summary>
+    ''' <summary>An unplanned match is excluded and included again; a planned one cannot be excluded.</summary>
     <Fact>
     Public Sub Excluir_e_incluir_partido_desde_el_cuadrante()
         Dim dgv As DataGridView = frmPlan_MDI.dgvPla
@@ -123,7 +123,7 @@ Public Class PlanificarTests
         Assert.Equal(0, Leer("SELECT * FROM Agencia_PartidosExcluidos WHERE idCompe = 9941").Rows.Count)
     End Sub
 
-    ''' <summary>J18: a special is added from the board (Añadir Especial), then changed and deleted through its row.</summary>
+    ''' <summary>A special is added from the board (Añadir Especial), then changed and deleted through its row.</summary>
     <Fact>
     Public Sub Especial_alta_modificacion_y_baja()
         Dim dgv As DataGridView = frmPlan_MDI.dgvPla
@@ -175,7 +175,7 @@ Public Class PlanificarTests
     End Sub
 
     ''' <summary>
-    ''' J18 calendar: in "Agencias Especiales" (idCompeUnico 1278) a match is added on the first free
+    ''' In "Agencias Especiales" (idCompeUnico 1278) a match is added on the first free
     ''' slot of the calendar; "Modificar" changes a match's hour in the calendar and its planning.
     ''' </summary>
     <Fact>
@@ -183,7 +183,7 @@ Public Class PlanificarTests
         Ejecutar("UPDATE Competiciones SET idCompeUnico = 1278 WHERE idCompe = 9941")
         Ejecutar("INSERT INTO Calendario (idCompe, idCal, Jornada, idLoc, idVis) VALUES (9941, 3, 9, 3, 2)")
         Dim esp As New frmEspeciales
-        iOpcion_Especiales = 1
+        iOpcion_Especiales = OPC_ESP_ALTA
         esp.Show()
         Rellenar_Especial(esp)
         Using c As New Contestador
@@ -212,7 +212,7 @@ Public Class PlanificarTests
     <Fact>
     Public Sub Especial_rechaza_hora_y_precios_incorrectos()
         Dim esp As New frmEspeciales
-        iOpcion_Especiales = 1
+        iOpcion_Especiales = OPC_ESP_ALTA
         esp.Show()
         Rellenar_Especial(esp)
         Using c As New Contestador With {.Respuesta = DialogResult.No}
@@ -226,7 +226,7 @@ Public Class PlanificarTests
         Assert.Equal(0, Leer("SELECT * FROM Agencia_Planificacion WHERE idCompe = 9941 AND idEspecial = 1").Rows.Count)
     End Sub
 
-    ''' <summary>J20: the mail of client 9941 lists its non-excluded matches with their products and reaches the mailbox.</summary>
+    ''' <summary>The mail of client 9941 lists its non-excluded matches with their products and reaches the mailbox.</summary>
     <Fact>
     Public Sub Correo_de_servicios_planificados_llega_al_cliente()
         Dim lInicio As Long = New FileInfo(CorreoTests.BUZON).Length

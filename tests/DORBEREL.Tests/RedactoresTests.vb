@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' J21 and J23: assigning redactors to the planned crónicas (frmPlanificar_Redactores) and the
+''' Assigning redactors to the planned crónicas (frmPlanificar_Redactores) and the
 ''' crónica templates it writes under Unidad_Cronicas\Cronicas\Plantillas\Día_dd\redactor\ (in the
 ''' run folder, under the Windows name). Rows of DatosPlanificar, crónica and photos planned.
 ''' </summary>
@@ -29,7 +29,7 @@ Public Class RedactoresTests
         Clic_Celda(frmPlan_RED.dgvPla, Fila(frmPlan_RED.dgvPla, 9941, "C"), "nbRedactor")
     End Sub
 
-    ''' <summary>J21: only crónicas are listed; a redactor is assigned and saved, then removed and saved.</summary>
+    ''' <summary>Only crónicas are listed; a redactor is assigned and saved, then removed and saved.</summary>
     <Fact>
     Public Sub Asignar_y_quitar_redactor()
         Assert.Equal(-1, Fila(frmPlan_RED.dgvPla, 9941, "F"))
@@ -47,7 +47,7 @@ Public Class RedactoresTests
         Assert.Equal(0, CInt(Leer("SELECT idRedactor FROM Agencia_Planificacion WHERE idCompe = 9941 AND SiglasProducto = 'T4C'").Rows(0)(0)))
     End Sub
 
-    ''' <summary>J23: the template of the assigned crónica, signed by the agency or, with Firma, by the collaborator.</summary>
+    ''' <summary>The template of the assigned crónica, signed by the agency or, with Firma, by the collaborator.</summary>
     <Fact>
     Public Sub Plantillas_de_cronicas_por_dia_y_redactor()
         Ejecutar("UPDATE Agencia_Planificacion SET idRedactor = 9941 WHERE idCompe = 9941")

@@ -1,6 +1,6 @@
 ''' <summary>
-''' PRODUCTOS, CLIENTES Y SERVICIOS (frmServicios and its children): J10 assign services, J11 list
-''' and delete them (SER_CON), J12 clients, J13 products, J14 export a product's collaborator
+''' PRODUCTOS, CLIENTES Y SERVICIOS (frmServicios and its children): assign services, list
+''' and delete them (SER_CON), clients, products, export a product's collaborator
 ''' services. Own rows: ids 99061-99063, names 'TestDor…', product siglas 'TZ'/'TY'.
 ''' </summary>
 Public Class ServiciosTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Definir Usuarios (FrmUsuarios, J41): the list of users on opening, adding one, picking one
+''' Definir Usuarios (FrmUsuarios): the list of users on opening, adding one, picking one
 ''' loads its data and Modificar rewrites it; the required fields. Own rows: users 'TestDorUsu…'.
 ''' </summary>
 Public Class UsuariosTests
