@@ -74,10 +74,10 @@ Public Class frmArreglos
         ' iModoTrabajo is 1 only while the other database is opened; it is restored only if the
         ' loop finishes without an error.
         iTmpModeTrabajp = iModoTrabajo
-        iModoTrabajo = 1
+        iModoTrabajo = MODO_TRABAJO_EN_LOCAL
 
         bdADO = New ADOconnection
-        bdElvitraEsp = bdADO.OpenDatabase("", "", "optaesp_allsports", 4, "W")
+        bdElvitraEsp = bdADO.OpenDatabase("", "", "optaesp_allsports", BBDD_MYSQL, "W")
         bdADO = Nothing
 
         sql = "SELECT * FROM Calendario"

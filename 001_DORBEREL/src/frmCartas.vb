@@ -65,11 +65,11 @@ Public Class frmCartas
         lstLog.Items.Clear()
         ' Any other value writes nothing, yet "PROCESO TERMINADO" is still shown.
         Select Case iProcedenciaCARTAS
-            Case 1 'desde formulario de colaboradores
+            Case OPC_CARTAS_COLAB 'desde formulario de colaboradores
                 Call Rellenar_Carta_Colaborador(CType(frmCOL.txt_idColaborador.Text, Integer), "C:\Drasara\Doc\cartas\" & sOrden)
-            Case 3 'desde todos los colaboradores
+            Case OPC_CARTAS_COLAB_TODOS 'desde todos los colaboradores
                 Call Sacar_Cartas_TodosColaboradores(dgvTmp, "C:\Drasara\Doc\cartas\" & sOrden)
-            Case 2 'desde facturas
+            Case OPC_CARTAS_FACTU 'desde facturas
                 Call Sacar_Cartas_Facturacion("C:\Drasara\Doc\cartas\" & sOrden)
         End Select
 

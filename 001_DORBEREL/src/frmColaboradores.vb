@@ -14,9 +14,9 @@ Public Class frmColaboradores
         cbCriterio.SelectedIndex = 0
 
         cb_Tipo.Items.Clear()
-        cb_Tipo.Items.Add(New addLista("Corresponsal", 1, 0))
-        cb_Tipo.Items.Add(New addLista("Fotógrafo", 2, 0))
-        cb_Tipo.Items.Add(New addLista("Corresponsal y Fotógrafo", 3, 0))
+        cb_Tipo.Items.Add(New addLista("Corresponsal", TIPO_COL_CRO, 0))
+        cb_Tipo.Items.Add(New addLista("Fotógrafo", TIPO_COL_FOT, 0))
+        cb_Tipo.Items.Add(New addLista("Corresponsal y Fotógrafo", TIPO_COL_CRO_FOT, 0))
 
         ' Only provinces with Pais='ESP' are listed, which the postcode check relies on.
         Cargar_Tablas_Combo(cb_Provincia, "Provincias", "Provincia", "idProvincia", "Provincia", -1, "Pais='ESP'", True)
@@ -878,7 +878,7 @@ Public Class frmColaboradores
 
             Dim SiNo As MsgBoxResult = MsgBox("¿Quieres enviar carta a TODOS los Colaboradores?", vbYesNo, "Atención")
             If SiNo = vbYes Then
-                iProcedenciaCARTAS = 3
+                iProcedenciaCARTAS = OPC_CARTAS_COLAB_TODOS
                 dgvTmp = dgvCOL
                 Dim fCartasge As New frmCartas
                 fCartasge.ShowDialog()
@@ -887,7 +887,7 @@ Public Class frmColaboradores
 
         Else
 
-            iProcedenciaCARTAS = 1
+            iProcedenciaCARTAS = OPC_CARTAS_COLAB
             Dim fCartasge As New frmCartas
             fCartasge.ShowDialog()
             fCartasge = Nothing

@@ -45,7 +45,7 @@ Public Class frmEnvios
 
         Select Case iOpcion_Servicios
 
-            Case 2 '--- CONFIRMAR SERVICIO
+            Case OPC_CONFIRMAR '--- CONFIRMAR SERVICIO
                 ' The columns must exist before the clients are loaded. Selecting a client fills
                 ' dgvSER by column index and looks it up by column name.
                 Crear_Columnas_Datagrid_Servicios(dgvSER, frmPlan_FIN.dgvPla)
@@ -56,7 +56,7 @@ Public Class frmEnvios
                 btn_Anterior.Enabled = False
                 btn_Siguiente.Enabled = False
 
-            Case 0 '--- PLANIFICAR SERVICIO
+            Case OPC_PLANIFICAR '--- PLANIFICAR SERVICIO
                 Crear_Columnas_Datagrid_Servicios(dgvSER, frmPlan_MDI.dgvPla)
                 Cargar_Clientes_Servicios_Planificar(frmPlan_MDI.dgvPla)
 
@@ -180,7 +180,7 @@ Public Class frmEnvios
         Param_Enviar.sMensaje = txt_Mensaje.Text
 
         Select Case iOpcion_Servicios
-            Case 2 '--- CONFIRMAR SERVICIO
+            Case OPC_CONFIRMAR '--- CONFIRMAR SERVICIO
                 Dim bUltimoAttach As Boolean
                 Dim FicheroAnterior As String = ""
 
@@ -332,9 +332,9 @@ Public Class frmEnvios
             txt_Para.Text = Replace(Trim(DtTMP.Rows(0)("email")), ";", ",")
 
             Select Case iOpcion_Servicios
-                Case 2 '--- CONFIRMAR SERVICIO
+                Case OPC_CONFIRMAR '--- CONFIRMAR SERVICIO
                     Sacar_Datos_Cliente_Confirmar(frmPlan_FIN.dgvPla)
-                Case 0 '--- PLANIFICAR SERVICIO
+                Case OPC_PLANIFICAR '--- PLANIFICAR SERVICIO
                     Sacar_Datos_Cliente_Planificar()
                 ' For a stop, only the recipient is filled in.
                 Case 1 '--- STOP SERVICIO

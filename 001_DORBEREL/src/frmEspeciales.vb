@@ -17,11 +17,11 @@ Public Class frmEspeciales
         ' Mode 1 creates a new service and mode 2 edits the planning row iRowPla. Each mode
         ' enables only its own buttons.
         Select Case iOpcion_Especiales
-            Case Is = 1
+            Case Is = OPC_ESP_ALTA
                 btnAceptar.Enabled = True
                 btnModificar.Enabled = False
                 btnEliminar.Enabled = False
-            Case Is = 2
+            Case Is = OPC_ESP_MODIF
                 btnAceptar.Enabled = False
                 btnModificar.Enabled = True
                 btnEliminar.Enabled = True
@@ -52,7 +52,7 @@ Public Class frmEspeciales
         Call Sacar_Calendario_Competicion(dgvCal, cbCom.SelectedItem.indice, txt_Fecha.Text)
         btnAlta.Enabled = False
         Select Case iOpcion_Especiales
-            Case Is = 1
+            Case Is = OPC_ESP_ALTA
                 ' btnAlta is only enabled in new mode and for competitions whose indice2 is 1278.
                 ' This is the same test that gates the calendar write in btnAceptar_Click.
                 If cbCom.SelectedItem.indice2 = 1278 Then
@@ -382,11 +382,11 @@ Public Class frmEspeciales
         bGrabadoOK = False
         iIndex = 0
         Select Case iOpcion_Especiales
-            Case Is = 1
+            Case Is = OPC_ESP_ALTA
                 ' In new mode the lookup uses idPlanificacion 0. An insert follows unless a row
                 ' with that id already exists.
                 iIndex = 0
-            Case Is = 2
+            Case Is = OPC_ESP_MODIF
                 ' In edit mode the key comes from the planning grid row iRowPla on frmPlan_MDI.
                 ' That row must still be the one shown in this form.
                 iIndex = CInt(Trim(CStr(frmPlan_MDI.dgvPla.Item("idPlanificacion", iRowPla).Value)))

@@ -40,11 +40,11 @@ Partial Public Class frmFacturacion
             Select Case i
                 Case 5
                     Select Case iOpcion_Facturacion
-                        Case 4
+                        Case OPC_FAC_COLABORADOR
 
                             ' Tipo de Listas de Facturación
                             Select Case cbTiposFAC.SelectedItem.indice
-                                Case 202
+                                Case OPC_FAC_COLAB_SERVICIOS
                                     Col(i) = New DataGridViewImageColumn
                             End Select
                     End Select
@@ -58,7 +58,7 @@ Partial Public Class frmFacturacion
         dataGrid.Columns.AddRange(Col)
 
         Select Case iOpcion_Facturacion
-            Case 4
+            Case OPC_FAC_COLABORADOR
 
                 '   *******************************************************************
                 '   *** Facturas de Colaborador                                     ***
@@ -68,7 +68,7 @@ Partial Public Class frmFacturacion
                     '   *******************************************************************
                     '   *** Facturas Servicios                                          ***
                     '   *******************************************************************
-                    Case 202
+                    Case OPC_FAC_COLAB_SERVICIOS
                         '  0	                                        C	            COLABORADOR
                         '  1	                                        Date_Fecha	    FECHA
                         '  2                                        CONCATENATE(j.Descripcion, " - ", p.Partido)	            PARTIDO
@@ -112,7 +112,7 @@ Partial Public Class frmFacturacion
                         '   *******************************************************************
                         '   *** Facturas Resumidas ó BANKINTER ó IRPF                       ***
                         '   *******************************************************************
-                    Case 201, 206, 190
+                    Case OPC_FAC_COLAB_RESUMEN, OPC_FAC_COLAB_RESUMEN_BANKINTER, OPC_FAC_COLAB_MODELO190
 
                         ' 0 CColaborador, 1 BancoColaborador, 2 OficinaColaborador, 3 DC, 4 Cuenta, 5 IBAN, 6 BICSWIFT, 7 Base, 8 Gastos, 9 APagar, 10 Observaciones, 11 Domicilio1, 12 Localidad1, 13 CP_1, 14 Provincia1, 15 idColaborador
 
@@ -164,7 +164,7 @@ Partial Public Class frmFacturacion
                         Select Case cbTiposFAC.SelectedItem.indice
                             ' Only Modelo 190 gets a sized, centred NIF column. CellFormatting
                             ' checks column 30 for this type.
-                            Case 190
+                            Case OPC_FAC_COLAB_MODELO190
                                 dataGrid.Columns(30).HeaderText = "NIF"
                                 dataGrid.Columns(30).Width = 100
                                 dataGrid.Columns(30).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -173,7 +173,7 @@ Partial Public Class frmFacturacion
 
                     ' Type 205 and types 5 and 6 set no headers here. Their columns keep the
                     ' defaults from the loop above: width 80, not sortable.
-                    Case 205
+                    Case OPC_FAC_COLAB_RESUMEN_MESES
                         ' *** Facturacion_Meses ***
                         '
                         '0	5	                 CColaborador 
@@ -217,7 +217,7 @@ Partial Public Class frmFacturacion
 
                 End Select
 
-            Case 5
+            Case OPC_FAC_CLIENTE
                 Select Case cbTiposFAC.SelectedItem.indice
                     Case 1
                         '	0	DESCRIPCION_CLIENTE
@@ -532,14 +532,14 @@ Partial Public Class frmFacturacion
     Private Sub dgvFac_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvFac.CellFormatting
 
         Select Case iOpcion_Facturacion
-            Case 4
+            Case OPC_FAC_COLABORADOR
                 '   *******************************************************************
                 '   *** Facturas de Colaborador                                     ***
                 '   *******************************************************************
 
                 ' Tipo de Listas de Facturación
                 Select Case cbTiposFAC.SelectedItem.indice
-                    Case 202
+                    Case OPC_FAC_COLAB_SERVICIOS
                         '   *******************************************************************
                         '   *** Facturas Servicios                                          ***
                         '   *******************************************************************
@@ -547,7 +547,7 @@ Partial Public Class frmFacturacion
                             dgvFac.Item(5, e.RowIndex).Value = PictureBoxChecked.Image
                         End If
 
-                    Case 201, 206, 205
+                    Case OPC_FAC_COLAB_RESUMEN, OPC_FAC_COLAB_RESUMEN_BANKINTER, OPC_FAC_COLAB_RESUMEN_MESES
                         '   *******************************************************************
                         '   *** Facturas Resumidas ó BANKINTER ó Facturacion Meses         ***
                         '   *******************************************************************
@@ -566,7 +566,7 @@ Partial Public Class frmFacturacion
                             End If
                         End If
 
-                    Case 190 ' *** IRPF MODELO 190 ***
+                    Case OPC_FAC_COLAB_MODELO190 ' *** IRPF MODELO 190 ***
                         ' DC, Cuenta, IBAN, BIC
                         If e.RowIndex > 0 Then
 
@@ -625,7 +625,7 @@ Partial Public Class frmFacturacion
 
                 End Select
 
-            Case 5
+            Case OPC_FAC_CLIENTE
                 Select Case cbTiposFAC.SelectedItem.indice
                     Case 1
                         '	0	DESCRIPCION_CLIENTE
@@ -716,20 +716,20 @@ Partial Public Class frmFacturacion
         iOpcion_Facturacion = cbFacturacion.SelectedItem.indice
 
         Select Case cbFacturacion.SelectedItem.indice
-            Case 5
+            Case OPC_FAC_CLIENTE
                 cbTiposFAC.Items.Add(New addLista("Facturación", 1, 0))
                 cbTiposFAC.Items.Add(New addLista("Productos", 2, 0))
 
                 cbTiposFAC.SelectedIndex = 0
 
 
-            Case 4
+            Case OPC_FAC_COLABORADOR
                 ' Meter las Fac. Servicios
-                cbTiposFAC.Items.Add(New addLista("Facturación Servicios", 202, 0))
-                cbTiposFAC.Items.Add(New addLista("Facturación Resumida", 201, 0))
-                cbTiposFAC.Items.Add(New addLista("Facturación BANKINTER", 206, 0))
-                cbTiposFAC.Items.Add(New addLista("Facturación por Meses", 205, 0))
-                cbTiposFAC.Items.Add(New addLista("IRPF Modelo 190", 190, 0))
+                cbTiposFAC.Items.Add(New addLista("Facturación Servicios", OPC_FAC_COLAB_SERVICIOS, 0))
+                cbTiposFAC.Items.Add(New addLista("Facturación Resumida", OPC_FAC_COLAB_RESUMEN, 0))
+                cbTiposFAC.Items.Add(New addLista("Facturación BANKINTER", OPC_FAC_COLAB_RESUMEN_BANKINTER, 0))
+                cbTiposFAC.Items.Add(New addLista("Facturación por Meses", OPC_FAC_COLAB_RESUMEN_MESES, 0))
+                cbTiposFAC.Items.Add(New addLista("IRPF Modelo 190", OPC_FAC_COLAB_MODELO190, 0))
 
                 ' Collaborator billing opens on index 1, "Facturación Resumida" (201), not on the
                 ' first entry.

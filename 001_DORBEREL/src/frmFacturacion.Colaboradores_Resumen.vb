@@ -228,7 +228,7 @@ Partial Public Class frmFacturacion
         iNumMesMaximo = Rellenar_Array_Facturacion_Meses()
 
         ' SelectedItem is read late bound, so an item must be selected or this line throws.
-        If cbTiposFAC.SelectedItem.indice = 205 Then
+        If cbTiposFAC.SelectedItem.indice = OPC_FAC_COLAB_RESUMEN_MESES Then
             Cargar_Facturacion_DataGrid_Cabeceras_Meses(dgvFac, dgvFacCAB, iNumMesMaximo)
         End If
         For iRow = 0 To iNumColabMaximo
@@ -257,7 +257,7 @@ Partial Public Class frmFacturacion
 
         Mostrar_Facturacion_Colaboradores_Resumen(iNumMesMaximo)
 
-        If cbTiposFAC.SelectedItem.indice = 190 Then
+        If cbTiposFAC.SelectedItem.indice = OPC_FAC_COLAB_MODELO190 Then
             ' Column 0 is unfrozen while the display order changes and is frozen again afterwards.
             ' Freezing a column also freezes every column shown to its left, so column 30, now
             ' first, stays fixed too.
@@ -297,7 +297,7 @@ Partial Public Class frmFacturacion
 
         iNumMesMaximo = Rellenar_Array_Facturacion_Meses()
 
-        If cbTiposFAC.SelectedItem.indice = 205 Then
+        If cbTiposFAC.SelectedItem.indice = OPC_FAC_COLAB_RESUMEN_MESES Then
             Cargar_Facturacion_DataGrid_Cabeceras_Meses(dgvFac, dgvFacCAB, iNumMesMaximo)
         End If
         For iRow = 0 To iNumColabMaximo
@@ -318,7 +318,7 @@ Partial Public Class frmFacturacion
 
         Mostrar_Facturacion_Colaboradores_Resumen_2013(iNumMesMaximo)
 
-        If cbTiposFAC.SelectedItem.indice = 190 Then
+        If cbTiposFAC.SelectedItem.indice = OPC_FAC_COLAB_MODELO190 Then
             dgvFac.Columns(0).Frozen = False
             dgvFac.Columns(30).DisplayIndex = 0
             dgvFac.Columns(14).DisplayIndex = 13 'para que al ordenar se quede quien facturamos
@@ -451,13 +451,13 @@ Partial Public Class frmFacturacion
                     ' something to pay and 0 otherwise. For 190 only collaborators with something
                     ' to pay are listed, and any other value lists nobody.
                     Select Case cbTiposFAC.SelectedItem.indice
-                        Case 190
+                        Case OPC_FAC_COLAB_MODELO190
                             If datos_Facturacion_GRAL(iRow).SiPagar Then
                                 bPasar = True
                                 iSemanaDesde = 1
                                 iSemanaHasta = 1
                             End If
-                        Case 201, 206, 205
+                        Case OPC_FAC_COLAB_RESUMEN, OPC_FAC_COLAB_RESUMEN_BANKINTER, OPC_FAC_COLAB_RESUMEN_MESES
                             Select Case datos_Facturacion_GRAL(iRow).SiPagar
                                 Case False
                                     iSemanaDesde = 0
@@ -504,7 +504,7 @@ Partial Public Class frmFacturacion
             dgvFac(i, 0).Style.Font = New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
         Next
 
-        If cbTiposFAC.SelectedItem.indice = 205 Then
+        If cbTiposFAC.SelectedItem.indice = OPC_FAC_COLAB_RESUMEN_MESES Then
             iCol = 11
             ' Each month takes four columns starting at 11: base, IRPF, expenses and payable.
             ' Month m starts at column 11 + 4*(m-1), so two months fill columns 11 to 18, matching
@@ -528,7 +528,7 @@ Partial Public Class frmFacturacion
             Next
         End If
 
-        If cbTiposFAC.SelectedItem.indice = 206 Then
+        If cbTiposFAC.SelectedItem.indice = OPC_FAC_COLAB_RESUMEN_BANKINTER Then
             dgvFac.Columns(5).Visible = False
             dgvFac.Columns(6).Visible = False
         End If

@@ -40,9 +40,9 @@ Partial Public Class frmFacturacion
                 ' "NO PAGAR" accounts. Any other type selects no row. A selected item is required
                 ' here.
                 Select Case cbTiposFAC.SelectedItem.indice
-                    Case 201, 206, 205
+                    Case OPC_FAC_COLAB_RESUMEN, OPC_FAC_COLAB_RESUMEN_BANKINTER, OPC_FAC_COLAB_RESUMEN_MESES
                         Selec = True
-                    Case 190
+                    Case OPC_FAC_COLAB_MODELO190
                         If Trim(datos_Facturacion_GRAL(i).Cuenta) <> "NO PAGAR" Then Selec = True
                 End Select
             End If
@@ -77,7 +77,7 @@ Partial Public Class frmFacturacion
             dgvFac.Item(n, 0).Style.ForeColor = Color.White
             dgvFac.Item(n, 0).Style.Font = New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
         Next
-        If cbTiposFAC.SelectedItem.indice = 205 Then
+        If cbTiposFAC.SelectedItem.indice = OPC_FAC_COLAB_RESUMEN_MESES Then
             J = 11
             ' This uses the same layout as the detail rows: four columns per month from column 11,
             ' in the order base, IRPF, gastos, pagar. The grid needs at least 11 + 4 × iNroMeses
@@ -98,7 +98,7 @@ Partial Public Class frmFacturacion
             Next
         End If
 
-        If cbTiposFAC.SelectedItem.indice = 206 Then
+        If cbTiposFAC.SelectedItem.indice = OPC_FAC_COLAB_RESUMEN_BANKINTER Then
             ' Type 206 hides the IBAN and BIC columns.
             dgvFac.Columns(5).Visible = False
             dgvFac.Columns(6).Visible = False
@@ -162,7 +162,7 @@ Partial Public Class frmFacturacion
                     iTotalPagar = iTotalPagar + iIMPORTE_TOTAL
                 End If
 
-                If cbTiposFAC.SelectedItem.indice = 205 Then
+                If cbTiposFAC.SelectedItem.indice = OPC_FAC_COLAB_RESUMEN_MESES Then
                     If datos_Facturacion_FAC(i, j).ImporteColab > 0 Then
                         Dim K As Int16
                         Dim iIMPORTE_IRPF As Decimal
@@ -200,10 +200,10 @@ Partial Public Class frmFacturacion
                     '# PAR TODOS MENOS CUOTAS
                     dgvFac.Item(16, dgvFac.RowCount - 1).Value = datos_Facturacion_GRAL(i).idColab
                     Select Case cbTiposFAC.SelectedItem.indice
-                        Case 201, 206, 205
+                        Case OPC_FAC_COLAB_RESUMEN, OPC_FAC_COLAB_RESUMEN_BANKINTER, OPC_FAC_COLAB_RESUMEN_MESES
                             dgvFac.Item(11, dgvFac.RowCount - 1).Value = "Opta. Crónicas del mes de " + T_MESES(CShort(Mid(txt_FechaDesde.Text, 1, 2)))
                             dgvFac.Item(30, dgvFac.RowCount - 1).Value = Trim(datos_Facturacion_GRAL(i).NIF)
-                        Case 190
+                        Case OPC_FAC_COLAB_MODELO190
                             dgvFac.Item(30, dgvFac.RowCount - 1).Value = Trim(datos_Facturacion_GRAL(i).NIF)
                             dgvFac.Item(31, dgvFac.RowCount - 1).Value = datos_Facturacion_GRAL(i).Nombre
                             dgvFac.Item(32, dgvFac.RowCount - 1).Value = datos_Facturacion_GRAL(i).Apellido1
@@ -290,7 +290,7 @@ Partial Public Class frmFacturacion
 
             End If
 
-            If cbTiposFAC.SelectedItem.indice = 205 Then
+            If cbTiposFAC.SelectedItem.indice = OPC_FAC_COLAB_RESUMEN_MESES Then
                 If datos_Facturacion_FAC_2013(i).ImporteColab > 0 Then
                     Dim K As Int16
                     Dim iIMPORTE_IRPF As Decimal
@@ -336,12 +336,12 @@ Partial Public Class frmFacturacion
                 '# PAR TODOS MENOS CUOTAS
                 dgvFac.Item(16, dgvFac.RowCount - 1).Value = datos_Facturacion_GRAL(i).idColab
                 Select Case cbTiposFAC.SelectedItem.indice
-                    Case 201, 206, 205
+                    Case OPC_FAC_COLAB_RESUMEN, OPC_FAC_COLAB_RESUMEN_BANKINTER, OPC_FAC_COLAB_RESUMEN_MESES
                         ' The month name comes from the first two characters of txt_FechaDesde,
                         ' which must be a month number such as "03". CShort throws if they are not
                         ' numeric.
                         dgvFac.Item(11, dgvFac.RowCount - 1).Value = "Opta. Crónicas del mes de " + T_MESES(CShort(Mid(txt_FechaDesde.Text, 1, 2)))
-                    Case 190
+                    Case OPC_FAC_COLAB_MODELO190
                         dgvFac.Item(30, dgvFac.RowCount - 1).Value = Trim(datos_Facturacion_GRAL(i).NIF)
                         dgvFac.Item(31, dgvFac.RowCount - 1).Value = datos_Facturacion_GRAL(i).Nombre
                         dgvFac.Item(32, dgvFac.RowCount - 1).Value = datos_Facturacion_GRAL(i).Apellido1

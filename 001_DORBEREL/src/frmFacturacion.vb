@@ -23,8 +23,8 @@ Partial Public Class frmFacturacion
         ' CARGAR COMBOS
         '------------------------
         cbFacturacion.Items.Clear()
-        cbFacturacion.Items.Add(New addLista("Clientes", 5, 0))
-        cbFacturacion.Items.Add(New addLista("Colaboradores", 4, 0))
+        cbFacturacion.Items.Add(New addLista("Clientes", OPC_FAC_CLIENTE, 0))
+        cbFacturacion.Items.Add(New addLista("Colaboradores", OPC_FAC_COLABORADOR, 0))
 
 
         ' Index 1 preselects the second entry, Colaboradores.
@@ -97,20 +97,20 @@ Partial Public Class frmFacturacion
 
         Select Case iOpcion_Facturacion
 
-            Case 4       '   FACTURACION A COLABORADORES
+            Case OPC_FAC_COLABORADOR       '   FACTURACION A COLABORADORES
 
                 ' Safe to read here because Chequear_Datos_Entrada rejects an empty selection in
                 ' cbTiposFAC.
                 Select Case cbTiposFAC.SelectedItem.indice
 
-                    Case 202   '  RESUMEN ENTRE FECHAS
+                    Case OPC_FAC_COLAB_SERVICIOS   '  RESUMEN ENTRE FECHAS
 
                         'CONSULTA 24
                         Facturacion_Colaboradores_Servicios()
 
                     ' Type 190 shares the summary query. The withholding checks run after it, once
                     ' the grid has rows.
-                    Case 201, 206, 205, 190 '  RESUMEN ENTRE FECHAS 
+                    Case OPC_FAC_COLAB_RESUMEN, OPC_FAC_COLAB_RESUMEN_BANKINTER, OPC_FAC_COLAB_RESUMEN_MESES, OPC_FAC_COLAB_MODELO190 '  RESUMEN ENTRE FECHAS 
 
                         'CONSULTA 08 ---> FACTURACION VIEJA sin IVA
                         '
@@ -134,7 +134,7 @@ Partial Public Class frmFacturacion
                 End Select
 
 
-            Case 5  '   FACTURACION A CLIENTES
+            Case OPC_FAC_CLIENTE  '   FACTURACION A CLIENTES
 
                 Select Case cbTiposFAC.SelectedItem.indice
 
@@ -164,7 +164,7 @@ Partial Public Class frmFacturacion
 
             ' Only type 190 turns on the letters and withholding-return buttons and runs the
             ' missing-data count.
-            If cbTiposFAC.SelectedItem.indice = 190 Then
+            If cbTiposFAC.SelectedItem.indice = OPC_FAC_COLAB_MODELO190 Then
 
                 btn_Cartas.Enabled = True
                 btn_modelo190.Enabled = True
@@ -275,7 +275,7 @@ Partial Public Class frmFacturacion
         Select Case iOpcion_Facturacion
 
 
-            Case 4 '   FACTURACION A COLABARODES
+            Case OPC_FAC_COLABORADOR '   FACTURACION A COLABARODES
 
                 Select Case cbTiposFAC.SelectedItem.indice
 

@@ -298,24 +298,24 @@ Partial Public Class frmFacturacion
         End If
         '
         Select Case iOpcion_Facturacion
-            Case 4 ' "COLABORADORES"
+            Case OPC_FAC_COLABORADOR ' "COLABORADORES"
                 ' An item must be selected in cbTiposFAC. SelectedItem is late-bound through its
                 ' indice member.
                 Select Case cbTiposFAC.SelectedItem.indice
-                    Case 202
+                    Case OPC_FAC_COLAB_SERVICIOS
                         ' These names replace the whole default, dates included. The dates are
                         ' added again after the Select.
                         sFichero = "c:\Drasara\Doc\AGE_Fac_Colaboradores_DET"
-                    Case 201
+                    Case OPC_FAC_COLAB_RESUMEN
                         sFichero = "c:\Drasara\Doc\AGE_Fac_Colaboradores_RES"
-                    Case 190
+                    Case OPC_FAC_COLAB_MODELO190
                         sFichero = "c:\Drasara\Doc\AGE_Fac_Colaboradores_MOD190"
-                    Case 206
+                    Case OPC_FAC_COLAB_RESUMEN_BANKINTER
                         sFichero = "c:\Drasara\Doc\AGE_Fac_Colaboradores_BANKINTER"
-                    Case 205
+                    Case OPC_FAC_COLAB_RESUMEN_MESES
                         sFichero = "c:\Drasara\Doc\AGE_Fac_Colaboradores_MES"
                 End Select
-            Case 5 ' "CLIENTES"
+            Case OPC_FAC_CLIENTE ' "CLIENTES"
                 Select Case cbTiposFAC.SelectedItem.indice
                     Case 1
                         sFichero = "c:\Drasara\Doc\AGE_Fac_Clientes_DET"
@@ -327,18 +327,18 @@ Partial Public Class frmFacturacion
         sFichero += "_" & sFechas & ".xls"
         '
         Select Case iOpcion_Facturacion
-            Case 4
+            Case OPC_FAC_COLABORADOR
                 Select Case cbTiposFAC.SelectedItem.indice
-                    Case 202
+                    Case OPC_FAC_COLAB_SERVICIOS
                         Excel_Facturacion_Servicios(sFichero)
                         bGenerado = True
-                    Case 201, 206, 205, 190
+                    Case OPC_FAC_COLAB_RESUMEN, OPC_FAC_COLAB_RESUMEN_BANKINTER, OPC_FAC_COLAB_RESUMEN_MESES, OPC_FAC_COLAB_MODELO190
                         Excel_Facturacion_Colaboradores_Resumen(sFichero)
                         bGenerado = True
                     Case 204
                     Case 5, 6
                 End Select
-            Case 5
+            Case OPC_FAC_CLIENTE
                 Select Case cbTiposFAC.SelectedItem.indice
                     Case 1
                         Excel_Facturacion_Servicios(sFichero)
@@ -356,7 +356,7 @@ Partial Public Class frmFacturacion
 
     Private Sub btn_Cartas_Click(sender As System.Object, e As System.EventArgs) Handles btn_Cartas.Click
         ' Set before ShowDialog, which blocks until the letters form is closed.
-        iProcedenciaCARTAS = 2
+        iProcedenciaCARTAS = OPC_CARTAS_FACTU
 
         Dim Formularios As Form
         Formularios = New frmCartas()

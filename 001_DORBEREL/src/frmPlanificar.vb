@@ -586,7 +586,7 @@ Public Class frmPlanificar
     End Sub
 
     Private Sub btn_email_Click(sender As Object, e As EventArgs) Handles btn_email.Click
-        iOpcion_Servicios = 0
+        iOpcion_Servicios = OPC_PLANIFICAR
         frmMAIL = New frmEnvios()
         frmMAIL.ShowDialog()
         frmMAIL = Nothing
@@ -607,7 +607,7 @@ Public Class frmPlanificar
     End Sub
 
     Private Sub btn_Especiales_Click(sender As Object, e As EventArgs) Handles btn_Especiales.Click
-        Variables_publices.iOpcion_Especiales = 1
+        Variables_publices.iOpcion_Especiales = OPC_ESP_ALTA
         ' Same reload rule as in dgvPla_CellClick: cleared before the dialog and read after it
         ' closes.
         Variables_publices.bRefresPlanificar = False

@@ -467,7 +467,7 @@ Public Class frmPlanificar_Confirmar
         iRowPla = e.RowIndex
         ' These shared values are set on every click on a data row, even outside the button
         ' columns.
-        iOpcion_Servicios = 2
+        iOpcion_Servicios = OPC_CONFIRMAR
 
         Select Case UCase(dgvPla.Columns(e.ColumnIndex).Name)
             Case "BTNENVIAR"

@@ -19,10 +19,10 @@ Public Class frmPlanificar_Opciones
         If ies = 0 Then 'NO ES ESPECIAL - LO VOY A DAR DE ALTA
             btn_Especiales.Text = "ESPECIALES (ALTA)"
             ' 1 when the row has no idEspecial yet (create), 2 when it already has one (modify).
-            iOpcion_Especiales = 1
+            iOpcion_Especiales = OPC_ESP_ALTA
         Else 'YA FUE DADO DE ALTA - LO VOY A MODIFICAR/EXCLUIR
             btn_Especiales.Text = "ESPECIALES (MODIFICAR)"
-            iOpcion_Especiales = 2
+            iOpcion_Especiales = OPC_ESP_MODIF
         End If
 
         '-----------------------------------------

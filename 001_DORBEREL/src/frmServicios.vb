@@ -15,7 +15,7 @@ Public Class frmServicios
                 Me.Util_Servicios_Copiar.Enabled = True
         End Select
         ' 23 makes the services screen the first one shown.
-        iProcedencia = 23
+        iProcedencia = OPC_SERVICIOS_SER
         Me.Reorganizar_Formularios(frmServicios_SER, "menuFrmSER")
     End Sub
 
@@ -31,27 +31,27 @@ Public Class frmServicios
         ' different titles; any value outside 21 to 25 creates no child and leaves the previous
         ' title.
         Select Case iProcedencia
-            Case 21
+            Case OPC_SERVICIOS_CLI_MASTER
                 Me.Text = "CLIENTES MASTER"
                 frmServi_CLI = New frmServicios_CLI
                 frmServi_CLI.MdiParent = Me
 
-            Case 22
+            Case OPC_SERVICIOS_CLI_ENVIOS
                 Me.Text = "CLIENTES DE ENVÍO"
                 frmServi_CLI = New frmServicios_CLI
                 frmServi_CLI.MdiParent = Me
 
-            Case 23
+            Case OPC_SERVICIOS_SER
                 Me.Text = "SERVICIOS"
                 frmServi_SERVI = New frmServicios_SER
                 frmServi_SERVI.MdiParent = Me
 
-            Case 24
+            Case OPC_SERVICIOS_PRO
                 Me.Text = "PRODUCTOS"
                 frmServi_PRO = New frmServicios_PRO
                 frmServi_PRO.MdiParent = Me
 
-            Case 25
+            Case OPC_SERVICIOS_SER_CON
                 Me.Text = "CONSULTA SERVICIOS"
                 frmServi_SER_CON = New frmServicios_SER_CON
                 frmServi_SER_CON.MdiParent = Me
@@ -72,28 +72,28 @@ Public Class frmServicios
     Private Sub menuFrmCLI_MASTER_Click(sender As Object, e As EventArgs)
         ' The cast throws if this handler is attached to something other than a ToolStripButton.
         Dim sNombreBoton As String = CType(sender, ToolStripButton).Name
-        iProcedencia = 21
+        iProcedencia = OPC_SERVICIOS_CLI_MASTER
         Me.Reorganizar_Formularios(frmServicios_CLI, sNombreBoton)
     End Sub
 
     Private Sub menuFrmCLI_ENVIOS_Click(sender As Object, e As EventArgs) Handles menuFrmCLI_ENVIOS.Click
         Dim sNombreBoton As String = CType(sender, ToolStripButton).Name
 
-        iProcedencia = 22
+        iProcedencia = OPC_SERVICIOS_CLI_ENVIOS
         Me.Reorganizar_Formularios(frmServicios_CLI, sNombreBoton)
     End Sub
 
     Private Sub menuFrmSER_Click(sender As Object, e As EventArgs) Handles menuFrmSER.Click
         Dim sNombreBoton As String = CType(sender, ToolStripButton).Name
 
-        iProcedencia = 23
+        iProcedencia = OPC_SERVICIOS_SER
         Me.Reorganizar_Formularios(frmServicios_SER, sNombreBoton)
     End Sub
 
     Private Sub menuFrmPRODUCT_Click(sender As Object, e As EventArgs) Handles menuFrmPRODUCT.Click
         Dim sNombreBoton As String = CType(sender, ToolStripButton).Name
         Dim NuevoIcono As Image = CType(sender, ToolStripButton).Image
-        iProcedencia = 24
+        iProcedencia = OPC_SERVICIOS_PRO
         Me.Reorganizar_Formularios(frmServicios_PRO, sNombreBoton)
     End Sub
 
@@ -107,7 +107,7 @@ Public Class frmServicios
         ' iProcedenciaSER selects the report and is set before the modal dialog opens: 3 duplicate
         ' services, 4 clients without services, 5 services without clients, 6 services without
         ' competition, 7 competitions without services.
-        iProcedenciaSER = 3
+        iProcedenciaSER = OPC_SERVICIOS_CONSULTA_SERVICIOS_DUPLICADOS
         frmServi_SER_CON.ShowDialog()
         ' ShowDialog blocks until the dialog closes, so the reference is cleared only afterwards.
         frmServi_SER_CON = Nothing
@@ -117,7 +117,7 @@ Public Class frmServicios
     Private Sub Util_Servicios_Clientes_Sin_Servicios_Click(sender As Object, e As EventArgs) Handles Util_Servicios_Clientes_Sin_Servicios.Click
         Me.Cursor = Cursors.WaitCursor
         frmServi_SER_CON = New frmServicios_SER_CON
-        iProcedenciaSER = 4
+        iProcedenciaSER = OPC_SERVICIOS_CONSULTA_CLIENTES_SIN_SERVICIOS
         frmServi_SER_CON.ShowDialog()
         frmServi_SER_CON = Nothing
         Me.Cursor = Cursors.Default
@@ -126,7 +126,7 @@ Public Class frmServicios
     Private Sub Util_Servicios_Sin_Clientes_Click(sender As Object, e As EventArgs) Handles Util_Servicios_Sin_Clientes.Click
         Me.Cursor = Cursors.WaitCursor
         frmServi_SER_CON = New frmServicios_SER_CON
-        iProcedenciaSER = 5
+        iProcedenciaSER = OPC_SERVICIOS_CONSULTA_SERVICIOS_SIN_CLIENTES
         frmServi_SER_CON.ShowDialog()
         frmServi_SER_CON = Nothing
         Me.Cursor = Cursors.Default
@@ -135,7 +135,7 @@ Public Class frmServicios
     Private Sub Util_Servicios_Sin_Compe_Click(sender As Object, e As EventArgs) Handles Util_Servicios_Sin_Compe.Click
         Me.Cursor = Cursors.WaitCursor
         frmServi_SER_CON = New frmServicios_SER_CON
-        iProcedenciaSER = 6
+        iProcedenciaSER = OPC_SERVICIOS_CONSULTA_SERVICIOS_SIN_COMPETICION
         frmServi_SER_CON.ShowDialog()
         frmServi_SER_CON = Nothing
         Me.Cursor = Cursors.Default
@@ -148,7 +148,7 @@ Public Class frmServicios
     Private Sub Util_Servicios_Compe_Sin_Servicios_Click(sender As Object, e As EventArgs) Handles Util_Servicios_Compe_Sin_Servicios.Click
         Me.Cursor = Cursors.WaitCursor
         frmServi_SER_CON = New frmServicios_SER_CON
-        iProcedenciaSER = 7
+        iProcedenciaSER = OPC_SERVICIOS_CONSULTA_COMPECION_SIN_SERVICIOS
         frmServi_SER_CON.ShowDialog()
         frmServi_SER_CON = Nothing
         Me.Cursor = Cursors.Default

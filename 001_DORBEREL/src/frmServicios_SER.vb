@@ -685,7 +685,7 @@ Public Class frmServicios_SER
         frmServi_SER_CON = New frmServicios_SER_CON()
         ' This must be set before ShowDialog, which blocks until the query form is closed. A new
         ' instance is created on every click and the reference is then dropped.
-        iProcedenciaSER = 1                     ' 1=Consulta  / 2=Actualizar
+        iProcedenciaSER = OPC_SERVICIOS_CONSULTA_SERVICIOS                     ' 1=Consulta  / 2=Actualizar
         frmServi_SER_CON.ShowDialog()
         frmServi_SER_CON = Nothing
 
