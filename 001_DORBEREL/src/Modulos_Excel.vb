@@ -46,17 +46,12 @@ Module Modulos_Excel
         ' it does not raise the compatibility dialog.
         xlsExcel.ActiveWorkbook.SaveAs(FileName:=Trim(FicheroXls), FileFormat:=xlExcel8, Password:="", WriteResPassword:="", ReadOnlyRecommended:=False, CreateBackup:=False)
 
-        xlsExcel.Quit()
-
-        xlsHoja = Nothing
-        xlsLibro = Nothing
-        xlsExcel = Nothing
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
+        Excel_Cerrar()
 
     End Sub
 
-    Private Sub Excel_Abortar()
+    ' Quits Excel without saving (a saved workbook has nothing left to ask) and releases its objects.
+    Private Sub Excel_Cerrar()
         If xlsExcel IsNot Nothing Then
             xlsExcel.DisplayAlerts = False
             xlsExcel.Quit()
@@ -143,7 +138,7 @@ Module Modulos_Excel
         Excel_Tipo_Letra_Celdas(sRango, 9, True, xlAutomatic)
         Excel_Terminar(FicheroExcel)
         Catch
-            Excel_Abortar()
+            Excel_Cerrar()
             Throw
         End Try
 
@@ -239,7 +234,7 @@ Module Modulos_Excel
 
         Excel_Terminar(FicheroExcel)
         Catch
-            Excel_Abortar()
+            Excel_Cerrar()
             Throw
         End Try
 

@@ -52,12 +52,19 @@ Module Modulos_Excel
                                            Password:="", WriteResPassword:="",
                                            ReadOnlyRecommended:=False, CreateBackup:=False)
         Finally
-            xlsHoja = Nothing
-            xlsLibro = Nothing
+            Excel_Cerrar()
+        End Try
+    End Sub
+
+    ' Quits Excel without saving (a saved workbook has nothing left to ask) and releases its objects.
+    Public Sub Excel_Cerrar()
+        xlsHoja = Nothing
+        xlsLibro = Nothing
+        If xlsExcel IsNot Nothing Then
             xlsExcel.DisplayAlerts = False
             xlsExcel.Quit()
-            xlsExcel = Nothing
-        End Try
+        End If
+        xlsExcel = Nothing
     End Sub
 
 #End Region

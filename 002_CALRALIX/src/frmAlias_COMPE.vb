@@ -169,10 +169,8 @@ Public Class frmAlias_COMPE
             ' The CSV file on channel 10 must stay open for this whole call, because both detail
             ' routines print to it.
             Sacar_Excel_CSV()
-        Catch When xlsExcel IsNot Nothing
-            xlsExcel.DisplayAlerts = False
-            xlsExcel.Quit()
-            xlsExcel = Nothing
+        Catch
+            Excel_Cerrar()
             Throw
         Finally
             FileClose(10)
