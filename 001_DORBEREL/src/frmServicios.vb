@@ -60,9 +60,6 @@ Public Class frmServicios
         Dim Hijos As Integer
         For Hijos = 0 To Me.MdiChildren.Length - 1
             Me.MdiChildren(Hijos).Show()
-        Next
-
-        For Hijos = 0 To Me.MdiChildren.Length - 1
             Me.MdiChildren(Hijos).Top = 0
             Me.MdiChildren(Hijos).Left = 0
         Next

@@ -77,9 +77,6 @@ Public Class frmServicios
 
         For i = 0 To Me.MdiChildren.Length - 1
             Me.MdiChildren(i).Show()
-        Next i
-
-        For i = 0 To Me.MdiChildren.Length - 1
             Me.MdiChildren(i).Top = 0
             Me.MdiChildren(i).Left = 0
         Next i
