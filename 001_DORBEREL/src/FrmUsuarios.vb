@@ -66,6 +66,7 @@ Public Class FrmUsuarios
         cbTipo.SelectedIndex = -1
 
         BtnAnadir.Text = "Añadir"
+        ListarDocumentadores(LstUser)
 
     End Sub
     Sub ListarDocumentadores(lst1 As ListBox)

@@ -154,16 +154,18 @@ Public Class frmCartas
                 ' place; without it the next letter would have none left.
                 txtCarta.LoadFile(Variables_Comunes.Unidad_Servidor & "\Drasara\BasesDatos\carta_colaboradores_irpf.rtf", RichTextBoxStreamType.RichText)
                 Me.Refresh()
-                ' The NIF is split into body and last character; the body must convert to Integer.
-                ' Example: "1234567Z" gives "01234567Z" in the file name.
-                sNIF_CIF = Mid(DtGeneral.Rows(0).Item("NIF"), 1, Len(DtGeneral.Rows(0).Item("NIF")) - 1)
-                sLetra = Mid(DtGeneral.Rows(0).Item("NIF"), Len(DtGeneral.Rows(0).Item("NIF")))
+                ' The NIF is split into body and last character; a numeric body is padded to eight
+                ' digits. Example: "1234567Z" gives "01234567Z" in the file name, while a CIF or NIE
+                ' such as "X1234567L" keeps its body as it is.
+                sNIF_CIF = Mid(Trim(DtGeneral.Rows(0).Item("NIF")), 1, Len(Trim(DtGeneral.Rows(0).Item("NIF"))) - 1)
+                sLetra = Mid(Trim(DtGeneral.Rows(0).Item("NIF")), Len(Trim(DtGeneral.Rows(0).Item("NIF"))))
+                If IsNumeric(sNIF_CIF) Then sNIF_CIF = String.Format("{0:00000000}", CType(sNIF_CIF, Integer))
 
                 Select Case cb_Orden.SelectedItem.indice
                     Case 1
                         ' Example: "01234567Z_Apellido1 Apellido2, Nombre.rtf". A NIF is in every
                         ' name, so different NIFs never share a file.
-                        Variables_Comunes.sDestino = sDirectorio & "\" & String.Format("{0:00000000}", CType(sNIF_CIF, Integer)) & sLetra & "_" & sNombre & ".rtf"
+                        Variables_Comunes.sDestino = sDirectorio & "\" & sNIF_CIF & sLetra & "_" & sNombre & ".rtf"
                     Case 2
                         Dim nw_Nombre As String
                         nw_Nombre = ""
@@ -176,7 +178,7 @@ Public Class frmCartas
                         If Trim(DtGeneral.Rows(0).Item("Nombre")) <> "" Then
                             nw_Nombre = nw_Nombre & ", " & Trim(DtGeneral.Rows(0).Item("Nombre"))
                         End If
-                        Variables_Comunes.sDestino = sDirectorio & "\" & nw_Nombre & "_" & String.Format("{0:00000000}", CType(sNIF_CIF, Integer)) & sLetra & ".rtf"
+                        Variables_Comunes.sDestino = sDirectorio & "\" & nw_Nombre & "_" & sNIF_CIF & sLetra & ".rtf"
                     Case 3
                         Dim nw_Nombre As String
                         nw_Nombre = ""
@@ -190,7 +192,7 @@ Public Class frmCartas
                             nw_Nombre = nw_Nombre & Trim(DtGeneral.Rows(0).Item("Apellido2"))
                         End If
                         ' Example: "Nombre Apellido1 Apellido2_01234567Z.rtf".
-                        Variables_Comunes.sDestino = sDirectorio & "\" & nw_Nombre & "_" & String.Format("{0:00000000}", CType(sNIF_CIF, Integer)) & sLetra & ".rtf"
+                        Variables_Comunes.sDestino = sDirectorio & "\" & nw_Nombre & "_" & sNIF_CIF & sLetra & ".rtf"
                 End Select
 
                 ' Only the first occurrence of each placeholder is replaced, matched without

@@ -61,8 +61,8 @@ Public Class frmColaboradores
     Private Sub dgvCOL_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvCOL.CellClick
 
         Dim iLin As Int16 = e.RowIndex
-        ' iRowItem is stored before the guard, so a header click leaves it at -1. Eliminar and
-        ' Registrar_Cambios read this value later.
+        ' iRowItem is stored before the guard, so a header click leaves it at -1. Eliminar then
+        ' asks for a row, and Registrar_Cambios skips the history.
         iRowItem = iLin
 
         If iRowItem < 0 Then Exit Sub
@@ -144,6 +144,7 @@ Public Class frmColaboradores
         Activar_Desactivar_Botones(False)
         Select Case Nivel_Usuario
             Case 99 : Me.btnEliminar.Enabled = True
+            Case Else : Me.btnEliminar.Enabled = False
         End Select
 
         ' The id stays read-only while an existing record is shown. Limpiar_Campos unlocks it for
@@ -363,6 +364,10 @@ Public Class frmColaboradores
 
         ' Retiring is a soft delete: Historico becomes 1 and the row stays in the table, listed
         ' again under criteria 2 and 3.
+        If iRowItem < 0 Then
+            MsgBox("DEBES DE ELEGIR UN COLABORADOR", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
         SiNo = MsgBox("SE A ELIMINAR EL COLOBORADOR" & vbCr & vbCr & "¿ DESEAS ELIMINARLO ?", vbQuestion + vbYesNo + vbDefaultButton2)
         If SiNo = vbNo Then Exit Sub
 
@@ -659,8 +664,9 @@ Public Class frmColaboradores
                 If Trim(txt_CP.Text) <> "" Then
                     ' The first two postcode digits must equal the id of the chosen province. For
                     ' example, 28001 requires idProvincia 28. The check is skipped when no
-                    ' province or no postcode is given.
-                    If CInt(Mid(txt_CP.Text, 1, 2)) <> cb_Provincia.SelectedItem.indice Then
+                    ' province or no postcode is given; a postcode not starting with two digits
+                    ' gets the same message.
+                    If Not IsNumeric(Mid(txt_CP.Text, 1, 2)) OrElse CInt(Mid(txt_CP.Text, 1, 2)) <> cb_Provincia.SelectedItem.indice Then
                         MsgBox("EL CÓDIGO POSTAL NO ES DE LA PROVINCIA ELEGIDA", MsgBoxStyle.Exclamation)
                         txt_CP.Focus()
                         Exit Function

@@ -68,8 +68,8 @@ Module Mdl_CalendariosGarbeto
         XmlFase = XmlCalendario.SelectNodes("Calendario/Fase")
         Dim fasesPem As Int16 = XmlFase.Count
 
-        ' No handler wraps this loop. An exception from AnadirPartido, such as a missing or
-        ' non-numeric @NES, stops the import partway, and the matches already saved stay.
+        ' A match that AnadirPartido cannot read, such as one with a missing or non-numeric @NES,
+        ' is reported and left out; the import goes on with the next one.
         For i = 0 To XmlFase.Count - 1
 
             idFase = Trim(XmlFase.Item(i).SelectSingleNode("@ID").Value)
@@ -87,7 +87,11 @@ Module Mdl_CalendariosGarbeto
 
                 XmlPartido = XmlJornada.Item(j).SelectNodes("Par")
                 For k = 0 To XmlPartido.Count - 1
-                    AnadirPartido(idDeporte, idCompe, idFase, idJornada, Grupo, XmlPartido.Item(k))
+                    Try
+                        AnadirPartido(idDeporte, idCompe, idFase, idJornada, Grupo, XmlPartido.Item(k))
+                    Catch ex As Exception
+                        MsgBox("No se puede cargar el partido " & (k + 1) & " de la jornada " & idJornada & ". Error: " & ex.ToString, MsgBoxStyle.Critical, "Atención")
+                    End Try
                 Next k
             Next j
         Next i

@@ -69,8 +69,7 @@ Module Modulos_Calendario
     End Function
     ''' <summary>
     ''' Any Calendario row for this competition at or below the phase counts as an existing
-    ''' schedule. A failed query returns the level reached so far: 0 for the first query, 1 for the
-    ''' second.
+    ''' schedule. A failed query returns 2, so nothing is rebuilt.
     ''' </summary>
     Function Calendario_Existe_Cuadro(ByVal iFas As Short, ByVal iCom As Integer) As Short
         '--- RETORNA:    0 SI NO EXISTE, SE PUEDE GENERAR
@@ -92,7 +91,7 @@ Module Modulos_Calendario
             da.Dispose()
         Catch ex As Exception
             MsgBox(", sqltmp = " & sSql & ". Err: " & ex.ToString)
-            Return iExiste
+            Return 2
         End Try
 
         If Rs1.Rows.Count > 0 Then
@@ -111,7 +110,7 @@ Module Modulos_Calendario
                 da.Dispose()
             Catch ex As Exception
                 MsgBox(", sqltmp = " & sSql & ". Err: " & ex.ToString)
-                Return iExiste
+                Return 2
             End Try
 
             If rs.Rows.Count > 0 Then
@@ -287,7 +286,7 @@ Module Modulos_Calendario
                         Select Case wRow("TGrupos")
                             Case 1 : sGrupoNom = varibles_Publices.T_LETRAS(wRow("GrupoInicio") + iSecuencia + 1)
                             Case 2 : sGrupoNom = String.Format("{0:00}", wRow("GrupoInicio") + iSecuencia + 1)
-                            Case Else : sGrupoNom = varibles_Publices.T_LETRAS(wRow("GrupoInicio") + iSecuencia + 1)
+                            Case Else : sGrupoNom = varibles_Publices.T_LETRAS_NUM(wRow("GrupoInicio") + iSecuencia + 1)
                         End Select
                     End If
                     sSql = sSql & ",0"          '-- PuestoFinal

@@ -104,8 +104,10 @@ Public Class frmCompeticiones_UTIL
             Select Case varibles_Publices.iProcedencia
                 Case 10
                     ' A row is skipped when both the underlying FechaInicio and FechaFin values
-                    ' are blank. Otherwise every edited date cell must be filled and valid.
-                    If Trim(dgvCompe.Item("FechaInicio", iRow).Value) = "" And Trim(dgvCompe.Item("FechaFin", iRow).Value) = "" Then
+                    ' and both editable date cells are blank. Otherwise every edited date cell
+                    ' must be filled and valid.
+                    If Trim(dgvCompe.Item("FechaInicio", iRow).Value) = "" And Trim(dgvCompe.Item("FechaFin", iRow).Value) = "" And
+                        Trim(dgvCompe.Item("FechaInicioDMA", iRow).Value) = "" And Trim(dgvCompe.Item("FechaFinDMA", iRow).Value) = "" Then
                         Continue For
                     End If
                     For iCol As Int16 = 3 To UBound(varibles_Publices.T_COLUMNAS)
@@ -171,6 +173,7 @@ Public Class frmCompeticiones_UTIL
         'para fechas de pnlCompeticiones
         stRow = e.RowIndex
         stCol = e.ColumnIndex
+        If stCol < 0 Then Exit Sub 'cabecera de fila
         varibles_Publices.iRowFechaCOM = stRow
         varibles_Publices.iColFechaCOM = stCol
         nombreColumn = dgvCompe.Columns(stCol).Name

@@ -29,7 +29,8 @@ Public Class frmJugadores
         frmJug_SEL.MdiParent = Me
         frmJug_MOTOR.MdiParent = Me
 
-        ' Each child is shown once here; afterwards screens are switched only by toggling Visible.
+        ' Each child is shown once here; afterwards screens are switched only by toggling Visible
+        ' (the dorsal screen is made by its own button).
         For idForm As Integer = 0 To Me.MdiChildren.Length - 1
             Me.MdiChildren(idForm).Show()
         Next
@@ -188,6 +189,14 @@ Public Class frmJugadores
         Select Case CodigoDeporte
             ' Only codes 9 and 109 may open the mass number change.
             Case 9, 109
+                ' Made anew on each use, as MOTOR's button does, so its Load takes the current
+                ' sport; a screen left from an earlier use is closed first.
+                For Each frm As Form In Me.MdiChildren
+                    If TypeOf frm Is frmJugadores_DORSAL Then frm.Dispose()
+                Next
+                frmJug_DORSAL = New frmJugadores_DORSAL
+                frmJug_DORSAL.MdiParent = Me
+                frmJug_DORSAL.Show()
                 Me.Reorganizar_Formularios(frmJug_DORSAL, sNombreBoton)
             Case Else
                 MsgBox("ESTA OPCIÓN ES SÓLO PARA CICLISMO", MsgBoxStyle.Exclamation, "")

@@ -19,14 +19,14 @@ Partial Public Class frmJugadores_MNTO
         Select Case CodigoDeporte
 
             Case 1
-                ' Both ids must hold integer text here, because CInt throws on anything else
-                ' before any message is shown. Ids that match each other skip this check.
-                If Not CInt(txt_idJugador.Text) = CInt(txt_idJugadorOpta.Text) Then
-                    Select Case CInt(txt_idJugador.Text)
+                ' Val reads an empty id as 0, as the Opta id is stored when none is given. Ids
+                ' that match each other skip this check.
+                If Not Val(txt_idJugador.Text) = Val(txt_idJugadorOpta.Text) Then
+                    Select Case Val(txt_idJugador.Text)
                         ' An id above 1000000 must be the Opta id plus 1000000. For example, Opta
                         ' id 5432 allows only idJugador 1005432.
                         Case Is > 1000000
-                            If CInt(txt_idJugador.Text) = CInt(txt_idJugadorOpta.Text) + 1000000 Then
+                            If Val(txt_idJugador.Text) = Val(txt_idJugadorOpta.Text) + 1000000 Then
                             Else
                                 MsgBox("El idOpta es incorrecto", MsgBoxStyle.Exclamation, "")
                                 txt_idJugadorOpta.Focus()
@@ -38,7 +38,7 @@ Partial Public Class frmJugadores_MNTO
                             ' An id of exactly 1000000 lands in this case but passes, because the
                             ' inner test needs less than 1000000. Ids at or below 36076 are never
                             ' compared with the Opta id.
-                            If CInt(txt_idJugador.Text) > 36076 And CInt(txt_idJugador.Text) < 1000000 Then
+                            If Val(txt_idJugador.Text) > 36076 And Val(txt_idJugador.Text) < 1000000 Then
                                 MsgBox("El idOpta es incorrecto", MsgBoxStyle.Exclamation, "")
                                 txt_idJugadorOpta.Focus()
                                 Exit Function

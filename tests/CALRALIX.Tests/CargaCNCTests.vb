@@ -48,7 +48,7 @@ Public Class CargaCNCTests
     End Sub
 
     <Fact>
-    Public Sub Fichero_no_xml_no_carga_nada_y_partido_incompleto_para_la_carga()
+    Public Sub Fichero_no_xml_no_carga_nada_y_partido_incompleto_se_salta()
         Conectar()
         Borrar_Filas()
         Try
@@ -58,10 +58,13 @@ Public Class CargaCNCTests
             End Using
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Competiciones WHERE idCompe = 992301")))
 
-            ' A match without its state (CES): the matches before it stay, the import stops there.
-            Dim sPath As String = Fichero("CNC_992301d.xml", Partido(1, 992311, 992312) & Replace(Partido(2, 992313, 992311), " CES=""0""", ""))
-            Assert.Throws(Of NullReferenceException)(Sub() CargarCalendarioGarbeto(sPath))
-            Assert.Equal("1", Valor("SELECT GROUP_CONCAT(idCal) FROM Calendario WHERE idCompe = 992301"))
+            ' A match without its state (CES) is reported and left out; the matches around it load.
+            Dim sPath As String = Fichero("CNC_992301d.xml", Partido(1, 992311, 992312) & Replace(Partido(2, 992313, 992311), " CES=""0""", "") & Partido(3, 992312, 992313))
+            Using msg As New EquiposTests.Mensajes
+                CargarCalendarioGarbeto(sPath)
+                Assert.Single(msg.Textos)
+            End Using
+            Assert.Equal("1,3", Valor("SELECT GROUP_CONCAT(idCal ORDER BY idCal) FROM Calendario WHERE idCompe = 992301"))
         Finally
             Borrar_Filas()
         End Try

@@ -148,6 +148,11 @@ Public Class CompeticionesTests
                 Ejecutar("INSERT INTO CompeticionesFases (idCompe, CodFase, TFases, NJornadas, NGrupos, TGrupos, GrupoInicio, Puesto) VALUES (992201, 5, 3, 1, 2, 1, 1, 4)")
                 Calendario_Generar_Cuadro(5, 992201, 2099, 2)
                 Assert.Equal("A:AE01-AE02 A:AE03-AE04 B:BE01-BE02 B:BE03-BE04", Leer("SELECT GROUP_CONCAT(Grupo, ':', nbLoc, '-', nbVis ORDER BY Grupo, nbLoc SEPARATOR ' ') FROM Calendario WHERE idCompe = 992201"))
+                ' Numbered groups (TGrupos 3): the group after A is A1.
+                T_LETRAS_NUM(2) = "A1"
+                Ejecutar("INSERT INTO CompeticionesFases (idCompe, CodFase, TFases, NJornadas, NGrupos, TGrupos, GrupoInicio, Puesto) VALUES (992203, 5, 3, 1, 2, 3, 1, 2)")
+                Calendario_Generar_Cuadro(5, 992203, 2099, 2)
+                Assert.Equal("A,A1", Leer("SELECT GROUP_CONCAT(DISTINCT Grupo ORDER BY Grupo) FROM Calendario WHERE idCompe = 992203"))
 
                 ' Davis (idTipoCompe 11): the ties go to CalendarioDavis, five rubbers each to Calendario.
                 Ejecutar("INSERT INTO CompeticionesFases (idCompe, CodFase, TFases, NJornadas, Puesto) VALUES (992202, 1, 1, 1, 1)")

@@ -71,6 +71,26 @@ Public Class CompeticionesUtilTests
     End Sub
 
     <Fact>
+    Public Sub Fecha_invalida_en_competicion_sin_fechas_no_se_graba()
+        Using mdi = CompeticionesTests.Abrir_Competiciones(), reloj As New EquiposTests.Mensajes
+            Try
+                Ejecutar("INSERT INTO Competiciones (idCompe, idDeporte, nbCompe, idEstado, idCompeOpta, idSeasonOpta) VALUES (992401, 992, 'TESTCJA UTIL', 0, -1, -1)")
+                Dim fila = Abrir_Util(10)
+                ' Its row header (Mono's grid does not raise the click for a header, so the handler is called as .NET does)
+                GetType(frmCompeticiones_UTIL).GetMethod("dgvCompe_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmCom_UTL, {frmCom_UTL.dgvCompe, New DataGridViewCellEventArgs(-1, fila.Index)})
+                fila.Cells("FechaInicioDMA").Value = "45-13-2099"
+                fila.Cells("FechaFinDMA").Value = "30-06-2099"
+                frmCom_UTL.btnActualizar.PerformClick()
+                Assert.Equal(Drawing.Color.Red, fila.Cells("FechaInicioDMA").Style.BackColor)
+                frmCom_UTL.Close()
+                Assert.Equal("-", Leer("SELECT CONCAT(FechaInicio, '-', FechaFin) FROM Competiciones WHERE idCompe = 992401"))
+            Finally
+                CompeticionesTests.Borrar_Filas()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Ayuda_de_tipos_de_clasificacion_documento_y_texto_del_tipo()
         Using mdi = CompeticionesTests.Abrir_Competiciones(), reloj As New EquiposTests.Mensajes
             Dim sGuardado As String = Leer("SELECT descripcion FROM Conceptos WHERE idTipo = 10 AND idConcepto = 1")

@@ -113,6 +113,10 @@ Public Class JugadoresMotorTests
                 Assert.Equal("993801 993802 993803", sCorren)
                 ' Dorsal 21 and the tick were saved, then "Inicializar" set every dorsal of the sport to 0.
                 Assert.Equal("993801:0:1 993802:0:1 993803:0:1", Leer("SELECT GROUP_CONCAT(idJugador, ':', Dorsal, ':', idDemarcacion ORDER BY idJugador SEPARATOR ' ') FROM Jugadores WHERE idJugador BETWEEN 993801 AND 993803"))
+
+                ' The window's own (hidden) button shows the same screen as one of its children.
+                GetType(frmJugadores).GetMethod("menuFrmJUG_CambioDorsales_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(mdi, {mdi.menuFrmJUG_CambioDorsales, EventArgs.Empty})
+                Assert.True(frmJug_DORSAL.Visible AndAlso frmJug_DORSAL.MdiParent Is mdi AndAlso Not frmJug_MOTOR.Visible)
             Finally
                 Borrar_Filas()
             End Try

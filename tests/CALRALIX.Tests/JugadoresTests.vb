@@ -91,6 +91,14 @@ Public Class JugadoresTests
                 Assert.True(frm.Chequear_Campos("M"))
                 frm.Grabar_Jugadores("M")
                 Assert.Equal(185, CInt(Valor("SELECT Altura FROM Jugadores WHERE idJugador = 998000 AND nbJugador = 'TESTCAL DOS BIS'")))
+
+                ' Football checks the Opta id: a cleared one reads as 0 and is reported.
+                CodigoDeporte = 1
+                frm.txt_idJugadorOpta.Text = ""
+                Using msg As New EquiposTests.Mensajes
+                    Assert.False(frm.Chequear_Campos("M"))
+                    Assert.Equal({"El idOpta es incorrecto"}, msg.Textos)
+                End Using
             End Using
         Finally
             Borrar_Filas()

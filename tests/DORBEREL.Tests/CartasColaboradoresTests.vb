@@ -4,7 +4,7 @@ Imports System.IO
 ''' frmColaboradores: CARTAS writes the IRPF letter (frmCartas, files named "NIF - Apellidos,
 ''' Nombre") to the clicked collaborator, or, with no row selected and answered Yes, to every
 ''' listed one, from the first row on; one lacking data goes to the error list. Own rows: Apellido2
-''' 'DorCartas' (99641-99643) and their letters.
+''' 'DorCartas' (99641-99644) and their letters.
 ''' </summary>
 Public Class CartasColaboradoresTests
     Implements IDisposable
@@ -12,6 +12,7 @@ Public Class CartasColaboradoresTests
     Private frm As frmColaboradores
     Private ReadOnly sAna As String = "C:\Drasara\Doc\cartas\NIF\11223344B_Aaacartas DorCartas, Ana.rtf"
     Private ReadOnly sLuis As String = "C:\Drasara\Doc\cartas\NIF\22334455Y_Bbbcartas DorCartas, Luis.rtf"
+    Private ReadOnly sPia As String = "C:\Drasara\Doc\cartas\NIF\X1234567L_Dddcartas DorCartas, Pia.rtf"
 
     Public Sub New()
         Abrir_Base()
@@ -20,7 +21,8 @@ Public Class CartasColaboradoresTests
         Ejecutar("INSERT INTO Agencia_Colaboradores (idColaborador, Nombre, Apellido1, Apellido2, NIF, Direccion, Localidad, CP, Provincia, Tipo, Movil) VALUES " &
                  "(99641, 'Ana', 'Aaacartas', 'DorCartas', '11223344B', 'Calle Mayor 1', 'Teruel', '44001', 'Teruel', 1, '600000041'), " &
                  "(99642, 'Luis', 'Bbbcartas', 'DorCartas', '22334455Y', 'Plaza Alta 2', 'Alcañiz', '44600', 'Teruel', 2, '600000042'), " &
-                 "(99643, 'Eva', 'Ccccartas', 'DorCartas', '', '', 'Teruel', '', '', 3, '600000043')")
+                 "(99643, 'Eva', 'Ccccartas', 'DorCartas', '', '', 'Teruel', '', '', 3, '600000043'), " &
+                 "(99644, 'Pia', 'Dddcartas', 'DorCartas', 'X1234567L', 'Calle Baja 4', 'Teruel', '44002', 'Teruel', 1, '600000044')")
         frm = New frmColaboradores()
         frmCOL = frm
         frm.Show()
@@ -45,10 +47,11 @@ Public Class CartasColaboradoresTests
 
     <Fact>
     Public Sub Cartas_a_todos_desde_la_primera_fila()
-        Assert.Equal(3, frm.dgvCOL.RowCount)
+        Assert.Equal(4, frm.dgvCOL.RowCount)
         Dim lstLog As String() = Sacar_Cartas(DialogResult.Yes)
         Assert.True(File.Exists(sAna))
         Assert.True(File.Exists(sLuis))
+        Assert.True(File.Exists(sPia))   ' an NIE keeps its letter in front
         Assert.Equal({"Ccccartas DorCartas, Eva   falta -NIF-Direccion-CP-Provincia"}, lstLog)
     End Sub
 
@@ -71,8 +74,8 @@ Public Class CartasColaboradoresTests
     End Function
 
     Private Sub Borrar_Filas()
-        Ejecutar("DELETE FROM Agencia_Colaboradores WHERE idColaborador IN(99641, 99642, 99643)")
-        File.Delete(sAna) : File.Delete(sLuis)
+        Ejecutar("DELETE FROM Agencia_Colaboradores WHERE idColaborador IN(99641, 99642, 99643, 99644)")
+        File.Delete(sAna) : File.Delete(sLuis) : File.Delete(sPia)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -76,6 +76,42 @@ Public Class ColaboradoresTests
     End Sub
 
     <Fact>
+    Public Sub Eliminar_solo_nivel_99_y_con_una_fila_elegida()
+        Nivel_Usuario = 88
+        Abrir_Formulario()
+        Clic_Celda(frm.dgvCOL, Fila_Lista(99052))
+        Assert.False(frm.btnEliminar.Enabled)
+
+        Nivel_Usuario = 99
+        Clic_Celda(frm.dgvCOL, Fila_Lista(99052))
+        ' A column header click (Mono's grid does not raise it for a header, so the handler is called as .NET does)
+        GetType(frmColaboradores).GetMethod("dgvCOL_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {frm.dgvCOL, New DataGridViewCellEventArgs(0, -1)})
+        Using c As New Contestador With {.Respuesta = DialogResult.Yes}
+            frm.btnEliminar.PerformClick()
+            Assert.Equal({"DEBES DE ELEGIR UN COLABORADOR"}, c.Textos)
+        End Using
+        Assert.Equal(0, CInt(Leer("SELECT COUNT(*) FROM Agencia_Colaboradores WHERE idColaborador IN(99051, 99052) AND Historico = 1").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub Aceptar_rechaza_un_codigo_postal_que_no_es_de_la_provincia()
+        Ejecutar("INSERT INTO Provincias (idProvincia, Provincia, Pais) VALUES (98, 'TestDorProvincia', 'ESP')")
+        Abrir_Formulario()
+        frm.txt_Nombre.Text = "TestDorAlta"
+        frm.txt_Apellido1.Text = "Prueba"
+        frm.cb_Tipo.SelectedIndex = 0
+        frm.txt_Movil.Text = "600000003"
+        frm.txt_Localidad.Text = "Alcañiz"
+        frm.cb_Provincia.SelectedIndex = frm.cb_Provincia.FindStringExact("TestDorProvincia")
+        frm.txt_CP.Text = "A8001"
+        Using c As New Contestador
+            frm.btnAceptar.PerformClick()
+            Assert.Equal({"EL CÓDIGO POSTAL NO ES DE LA PROVINCIA ELEGIDA"}, c.Textos)
+        End Using
+        Assert.Equal(0, Leer("SELECT * FROM Agencia_Colaboradores WHERE Nombre = 'TestDorAlta'").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub Buscar_por_cualquier_campo()
         Abrir_Formulario()
         frm.txt_Localidad.Text = "*esca"
@@ -140,6 +176,7 @@ Public Class ColaboradoresTests
     Private Shared Sub Borrar_Filas()
         Ejecutar("DELETE FROM Historico_Cambios WHERE Clave IN('idColaborador=99051', 'idColaborador=99052')")
         Ejecutar("DELETE FROM Agencia_Colaboradores WHERE idColaborador BETWEEN 99051 AND 99093 OR Nombre = 'TestDorAlta'")
+        Ejecutar("DELETE FROM Provincias WHERE idProvincia = 98")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -24,6 +24,7 @@ Public Class UsuariosTests
         frm.TxtPass.Text = "clave2"
         frm.BtnAnadir.PerformClick()
         Assert.Equal(99, CInt(Leer("SELECT NivelAcceso FROM Documentadores WHERE nbDoc = 'TestDorUsuDos'").Rows(0)(0)))
+        Assert.True(Fila("TestDorUsuDos") >= 0)
 
         frm.LstUser.SelectedIndex = Fila("TestDorUsuUno")
         Assert.Equal("600111222", frm.TxtMovil.Text)
